@@ -1,0 +1,114 @@
+Option Strict Off
+Option Explicit On
+Imports System.Data.OleDb
+Namespace SampleApp
+Public Class FrmSplashScreen
+    Dim clsIni As New UsrRegister.clsIniFile
+    Dim sAuto_Backup_Destination_Path, sAuto_Backup_Source_Path As String
+    Dim bln_Auto_Backup As Boolean
+    Private TmpDs As DataSet
+    Private DwLogin As DataView
+    Private sQry As String
+    Public iLogn_Status As Boolean = False
+
+    Private Sub FrmSplashScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Click
+
+    End Sub
+
+    Private Sub SplashScreen_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Try
+        Catch Ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, Ex.Message, Ex.Source, BtMsgType.BtError, True)
+        End Try
+    End Sub
+
+    Private Sub frmSplash_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            btnClose_Click(0, EventArgs.Empty)
+        ElseIf e.KeyCode = Keys.Enter Then
+            System.Windows.Forms.SendKeys.Send(vbTab)
+        Else
+        End If
+    End Sub
+
+   
+    Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            ServerStatus = False
+            System.Windows.Forms.Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
+
+            lblProvider.Text = " Provide By : " & My.Application.Info.CompanyName & "           [Version :- 2011]"
+            lblVersion.Text = "Visit:- http://www.vendor.example "
+
+            Load_Starter()
+            If txtUserName.Text = "" Then
+                txtUserName.Text = "Admin"
+            Else
+                txtUserName.Clear()
+                txtPassword.Clear()
+                txtUserName.Select()
+            End If
+
+            TmpDs = New System.Data.DataSet
+            TmpDs.Tables.Clear()
+            sQry = " Select * From tblUserMaster  Where CoCode = " & CoCode
+            TmpDs = FillDataTable(sQry, "tblUserMaster", TmpDs, 3)
+            DwLogin = New DataView(TmpDs.Tables("tblUserMaster"))
+            ServerStatus = True
+        Catch Ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, Ex.Message, Ex.Source, BtMsgType.BtError, True)
+        End Try
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        TmpDs = Nothing
+        DwLogin = Nothing
+        clsIni = Nothing
+        RunApplicationEnd()
+
+        Me.Close()
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+
+        sQry = " Select * From tblSlip Where CoCode = " & CoCode
+        TmpDs = FillDataTable(sQry, "tbl", TmpDs, 3)
+
+        If TmpDs.Tables("TBL").Rows.Count >= 100 Then
+            General_Massage("You Run Demo Version, Please Buy Full Versin Software.")
+            SaveSetting("WB", "WB_No", "EntNo", 100)
+            End
+        Else
+            SaveSetting("WB", "WB_No", "EntNo", Val(TmpDs.Tables("TBL").Rows.Count))
+        End If
+        If txtUserName.Text = "" Then
+            txtUserName.Select()
+            Exit Sub
+        End If
+
+        DwLogin.RowFilter = " UsrName = '" & txtUserName.Text.Trim.Replace("'", "''") & "'" & " And UsrPassword = '" & txtPassword.Text.Trim.Replace("'", "''") & "' "
+        If DwLogin.Count > 0 Then
+
+            clsComp.pUserNM = DwLogin.Item(0)("UsrName")
+            clsComp.pPass = DwLogin.Item(0)("UsrPassword")
+            clsComp.pUserId = DwLogin.Item(0)("UsrCode")
+
+            UserName = DwLogin.Item(0)("UsrName")
+            iUserType = DwLogin.Item(0)("UsrType")
+            UserID = DwLogin.Item(0)("UsrCode")
+
+            iLogn_Status = True
+            Me.Hide()
+            FrmSlipEntry.Show()
+        Else
+            MsgBox("Try Again...")
+            Me.txtUserName.SelectAll()
+            txtPassword.Clear()
+            txtUserName.Select()
+            Exit Sub
+        End If
+        LoginStatus = 0
+    End Sub
+End Class
+End Namespace

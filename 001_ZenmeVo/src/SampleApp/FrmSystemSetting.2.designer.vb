@@ -1,0 +1,71 @@
+Namespace SampleApp
+Partial Class FrmSystemSetting
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents PnlFooter As System.Windows.Forms.Panel
+    Friend WithEvents TrvReports As System.Windows.Forms.TreeView
+    Friend WithEvents GrpGeneralSetting As System.Windows.Forms.GroupBox
+    Friend WithEvents ChkApplyUserRightAddEditDelete As System.Windows.Forms.CheckBox
+    Friend WithEvents GrpPrintingSetting As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbPrinter As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblPrinter As System.Windows.Forms.Label
+    Friend WithEvents GrpSlipSetting As System.Windows.Forms.GroupBox
+    Friend WithEvents ImgList As System.Windows.Forms.ImageList
+    Friend WithEvents GrpCompanySetting As System.Windows.Forms.GroupBox
+    Friend WithEvents chkGAILINDAICustomization As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTareWeightDifrent As UserControlLibrery.NumericTextBox
+    Friend WithEvents chkCheckTareWeightDiffrent As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSlipEntryDateVisible As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsManualEntryRequire As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAskForSlipPrinting As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSlipEntryDateEditable As System.Windows.Forms.CheckBox
+    Friend WithEvents lblHeading As System.Windows.Forms.Label
+    Friend WithEvents cmbPaperSize As UserControlLibrery.ComboBoxX
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents chkIsAuditRequire As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsReportsRightRequire As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDirectNettWeightVisibleInSlipEntry As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkGrossWeightIsVisibleInSlipRegisterReports As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSlipEntryDateVisibleInReports As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrivelor_Browse As System.Windows.Forms.Button
+    Friend WithEvents txtPrivelor_India_MDB_Path As UserControlLibrery.NumericTextBox
+    Friend WithEvents Chk_Is_User_Password_Auto_Expire As System.Windows.Forms.CheckBox
+    Friend WithEvents GrpCCTV As System.Windows.Forms.GroupBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblCCTV_HEading As System.Windows.Forms.Label
+    Friend WithEvents chkIs_CCTV_Enable As System.Windows.Forms.CheckBox
+    Friend WithEvents btnCCTV_Browse As System.Windows.Forms.Button
+    Friend WithEvents txtCCTV_File_Path As UserControlLibrery.NumericTextBox
+    Friend WithEvents btnActive_CCTV As System.Windows.Forms.Button
+    Friend WithEvents lblCCTV_License As System.Windows.Forms.Label
+    Friend WithEvents ChkDisplay_Stable_Reading As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMulti_Weigh_Feature_Require As System.Windows.Forms.CheckBox
+    Friend WithEvents txtDisplay_Stable_Reading_Cycle As UserControlLibrery.NumericTextBox
+    Friend WithEvents cmbPrinter_Type As UserControlLibrery.ComboBoxX
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents chkTicket_Print_With_Deaft_Printing As System.Windows.Forms.CheckBox
+    Friend WithEvents GrpSystem As System.Windows.Forms.GroupBox
+    Friend WithEvents chkApplication_Initialize As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbExport_Format As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblParty_Type As System.Windows.Forms.Label
+    Friend WithEvents btnReset As System.Windows.Forms.Button
+    Friend WithEvents btnReset_Field As System.Windows.Forms.Button
+    Friend WithEvents btnView_Tool_Menu As System.Windows.Forms.Button
+    Friend WithEvents chkConnect_Comport_Automatic_With_Form_Opening As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Open_Slip_Entry_Form_After_User_Login As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Enable_Manual_Tare_Entry As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Default_Gross_Weight_Select_Firat_Time As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Comp_Name As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Address2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Address1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Gross_Date As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Tare_Date As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_end_Line As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Wt_Seprate_line As System.Windows.Forms.CheckBox
+    Friend WithEvents lblSlip_Column As System.Windows.Forms.Label
+    Friend WithEvents cmb_Dos_Slip_Column As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblLeft_Space As System.Windows.Forms.Label
+End Class
+End Namespace

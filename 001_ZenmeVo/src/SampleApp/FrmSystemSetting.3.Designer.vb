@@ -1,0 +1,75 @@
+Namespace SampleApp
+Partial Class FrmSystemSetting
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txt_Dos_Left_Space As UserControlLibrery.NumericTextBox
+    Friend WithEvents txt_Dos_Right_space As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblRight_space As System.Windows.Forms.Label
+    Friend WithEvents txt_Dos_Bottom_space As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblFeed_Bottom_line As System.Windows.Forms.Label
+    Friend WithEvents txt_Dos_Column_Header_Width As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblColumn_Header_Width As System.Windows.Forms.Label
+    Friend WithEvents txt_Dos_Column_Value_width As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblColumn_Header_Value As System.Windows.Forms.Label
+    Friend WithEvents txt_Dos_Mid_Space As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblMid_Space As System.Windows.Forms.Label
+    Friend WithEvents chk_Dos_Print_Op_sign As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Footer As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_Dos_Footer_Text As UserControlLibrery.NumericTextBox
+    Friend WithEvents chkAuto_Modify_Database As System.Windows.Forms.CheckBox
+    Friend WithEvents Tab_Dos_Print_Setting As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents lblDos_Slip_Caption As System.Windows.Forms.Label
+    Friend WithEvents txtDos_Slip_No_Caption As UserControlLibrery.NumericTextBox
+    Friend WithEvents chk_All_Field_Disable_In_second_Entry As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Slip_No_Disable As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Gross_Tare_Disable As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Disable_Net_Weight_Negative_Indication As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Print_Continue As System.Windows.Forms.CheckBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents chkEnable_Photo_Viewer As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Select_Default_Company As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbBg_Color As UserControlLibrery.ComboBoxX
+    Friend WithEvents chk_Set_Display_Color_On_SlipEntry As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTotal_Width As System.Windows.Forms.Label
+    Friend WithEvents txt_Dos_Total_Width As UserControlLibrery.NumericTextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents chk_Dos_Print_Gross_Wt As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Net_Wt As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Tare_Wt As System.Windows.Forms.CheckBox
+    Friend WithEvents lblWeight_Char As System.Windows.Forms.Label
+    Friend WithEvents txt_Dos_Weight_Char As UserControlLibrery.NumericTextBox
+    Friend WithEvents chk_Dos_Print_Date As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblNet_weight_Text As System.Windows.Forms.Label
+    Friend WithEvents txt_Dos_Net_Wt_Caption As UserControlLibrery.NumericTextBox
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents chk_Set_Arial_Font_on_Display As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Dos_Print_Time As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSave_Name As System.Windows.Forms.Button
+    Friend WithEvents txtWeighbridge_Name As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblWeighbridge_Name As System.Windows.Forms.Label
+    Friend WithEvents chk_Disable_Payment_Mode As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Disable_Slip_Delete_Right As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Disable_Slip_edit_Right As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Disable_Slip_RePrint As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_LAN_Setting_Enable As System.Windows.Forms.CheckBox
+    Friend WithEvents txtLocal_COM_Name As UserControlLibrery.NumericTextBox
+    Friend WithEvents Grp_Sub_Admin_Setting As System.Windows.Forms.GroupBox
+    Friend WithEvents Grp_Sub_LAN_Setting As System.Windows.Forms.GroupBox
+    Friend WithEvents lblLocal_COM As System.Windows.Forms.Label
+    Friend WithEvents btnSave_COM_Name As System.Windows.Forms.Button
+    Friend WithEvents chk_Use_Single_Entry As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Allow_Save_Zero_Weight As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Select_Tare_Weight_Automatic As System.Windows.Forms.CheckBox
+    Friend WithEvents Tab2 As System.Windows.Forms.TabControl
+    Friend WithEvents Tab_Window_Print As System.Windows.Forms.TabPage
+    Friend WithEvents Tab_Dos_Print As System.Windows.Forms.TabPage
+    Friend WithEvents Label2 As Label
+    Friend WithEvents btn_Modify_Ticket As Button
+    Friend WithEvents Label3 As Label
+End Class
+End Namespace

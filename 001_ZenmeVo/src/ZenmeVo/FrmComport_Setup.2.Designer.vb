@@ -1,0 +1,77 @@
+Namespace ZenmeVo
+Partial Class FrmComport_Setup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblComPort As System.Windows.Forms.Label
+    Friend WithEvents lblBuad_Rate As System.Windows.Forms.Label
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents lblData_Bit As System.Windows.Forms.Label
+    Friend WithEvents lstCompPort As System.Windows.Forms.ListBox
+    Friend WithEvents lblStartStringLen As System.Windows.Forms.Label
+    Friend WithEvents lblStringChar_Len As System.Windows.Forms.Label
+    Friend WithEvents lblStringCharFormat As System.Windows.Forms.Label
+    Friend WithEvents txtPort_Name As UserControlLibrery.NumericTextBox
+    Friend WithEvents txtStartFrom As UserControlLibrery.NumericTextBox
+    Friend WithEvents txtFormat As UserControlLibrery.NumericTextBox
+    Friend WithEvents txtChar_Len As UserControlLibrery.NumericTextBox
+    Friend WithEvents CmbBuad_Rate As UserControlLibrery.ComboBoxX
+    Friend WithEvents cmbData_Bit As UserControlLibrery.ComboBoxX
+    Friend WithEvents txtTotal_String_Len As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblTotal_String_Len As System.Windows.Forms.Label
+    Friend WithEvents lblType As System.Windows.Forms.Label
+    Friend WithEvents cmbWeighing_Type As UserControlLibrery.ComboBoxX
+    Friend WithEvents txtDecimal_Point_In_String As UserControlLibrery.NumericTextBox
+    Friend WithEvents chkIsDecimal_Point_In_String As System.Windows.Forms.CheckBox
+    Friend WithEvents lblMainWeigh As System.Windows.Forms.Label
+    Friend WithEvents btnConnect As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents txtComCode As UserControlLibrery.NumericTextBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents cmbLocal_Indicator_Name As UserControlLibrery.ComboBoxX
+    Friend WithEvents btnSelect_Com As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TL As System.Windows.Forms.ToolStrip
+    Friend WithEvents TLAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TLSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TLSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TLDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TLFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TLPrivious As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TLNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TLLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TLExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents txtDescription As UserControlLibrery.NumericTextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblSelected_Indicator As System.Windows.Forms.Label
+    Friend WithEvents chk_Is_Reverse_String As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_String_Starting_Value As UserControlLibrery.NumericTextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmbStart_Char As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblStopbits As System.Windows.Forms.Label
+    Friend WithEvents cmbStopBits As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblParity As System.Windows.Forms.Label
+    Friend WithEvents cmbParity As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblFlow_Control As System.Windows.Forms.Label
+    Friend WithEvents cmbFlow_Control As UserControlLibrery.ComboBoxX
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblRefresh_Rate As System.Windows.Forms.Label
+    Friend WithEvents txtRefresh_Rate As UserControlLibrery.NumericTextBox
+    Friend WithEvents chkView_String_data As System.Windows.Forms.CheckBox
+    Friend WithEvents txtString_Data As System.Windows.Forms.RichTextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents opsRS232 As System.Windows.Forms.RadioButton
+    Friend WithEvents opsEthernet As System.Windows.Forms.RadioButton
+    Friend WithEvents pnlRs232 As System.Windows.Forms.Panel
+    Friend WithEvents pnlEthernet As System.Windows.Forms.Panel
+    Friend WithEvents lblIP As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,72 @@
+Namespace ZenmeVo
+Partial Class FrmNetPrintSetting
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtField_Width As System.Windows.Forms.TextBox
+    Friend WithEvents chkDraw_Box As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSave_Edited As System.Windows.Forms.Button
+    Friend WithEvents lblTicket_type As System.Windows.Forms.Label
+    Friend WithEvents cmbTicket_Type As System.Windows.Forms.ComboBox
+    Friend WithEvents pnl_Ticket_Type As System.Windows.Forms.Panel
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents btnDefault As System.Windows.Forms.Button
+    Friend WithEvents lblField_Height As System.Windows.Forms.Label
+    Friend WithEvents txtField_Height As System.Windows.Forms.TextBox
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents pnl_Heading_Size As System.Windows.Forms.Panel
+    Friend WithEvents LblHdr_size As System.Windows.Forms.Label
+    Friend WithEvents txtHeading_size As System.Windows.Forms.TextBox
+    Friend WithEvents TxtValue_Size As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Tare_Time As System.Windows.Forms.Button
+    Friend WithEvents Gross_Time As System.Windows.Forms.Button
+    Friend WithEvents Print_Time As System.Windows.Forms.Button
+    Friend WithEvents chkIs_Preprinted As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTicket_No As System.Windows.Forms.TextBox
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents PCS As System.Windows.Forms.Button
+    Friend WithEvents PnlSize As System.Windows.Forms.Panel
+    Friend WithEvents pnlSetting As System.Windows.Forms.Panel
+    Friend WithEvents lblTotal_Char As System.Windows.Forms.Label
+    Friend WithEvents txtTotal_Char As System.Windows.Forms.TextBox
+    Friend WithEvents Pr As System.Windows.Forms.ProgressBar
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTk_No As System.Windows.Forms.Label
+    Friend WithEvents tabSetting As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents pnlTest_Print As System.Windows.Forms.Panel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents btnImport_From_XML As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents LstFile_List As System.Windows.Forms.ListBox
+    Friend WithEvents btnExport_To_XML As System.Windows.Forms.Button
+    Friend WithEvents User_Name As System.Windows.Forms.Button
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents OpsEntry_Date As System.Windows.Forms.RadioButton
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents OpsSlip_Print_Date As System.Windows.Forms.RadioButton
+    Friend WithEvents chkIsTwo_Copy_In_One_Page As System.Windows.Forms.CheckBox
+    Friend WithEvents btnAuto_Arrange_Field As System.Windows.Forms.Button
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents pnlLogo As System.Windows.Forms.Panel
+    Friend WithEvents chkIs_Active_Logo As System.Windows.Forms.CheckBox
+    Friend WithEvents btnLogo_Browse As System.Windows.Forms.Button
+    Friend WithEvents txtLogo_Path As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblLogo_Path As System.Windows.Forms.Label
+    Friend WithEvents txtLogo_Top As System.Windows.Forms.TextBox
+    Friend WithEvents lblLogo_Top As System.Windows.Forms.Label
+    Friend WithEvents txtLogo_Height As System.Windows.Forms.TextBox
+    Friend WithEvents lblLogo_Height As System.Windows.Forms.Label
+    Friend WithEvents txtLogo_Width As System.Windows.Forms.TextBox
+    Friend WithEvents lblLogo_Width As System.Windows.Forms.Label
+    Friend WithEvents txtLogo_Left As System.Windows.Forms.TextBox
+    Friend WithEvents lblLogo_LEft As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents lblFont_Size1 As System.Windows.Forms.Label
+End Class
+End Namespace

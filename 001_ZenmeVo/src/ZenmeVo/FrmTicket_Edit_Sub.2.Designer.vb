@@ -1,0 +1,76 @@
+Namespace ZenmeVo
+Partial Class FrmTicket_Edit_Sub
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnl_Ticket_No As System.Windows.Forms.Panel
+    Friend WithEvents txtTicket_No As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblTicket_No As System.Windows.Forms.Label
+    Friend WithEvents pnl_Weight As System.Windows.Forms.Panel
+    Friend WithEvents lblNet_Wt As System.Windows.Forms.Label
+    Friend WithEvents txtNetWt As UserControlLibrery.NumericTextBox
+    Friend WithEvents txtTareWt As UserControlLibrery.NumericTextBox
+    Friend WithEvents pnl_Date As System.Windows.Forms.Panel
+    Friend WithEvents lblGrossDate As System.Windows.Forms.Label
+    Friend WithEvents DtpGrossDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DtpTareTime As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblTareDate As System.Windows.Forms.Label
+    Friend WithEvents btnGrTime As System.Windows.Forms.Button
+    Friend WithEvents DtpTareDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DtpGrossTime As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btnTrTime As System.Windows.Forms.Button
+    Friend WithEvents pnl_Field As System.Windows.Forms.Panel
+    Friend WithEvents lbl_Field06_Name As System.Windows.Forms.Label
+    Friend WithEvents lblPArty As System.Windows.Forms.Label
+    Friend WithEvents lbl_Field04_Name As System.Windows.Forms.Label
+    Friend WithEvents txtField06 As UserControlLibrery.NumericTextBox
+    Friend WithEvents txtField04 As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblVehicle As System.Windows.Forms.Label
+    Friend WithEvents txtField05 As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblItem As System.Windows.Forms.Label
+    Friend WithEvents lbl_Field05_Name As System.Windows.Forms.Label
+    Friend WithEvents lblCharges As System.Windows.Forms.Label
+    Friend WithEvents txtPcs As UserControlLibrery.NumericTextBox
+    Friend WithEvents txtCharges As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblPcs As System.Windows.Forms.Label
+    Friend WithEvents cmbVehicle As UserControlLibrery.ComboBoxX
+    Friend WithEvents cmbField03 As UserControlLibrery.ComboBoxX
+    Friend WithEvents cmbItem As UserControlLibrery.ComboBoxX
+    Friend WithEvents lbl_Field03_Name As System.Windows.Forms.Label
+    Friend WithEvents cmbPaymentMode As UserControlLibrery.ComboBoxX
+    Friend WithEvents cmbField01 As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblField02_Name As System.Windows.Forms.Label
+    Friend WithEvents lbl_Field01_Name As System.Windows.Forms.Label
+    Friend WithEvents cmbField02 As UserControlLibrery.ComboBoxX
+    Friend WithEvents txtGrossWt As UserControlLibrery.NumericTextBox
+    Friend WithEvents txtSlipCode As System.Windows.Forms.TextBox
+    Friend WithEvents cmbParty As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblTareWt As System.Windows.Forms.Label
+    Friend WithEvents lblGrossWt As System.Windows.Forms.Label
+    Friend WithEvents DtpNetTime As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblNet_Date As System.Windows.Forms.Label
+    Friend WithEvents dtpNet_Date As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnNtTime As System.Windows.Forms.Button
+    Friend WithEvents cmbSupplier_Name As UserControlLibrery.ComboBoxX
+    Friend WithEvents lblSupplier_Name As System.Windows.Forms.Label
+    Friend WithEvents lblHeading As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents pnl_Bardan_deduction As System.Windows.Forms.Panel
+    Friend WithEvents lblFinal_Weight_After_Deduction As System.Windows.Forms.Label
+    Friend WithEvents txtFinal_Weight_After_Deduction As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblDeduction_wt As System.Windows.Forms.Label
+    Friend WithEvents txtDeduction_Wt As UserControlLibrery.NumericTextBox
+    Friend WithEvents pnlAmount As System.Windows.Forms.Panel
+    Friend WithEvents txtAmount As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblAmount As System.Windows.Forms.Label
+    Friend WithEvents txtPrice As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblPrice As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents txtSupplier_Wt_Diffrence As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblSupplier_Wt_Diff As System.Windows.Forms.Label
+    Friend WithEvents pnlSupplier_Wt_Deduction As System.Windows.Forms.Panel
+    Friend WithEvents txtSupplier_Wt As UserControlLibrery.NumericTextBox
+    Friend WithEvents lblSupp_Wt As System.Windows.Forms.Label
+End Class
+End Namespace
