@@ -663,7 +663,7 @@ Handler:
             If Dt = Nothing Then
                 Dt = Now.Date
             End If
-            iDay = Day(Dt)
+            iDay = Dt.Day
             Dim sDev_Key As String = Math.Round((((HdNo) * 788487 / 8754962 * 78525) + 872652) * iDay, 0)
             If sDev_Key = sRegKey Then
                 CheckLicence_For_Developer = True

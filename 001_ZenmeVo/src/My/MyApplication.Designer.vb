@@ -13,7 +13,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.SampleApp.FrmSplashScreen
+            Me.MainForm = Global.ZenmeVo.FrmSplashScreen
         End Sub
     End Class
 End Namespace

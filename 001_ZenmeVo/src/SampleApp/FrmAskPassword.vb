@@ -1,4 +1,4 @@
-Namespace SampleApp
+Namespace ZenmeVo
 Public Class FrmAskPassword
     Public blPassAuthorise As Boolean
 
@@ -7,7 +7,7 @@ Public Class FrmAskPassword
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Try
             Dim stQuery As String
-            stQuery = " Select Count(*) as cnt From tblUserMaster Where UsrName ='" & Replace(txtUserName.Text, "'", "''") & "' And UsrPassWord = '" & Replace(txtPassword.Text, "'", "''") & "' "
+            stQuery = " Select Count(*) as cnt From tblUser_Master Where UsrName ='" & Replace(txtUserName.Text, "'", "''") & "' And UsrPassWord = '" & Replace(txtPassword.Text, "'", "''") & "' "
             Dim count As Integer = ExecuteScalar(stQuery, 3)
 
             If count = 1 Then

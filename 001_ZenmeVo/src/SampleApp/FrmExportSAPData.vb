@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Math
 Imports System.Runtime.InteropServices
-Namespace SampleApp
+Namespace ZenmeVo
 ''' <summary>
 ''' Exports tblSlip rows, selected by gross date or ticket number, to the file chosen with Browse,
 ''' in the format given by the Export_Format setting.
@@ -685,7 +685,7 @@ Public Class FrmExportSAPData
 #End Region
 
     ''' <summary>
-    ''' Loads captions and visibility flags from tbl_Field_Setting into the form fields used by the
+    ''' Loads captions and visibility flags from tblField_Setting into the form fields used by the
     ''' column lists.
     ''' </summary>
     Private Sub Get_Lable_Text()
@@ -693,7 +693,7 @@ Public Class FrmExportSAPData
             Dim ds As New DataSet
             Dim iMaxFields As Integer = 10
 
-            sQry = " select *  From tbl_Field_Setting "
+            sQry = " select *  From tblField_Setting "
             ds = FillDataTable(sQry, "tblFld", ds, 3)
             If ds.Tables("tblFld").Rows.Count > 0 Then
                 For RowCount = 0 To ds.Tables("tblFld").Rows.Count - 1

@@ -1,4 +1,4 @@
-Namespace SampleApp
+Namespace ZenmeVo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FrmFiledSetting
     Inherits System.Windows.Forms.Form

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Imports System.Reflection
 Imports System.Reflection.Assembly
-Namespace SampleApp
+Namespace ZenmeVo
 Public Class FrmFiledSetting
 
     Dim iFormKey = 208
@@ -50,7 +50,7 @@ Public Class FrmFiledSetting
             Dim holstylewrangler As DataGridViewCellStyle
             Dim ds As New DataSet
             Dim l, i As Integer
-            sQry = " select *  From tbl_Field_Setting ORder By SrNo"
+            sQry = " select *  From tblField_Setting ORder By SrNo"
             ds = FillDataTable(sQry, "tblFld", ds, 3)
             If ds.Tables("tblFld").Rows.Count > 0 Then
                 With GrdFld
@@ -106,7 +106,7 @@ Public Class FrmFiledSetting
 
     Private Sub Save_Data()
 
-        Dim strIns As String = " Insert Into tbl_Field_Setting (Field_Code,  SrNo, Field_Name, Field_Text,IsVisible, IsMendetory, CoCode, YearID, UserID, EntryDate) Values  "
+        Dim strIns As String = " Insert Into tblField_Setting (Field_Code,  SrNo, Field_Name, Field_Text,IsVisible, IsMendetory, CoCode, YearID, UserID, EntryDate) Values  "
         Dim strRowsValue As String = ""
         Dim strAllRowValue As String = ""
         Dim strName As String = ""
@@ -119,7 +119,7 @@ Public Class FrmFiledSetting
         Dim l As Integer
         ' The whole table is replaced. The delete and all inserts go out as one batch string, so
         ' the delete must stay first.
-        sQry = " Delete From tbl_Field_Setting "
+        sQry = " Delete From tblField_Setting "
         For l = 0 To GrdFld.Rows.Count - 1
             strRowsValue = ""
             strName = GrdFld.Item(colField_Text, l).Value

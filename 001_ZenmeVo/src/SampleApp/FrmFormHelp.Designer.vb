@@ -1,4 +1,4 @@
-Namespace SampleApp
+Namespace ZenmeVo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FrmFormHelp
     Inherits System.Windows.Forms.Form

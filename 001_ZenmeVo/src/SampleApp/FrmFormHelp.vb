@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-Namespace SampleApp
+Namespace ZenmeVo
 Public Class FrmFormHelp
     Dim Ds As New DataSet
     Dim Dv As DataView
@@ -189,14 +189,14 @@ Public Class FrmFormHelp
                 If IsDBNull(Grd(sPkNm, Grd.CurrentCell.RowIndex).Value) = False Then
                     ' Writing 0 first makes the text change even when the same key is picked
                     ' again.
-                    FrmSlipEntry.StatusBar.Items.Item("PkVal").Text = 0
-                    FrmSlipEntry.StatusBar.Items.Item("PkVal").Text = Grd(sPkNm, Grd.CurrentCell.RowIndex).Value
+                    MDI.StatusBar.Items.Item("PkVal").Text = 0
+                    MDI.StatusBar.Items.Item("PkVal").Text = Grd(sPkNm, Grd.CurrentCell.RowIndex).Value
                     FieldHelpVal = Grd(sPkNm, Grd.CurrentCell.RowIndex).Value
                 End If
             Else
                 ' With no records, the key on the slip entry screen is cleared.
-                FrmSlipEntry.StatusBar.Items.Item("PkVal").Text = 0
-                FrmSlipEntry.StatusBar.Items.Item("PkVal").Text = ""
+                MDI.StatusBar.Items.Item("PkVal").Text = 0
+                MDI.StatusBar.Items.Item("PkVal").Text = ""
             End If
             Me.Close()
         Catch ex As Exception

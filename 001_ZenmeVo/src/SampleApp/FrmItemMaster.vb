@@ -1,7 +1,7 @@
 Imports UsrRegister.modRegister
 Imports UsrRegister.modRegister.enmReportNameDic
-Imports SampleApp.ModMain
-Namespace SampleApp
+Imports ZenmeVo.ModMain
+Namespace ZenmeVo
 Public Class FrmItemMaster
     ''' <summary>
     ''' This one key is passed to FormKey, CloseForm, getFunctionKey, CreateClsMainObject1 and
@@ -43,18 +43,18 @@ Public Class FrmItemMaster
         Try
 
             With MainTool
-                .Add("tbl_Item_Master", "Item_Name", SqlDbType.VarChar, txtItem_Name, True, True, True, True, 0, "", "", "", "", True)
-                .Add("tbl_Item_Master", "Item_Code_No", SqlDbType.VarChar, txtItem_Code_No, True, True, True, True, 0, "", "", "", "", True)
-                .Add("tbl_Item_Master", "Item_Unit", SqlDbType.VarChar, cmbUnit, False, True, True, True, 2, "", "", "", "", True)
-                .Add("tbl_Item_Master", "Item_Type", SqlDbType.Int, cmbItem_Type, False, True, True, False, 1, "", "", "", "", True)
-                .Add("tbl_Item_Master", "Item_Prise", SqlDbType.Int, txtPrise11, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Item_Master", "Item_Max_Qty", SqlDbType.Int, txtMaxQty, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Item_Master", "Item_Min_Qty", SqlDbType.Int, txtMinQty, False, True, True, False, 0, "", "", "", "", True)
-                .MainTblNm = "tbl_Item_Master"
+                .Add("tblItem_Master", "Item_Name", SqlDbType.VarChar, txtItem_Name, True, True, True, True, 0, "", "", "", "", True)
+                .Add("tblItem_Master", "Item_Code_No", SqlDbType.VarChar, txtItem_Code_No, True, True, True, True, 0, "", "", "", "", True)
+                .Add("tblItem_Master", "Item_Unit", SqlDbType.VarChar, cmbUnit, False, True, True, True, 2, "", "", "", "", True)
+                .Add("tblItem_Master", "Item_Type", SqlDbType.Int, cmbItem_Type, False, True, True, False, 1, "", "", "", "", True)
+                .Add("tblItem_Master", "Item_Prise", SqlDbType.Int, txtPrise11, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblItem_Master", "Item_Max_Qty", SqlDbType.Int, txtMaxQty, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblItem_Master", "Item_Min_Qty", SqlDbType.Int, txtMinQty, False, True, True, False, 0, "", "", "", "", True)
+                .MainTblNm = "tblItem_Master"
                 .PkNm = "Item_Code"
-                .AddDeleteCheck("tbl_Item_Master", "Item_Code", 3)
+                .AddDeleteCheck("tblItem_Master", "Item_Code", 3)
                 .FormConectionType = 3
-                .SearchQry = " select *  From tbl_Item_Master"
+                .SearchQry = " select *  From tblItem_Master"
                 .ToolBar = TL
 
 
@@ -63,7 +63,7 @@ Public Class FrmItemMaster
 
             ' The same text becomes the label, the heading and the window title, so one field
             ' setting renames all three.
-            sLblTitel = GetCode2Name(" Select Field_Text From tbl_Field_Setting Where Field_Name ='Item_Name'", 3, "Item Name")
+            sLblTitel = GetCode2Name(" Select Field_Text From tblField_Setting Where Field_Name ='Item_Name'", 3, "Item Name")
             lblItem_Name.Text = sLblTitel & " :"
             lblHeading.Text = sLblTitel
             Me.Text = sLblTitel & "(Item Name)"

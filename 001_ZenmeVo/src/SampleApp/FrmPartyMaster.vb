@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Reflection
 Imports CrystalDecisions.CrystalReports.Engine
 
-Namespace SampleApp
+Namespace ZenmeVo
 Public Class FrmPartyMaster
     ''' <summary>
     ''' The field has no declared type, so each use converts it; 202 fits in a Short.
@@ -37,26 +37,26 @@ Public Class FrmPartyMaster
             FillCombo(cmbParty_Type, "tblParty_Type_Master", "Type_Name", "Party_Type_Code", "", DB.Comp, "")
 
             With MainTool
-                .Add("tbl_Party_Master", "Party_Name", SqlDbType.VarChar, txtParty_Name, True, True, True, True, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Code_No", SqlDbType.VarChar, txtParty_Code_No, False, True, True, True, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Add1", SqlDbType.VarChar, txtAdd1, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Add2", SqlDbType.Char, txtAdd2, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_City", SqlDbType.Char, txtCity, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Phone", SqlDbType.Char, txtPhone, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Website", SqlDbType.Char, txtWebsite, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Email", SqlDbType.Char, txtEmail, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Mobile", SqlDbType.Char, txtMobile, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Type", SqlDbType.Int, cmbParty_Type, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Vat_No", SqlDbType.Char, txtVatNo, False, True, True, False, 0, "", "", "", "", True)
-                .Add("tbl_Party_Master", "Party_Charge", SqlDbType.Int, txtcharge, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Name", SqlDbType.VarChar, txtParty_Name, True, True, True, True, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Code_No", SqlDbType.VarChar, txtParty_Code_No, False, True, True, True, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Add1", SqlDbType.VarChar, txtAdd1, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Add2", SqlDbType.Char, txtAdd2, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_City", SqlDbType.Char, txtCity, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Phone", SqlDbType.Char, txtPhone, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Website", SqlDbType.Char, txtWebsite, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Email", SqlDbType.Char, txtEmail, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Mobile", SqlDbType.Char, txtMobile, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Type", SqlDbType.Int, cmbParty_Type, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Vat_No", SqlDbType.Char, txtVatNo, False, True, True, False, 0, "", "", "", "", True)
+                .Add("tblParty_Master", "Party_Charge", SqlDbType.Int, txtcharge, False, True, True, False, 0, "", "", "", "", True)
 
-                .MainTblNm = "tbl_Party_Master"
+                .MainTblNm = "tblParty_Master"
                 ' The key column Party_Code is separate from Party_Code_No and is bound to no
                 ' control here.
                 .PkNm = "Party_Code"
-                .FormConectionType = clsMain.enmConnectionOpenClose.WhenTable
+                .FormConectionType = 3
 
-                .SearchQry = " select *  From tbl_Party_Master"
+                .SearchQry = " select *  From tblParty_Master"
 
                 .ToolBar = TL
             End With
@@ -64,10 +64,10 @@ Public Class FrmPartyMaster
             CreateClsMainObject1(CStr(iFormKey), MainTool)
 
             Dim sTxt As String
-            ' The caption comes from tbl_Field_Setting, falling back to "Party Name". With
+            ' The caption comes from tblField_Setting, falling back to "Party Name". With
             ' Field_Text "Supplier", the label reads "Supplier :" and the title "Supplier(Party
             ' Name)".
-            sTxt = GetCode2Name(" Select Field_Text From tbl_Field_Setting Where Field_Name ='Party_Name'", 3, "Party Name")
+            sTxt = GetCode2Name(" Select Field_Text From tblField_Setting Where Field_Name ='Party_Name'", 3, "Party Name")
             lblParty_Name.Text = sTxt & " :"
             lblHeading.Text = sTxt
             Me.Text = sTxt & "(" & "Party Name" & ")"

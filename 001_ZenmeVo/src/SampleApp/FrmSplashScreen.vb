@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Imports System.Data.OleDb
-Namespace SampleApp
+Namespace ZenmeVo
 Public Class FrmSplashScreen
     Dim clsIni As New UsrRegister.clsIniFile
     Dim sAuto_Backup_Destination_Path, sAuto_Backup_Source_Path As String
@@ -52,7 +52,7 @@ Public Class FrmSplashScreen
 
             TmpDs = New System.Data.DataSet
             TmpDs.Tables.Clear()
-            sQry = " Select * From tblUserMaster  Where CoCode = " & CoCode
+            sQry = " Select * From tblUser_Master  Where CoCode = " & CoCode
             TmpDs = FillDataTable(sQry, "tblUserMaster", TmpDs, 3)
             DwLogin = New DataView(TmpDs.Tables("tblUserMaster"))
             ServerStatus = True
@@ -100,7 +100,9 @@ Public Class FrmSplashScreen
 
             iLogn_Status = True
             Me.Hide()
-            FrmSlipEntry.Show()
+            ' A login after Log Out opens the menu again by the new user's rights.
+            If LoginStatus = LoginStatusType.LogOut Then LogInOut()
+            MDI.Show()
         Else
             MsgBox("Try Again...")
             Me.txtUserName.SelectAll()

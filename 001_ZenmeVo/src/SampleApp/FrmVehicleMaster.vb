@@ -2,7 +2,7 @@
 
 
 #End Region
-Namespace SampleApp
+Namespace ZenmeVo
 Public Class FrmVehicleMaster
 
 #Region "Variables"
@@ -44,24 +44,24 @@ Public Class FrmVehicleMaster
 
     Private Sub FrmVehicleMaster_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim sFormName As String
-        Call FillCombo(cmbParty, "tbl_Party_Master", "Party_Name", "Party_Code", "", DB.Comp, "")
+        Call FillCombo(cmbParty, "tblParty_Master", "Party_Name", "Party_Code", "", DB.Comp, "")
         With MainTool
-            .Add("tbl_Vehicle_Master", "Party_Code", SqlDbType.Int, cmbParty, False, True, True, True, 0, "", "", "", "", True)
-            .Add("tbl_Vehicle_Master", "Vehicle_No", SqlDbType.VarChar, txtVehicle_No, False, True, True, True, 0, "", "", "", "", True)
-            .Add("tbl_Vehicle_Master", "Driver_Name", SqlDbType.VarChar, txtDriver_Name, False, True, True, False, 0, "", "", "", "", True)
-            .Add("tbl_Vehicle_Master", "TareWeight", SqlDbType.Decimal, txtTareWt, False, True, True, False, 0, "", "", "", "", True)
+            .Add("tblVehicle_Master", "Party_Code", SqlDbType.Int, cmbParty, False, True, True, True, 0, "", "", "", "", True)
+            .Add("tblVehicle_Master", "Vehicle_No", SqlDbType.VarChar, txtVehicle_No, False, True, True, True, 0, "", "", "", "", True)
+            .Add("tblVehicle_Master", "Driver_Name", SqlDbType.VarChar, txtDriver_Name, False, True, True, False, 0, "", "", "", "", True)
+            .Add("tblVehicle_Master", "TareWeight", SqlDbType.Decimal, txtTareWt, False, True, True, False, 0, "", "", "", "", True)
 
-            .MainTblNm = "tbl_Vehicle_Master"
+            .MainTblNm = "tblVehicle_Master"
             .PkNm = "Vehicle_Code"
-            .FormConectionType = clsMain.FormConectionTypes.CodeMaster
-            .SearchQry = " select * from tbl_Vehicle_Master"
+            .FormConectionType = 3
+            .SearchQry = " select * from tblVehicle_Master"
             .ToolBar = TL
 
         End With
 
         Call CreateClsMainObject1(iFormKey, MainTool)
 
-        sFormName = GetCode2Name(" Select Field_Text From tbl_Field_Setting Where Field_Name ='Vehicle_No'", 3, "Vehicle_No")
+        sFormName = GetCode2Name(" Select Field_Text From tblField_Setting Where Field_Name ='Vehicle_No'", 3, "Vehicle_No")
         lblVehicle_No.Text = sFormName & " :"
 
         lblHeading.Text = sFormName

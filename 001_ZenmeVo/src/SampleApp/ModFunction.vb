@@ -2,8 +2,8 @@ Imports System.IO
 Imports System.Security.Cryptography
 Imports CustomDataGridView
 Imports UsrRegister
-Namespace SampleApp
-    Module ModFunction
+Namespace ZenmeVo
+    Partial Module ModFunction
 #Region "Enum"
         Private Const Audit_Company_Master As String = "Company Master"
         Private Const Audit_Year_Master As String = "Year Master"
@@ -87,7 +87,7 @@ Namespace SampleApp
                 DsGlobalMaster = FillDataTable(StrSql, "tblHelp", DsGlobalMaster, 3)
 
                 StrSql = ""
-                StrSql = " Select * From tblCompanySetting Where CoCode = " & CoCode
+                StrSql = " Select * From tblCompany_Setting Where CoCode = " & CoCode
                 DsGlobalMaster = FillDataTable(StrSql, "tblCompanySetting", DsGlobalMaster, 3)
 
                 ' The string setting is converted to a number for the comparison. A non-numeric
@@ -141,11 +141,11 @@ Namespace SampleApp
                     ' not from the database. The cache is not refreshed here, so GetSettingValues
                     ' keeps returning the old value until FillDsGlobalMaster runs again.
                     If dv.Count > 0 Then
-                        StrSql = " Update tblCompanySetting Set SettingValue = '" & Replace(SettingValue, "'", "''") & "' " & _
+                        StrSql = " Update tblCompany_Setting Set SettingValue = '" & Replace(SettingValue, "'", "''") & "' " & _
                         " Where SettingType = " & iSettingType & " And SettingName= '" & Replace(SettingName, "'", "''") & "'And CoCode= " & CoCode
                         Call ExicuteNoneQuery(StrSql, 3)
                     Else
-                        StrSql = " Insert Into tblCompanySetting ( SettingName, SettingValue, SettingType, CoCode, YearID, UserID, EntryDate) " & _
+                        StrSql = " Insert Into tblCompany_Setting ( SettingName, SettingValue, SettingType, CoCode, YearID, UserID, EntryDate) " & _
                                 "Values ('" & Replace(SettingName, "'", "''") & "', '" & Replace(SettingValue, "'", "''") & "', " & iSettingType & ", " & CoCode & ", " & _
                                 YearID & ", " & UserID & ",'" & Format(Now.Date, DateFormatStore) & "' ) "
                         Call ExicuteNoneQuery(StrSql, 3)
@@ -342,7 +342,7 @@ Namespace SampleApp
                     tDS = New DataSet
                     ' The Admin account is excluded, so it never gets a forced temporary password
                     ' here.
-                    StraSQLN = " Select * From tblUserMaster Where CoCode = " & CoCode & " and UsrName <> 'Admin' " & _
+                    StraSQLN = " Select * From tblUser_Master Where CoCode = " & CoCode & " and UsrName <> 'Admin' " & _
                                     " And UsrCode = " & UserID
                     tDS = FillDataTable(StraSQLN, "tbl", tDS, 3)
 
@@ -357,7 +357,7 @@ Namespace SampleApp
                                     ' The expiry date is reset to today along with the new
                                     ' password, so the user is not expired again until another 31
                                     ' days have passed.
-                                    ExicuteNoneQuery(" Update tblUserMaster Set UsrPassword = '" & sTempPassword & "' , " & _
+                                    ExicuteNoneQuery(" Update tblUser_Master Set UsrPassword = '" & sTempPassword & "' , " & _
                                                         " Password_Auto_Expire = '" & Format(Now.Date, DateFormatStore) & "' Where UsrCode= " & Val(tDS.Tables(0).Rows(iobjrw1).Item("UsrCode")), 3)
                                     MsgBox(" Your Password is Expire, Please Change Your Password, Your Temporary Password is : " & sTempPassword)
                                 End If
@@ -503,7 +503,7 @@ Namespace SampleApp
 
 #End Region
 
-        Public Sub getFunctionKey(ByVal e As Object, ByVal iKey As Short)
+        Public Sub getFunctionKey(ByVal e As Object, Optional ByVal iKey As Short = 0)
             Try
                 ' e is late-bound and must expose KeyCode and Control, as key event arguments do.
                 ' The toolbar names and iKey are passed unchanged to ToolClickHandel, so the names

@@ -1,4 +1,4 @@
-Namespace SampleApp
+Namespace ZenmeVo
 Module ModLoad
 
     Public clsIni As New UsrRegister.clsIniFile
@@ -22,8 +22,10 @@ Module ModLoad
         clsComp.pMode = CInt(clsIni.Mode)
         clsComp.pVersion = CStr(clsIni.Version)
         clsComp.pDataBase_Type = CStr(clsIni.DataBase_Type)
+        pDataBase_Type = clsIni.DataBase_Type
         clsComp.pAccess_DataBase_Path = clsIni.Access_Db_Path
         clsComp.pAccess_Main_DataBase_Path = clsIni.Access_Main_Db_Path
+        If clsComp.pDataBase_Type = DataBase_Type.Access Then
         DFStart = "CDate('"
         DFEnd = "')"
 
@@ -45,6 +47,27 @@ Module ModLoad
         ConStrComp = GetConnectionString("", clsComp.pAccess_DataBase_Path)
 
         CreateAccessDSN("CustomDSN", clsComp.pAccess_DataBase_Path)
+        Else
+            ' SQL Server: the one database Main_DataBase holds the main and the company tables. On
+            ' the first run it is created, with the procedures; the schema code then brings it to
+            ' what this build uses and the program's own routines add the default rows.
+            DFStart = "'" : DFEnd = "'" : DFTStart = "'" : DFTEnd = "'"
+            TrueValue = "1" : FalseValue = "0"
+            clsComp.pSqlCompDbNm = clsComp.pSqlMainDbNm
+            If Not CheckServerExist(clsComp.pSqlServerNm, clsComp.pSqlUserNm, clsComp.pSqlPass, "Master", clsComp.pMode) Then End
+            Dim blnNew_DataBase As Boolean = Not CheckDatabaseExist(clsComp.pSqlServerNm, clsComp.pSqlUserNm, clsComp.pSqlPass, clsComp.pSqlMainDbNm, clsComp.pMode)
+            If blnNew_DataBase AndAlso Not CreateDataBase(clsComp.pSqlServerNm, clsComp.pSqlUserNm, clsComp.pSqlPass, clsComp.pSqlMainDbNm, clsComp.pMode) Then End
+            ConStrSys = GetConnectionString(clsComp.pSqlServerNm, clsComp.pSqlUserNm, clsComp.pSqlPass, clsComp.pSqlMainDbNm, clsComp.pMode)
+            ConStrComp = ConStrSys
+            CreateMainDataBaseTable()
+            CreateCompanyDataBaseTable()
+            Create_Tool_Table()
+            If blnNew_DataBase Then PrepareSqlProcedure()
+            ' Default values first: the default menu takes its master captions from tblField_Setting.
+            InsertDefaultValue(1, 1)
+            InsertDefaultMenu()
+            Insert_Default_Value_For_Help(1, 1)
+        End If
         'Change the Regional setting of the system
         SetRegionalSetting("dd/MM/yyyy")
         FillDsGlobalMaster()
@@ -57,10 +80,10 @@ Module ModLoad
         YearID = 1
         clsComp.pCompAdd = " "
         clsComp.pCompAdd2 = ""
-        FrmSlipEntry.StatusBar.Items.Item("UserName_St").Text = UserName
-        FrmSlipEntry.Text = " Provide By : " & My.Application.Info.CompanyName & "           Version :- 2.11 [" & My.Application.Info.Version.ToString & "]               [ " & clsComp.pCompNm & " ]"
+        MDI.StatusBar.Items.Item("UserName_St").Text = UserName
+        MDI.Text = " Provide By : " & My.Application.Info.CompanyName & "           Version :- 2.11 [" & My.Application.Info.Version.ToString & "]               [ " & clsComp.pCompNm & " ]"
         ' Type 1 shows Access and any other number shows SQL. A non-numeric type makes CDbl throw.
-        FrmSlipEntry.StatusBar.Items.Item("DbType").Text = CStr("DBType: " & IIf(CDbl(clsComp.pDataBase_Type) = 1, "Access", "SQL"))
+        MDI.StatusBar.Items.Item("DbType").Text = CStr("DBType: " & IIf(CDbl(clsComp.pDataBase_Type) = 1, "Access", "SQL"))
     End Sub
 
 End Module

@@ -98,47 +98,48 @@ Partial Public Class FrmAnalysisReports
             Case "Party"
                 If cmbParty_Name.Text = "ALL" Then
                     For Each dr As DataRowView In Lst_Party.CheckedItems
-                        ' Column 1 of the bound row holds the name. Single quotes are doubled for
-                        ' an SQL string literal. For example, checked items O'Neil and Acme give
-                        ' 'O''Neil', 'Acme'.
-                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(1).ToString.Replace("'", "''") & "'"
+                        ' The name is read from the column the list shows (its DisplayMember): the
+                        ' slip-entry and master queries list it in different positions. Single
+                        ' quotes are doubled for an SQL string literal. For example, checked items
+                        ' O'Neil and Acme give 'O''Neil', 'Acme'.
+                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(Lst_Party.DisplayMember).ToString.Replace("'", "''") & "'"
                     Next
                 End If
             Case "Supp"
                 If cmbSupplier.Text = "ALL" Then
                     For Each dr As DataRowView In Lst_Supp.CheckedItems
-                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(1).ToString.Replace("'", "''") & "'"
+                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(Lst_Supp.DisplayMember).ToString.Replace("'", "''") & "'"
                     Next
 
                 End If
             Case "Product"
                 If cmbItem_Name.Text = "ALL" Then
                     For Each dr As DataRowView In Lst_Product.CheckedItems
-                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(1).ToString.Replace("'", "''") & "'"
+                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(Lst_Product.DisplayMember).ToString.Replace("'", "''") & "'"
                     Next
                 End If
             Case "Vehicle"
                 If cmbVehicleName.Text = "ALL" Then
                     For Each dr As DataRowView In Lst_Vehicle.CheckedItems
-                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(1).ToString.Replace("'", "''") & "'"
+                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(Lst_Vehicle.DisplayMember).ToString.Replace("'", "''") & "'"
                     Next
                 End If
             Case "Field01"
                 If cmb_Field01_Name.Text = "ALL" Then
                     For Each dr As DataRowView In Lst_Field01.CheckedItems
-                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(1).ToString.Replace("'", "''") & "'"
+                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(Lst_Field01.DisplayMember).ToString.Replace("'", "''") & "'"
                     Next
                 End If
             Case "Field02"
                 If cmb_Field02_Name.Text = "ALL" Then
                     For Each dr As DataRowView In Lst_Field02.CheckedItems
-                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(1).ToString.Replace("'", "''") & "'"
+                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(Lst_Field02.DisplayMember).ToString.Replace("'", "''") & "'"
                     Next
                 End If
             Case "Field03"
                 If cmb_Field03_Name.Text = "ALL" Then
                     For Each dr As DataRowView In Lst_Field03.CheckedItems
-                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(1).ToString.Replace("'", "''") & "'"
+                        sWhrFilter = sWhrFilter & IIf(sWhrFilter = "", "", ", ") & "'" & dr(Lst_Field03.DisplayMember).ToString.Replace("'", "''") & "'"
                     Next
                 End If
             Case "User"

@@ -127,7 +127,7 @@ Partial Public Class FrmAnalysisReports
 
                 ' Only slips that are not deleted are listed. Database type 2 compares against
                 ' ModVariable.FalseValue instead of 0.
-                nQryCondition = " A.Is_Deleted = " & IIf(clsComp.pDataBase_Type = 2, ModVariable.FalseValue, 0)
+                nQryCondition = " A.Is_Deleted = " & IIf(clsComp.pDataBase_Type = 2, UsrRegister.ModVariable.FalseValue, 0)
 
                 ' The literal "ALL" in a combo means no filter, so a record whose name is exactly
                 ' "ALL" cannot be picked on its own. Doubling each apostrophe keeps a value such
@@ -173,9 +173,9 @@ Partial Public Class FrmAnalysisReports
                 ' customised registers exclude them. The flag literal depends on the database
                 ' type, as above.
                 If sReportName = Rep_Deleted_Slip_Register Then
-                    nQryCondition = " A.Is_Deleted =" & IIf(clsComp.pDataBase_Type = 2, ModVariable.TrueValue, 1)
+                    nQryCondition = " A.Is_Deleted =" & IIf(clsComp.pDataBase_Type = 2, UsrRegister.ModVariable.TrueValue, 1)
                 Else
-                    nQryCondition = " A.Is_Deleted = " & IIf(clsComp.pDataBase_Type = 2, ModVariable.FalseValue, 0)
+                    nQryCondition = " A.Is_Deleted = " & IIf(clsComp.pDataBase_Type = 2, UsrRegister.ModVariable.FalseValue, 0)
                 End If
 
                 If cmbParty_Name.Text <> "ALL" Then nQryCondition = IIf(nQryCondition = "", "", nQryCondition & " And ") & " A.Party_Name = '" & Replace(cmbParty_Name.Text, "'", "''") & "' "

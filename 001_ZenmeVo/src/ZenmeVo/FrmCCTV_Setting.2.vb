@@ -13,7 +13,7 @@ Partial Public Class FrmCCTV_Setting
 
     'Required by the Windows Form Designer
 
-    Private iFormKey As Object = 206
+    Private iFormKey As Object = 106
     Dim clsApp As New UsrRegister.clsApplicationSetting
     Dim DsTmp As New DataSet
     Dim DwTmp As New DataView

@@ -51,12 +51,7 @@ Partial Public Class FrmCCTV_Setting
     Friend WithEvents chkCompress_Cam1_Crop_Image As System.Windows.Forms.CheckBox
     Friend WithEvents chkActive_Vehicle_Both_Image_Attached_On_Email As System.Windows.Forms.CheckBox
 
-    ''' <summary>
-    ''' The colon puts two declarations on one line. iFormKey has no As clause and no initializer,
-    ''' so it is typed Object, and every use of it is late-bound unless Option Strict is On, which
-    ''' would reject this line.
-    ''' </summary>
-    Dim iFormKey : Dim sQry As String
+    Dim sQry As String
     Dim blnRequire_To_Close As Boolean
 
     Dim DW_Setting_Data As DataView

@@ -25,7 +25,7 @@ Public Class FrmChange_User_Password
                 SendKeys.Send(vbTab)
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -35,10 +35,11 @@ Public Class FrmChange_User_Password
             ' unless this check passes.
             If clsComp.pPass = txtOld_Pass.Text.Trim Then
                 If txtPassword.Text.Trim = txtRepeat_Pass.Text.Trim Then
-                    ' Single quotes in the encrypted text are doubled so it stays inside the SQL
-                    ' string literal. Val turns UserID into a number before it is joined into the
-                    ' query.
-                    clsConnection.ExicuteNoneQuery(" Update tblUser_Master Set UsrPassword = '" & Replace(clsEncript_Descript.Encrypt(txtPassword.Text.Trim, "<ENCRYPTION_KEY>"), "'", "''") & "' Where UsrCode =" & Val(UserID) & " ", 3, True)
+                    ' Stored as typed, the form the login (FrmSplashScreen) and every other
+                    ' password check compare with. Single quotes are doubled so it stays inside
+                    ' the SQL string literal. Val turns UserID into a number before it is joined
+                    ' into the query.
+                    clsConnection.ExicuteNoneQuery(" Update tblUser_Master Set UsrPassword = '" & Replace(txtPassword.Text.Trim, "'", "''") & "' Where UsrCode =" & Val(UserID) & " ", 3, True)
                     MsgBox("Password Change")
                     Me.Close()
                 Else
@@ -48,7 +49,7 @@ Public Class FrmChange_User_Password
                 MsgBox("Please Enter True Password.")
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -56,11 +57,11 @@ Public Class FrmChange_User_Password
         Try
             Me.Close()
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
-    Private Sub FrmAskPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmAskPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Try
             If e.KeyCode = Keys.Escape Then
                 Call btnClose_Click(0, EventArgs.Empty)
@@ -68,7 +69,7 @@ Public Class FrmChange_User_Password
                 SendKeys.Send(vbTab)
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 

@@ -5,7 +5,7 @@ Namespace ZenmeVo
 Partial Public Class FrmComport_Setup
     Inherits System.Windows.Forms.Form
 
-    Private Sub MainTool_Begin_Edit()
+    Private Sub MainTool_Begin_Edit() Handles MainTool.Begin_Edit
         ' A failed check shows a message and sets HandelCancelEvent, but the lines below still
         ' run. Several messages can appear in one pass.
         If txtDescription.Text = "" Then MsgBox("Weight Indicator Name Blank Not Allow !.") : HandelCancelEvent = True
@@ -20,7 +20,7 @@ Partial Public Class FrmComport_Setup
         ' Only a blank field or exactly "0" becomes 100. For example, "00" is kept.
         If txtRefresh_Rate.Text = "" Or txtRefresh_Rate.Text = "0" Then txtRefresh_Rate.Text = 100
     End Sub
-    Private Sub MainTool_Begin_Save()
+    Private Sub MainTool_Begin_Save() Handles MainTool.Begin_Save
         If txtDescription.Text = "" Then MsgBox("Weight Indicator Name Blank Not Allow !.") : HandelCancelEvent = True
         If opsRS232.Checked Then If txtPort_Name.Text = "" Then MsgBox("Comport No Blank Not Allow !.") : HandelCancelEvent = True
         If opsEthernet.Checked Then If txtIP.Text = "" Then MsgBox("Weight Indicator IP Blank Not Allow !.") : HandelCancelEvent = True
@@ -31,7 +31,7 @@ Partial Public Class FrmComport_Setup
         If txtPort_IP.Text = "" Then txtPort_IP.Text = "8000"
         If txtRefresh_Rate.Text = "" Or txtRefresh_Rate.Text = "0" Then txtRefresh_Rate.Text = 100
     End Sub
-    Private Sub MainTool_End_ADD()
+    Private Sub MainTool_End_ADD() Handles MainTool.End_ADD
         If CmbBuad_Rate.Items.Count > 0 Then CmbBuad_Rate.SelectedIndex = 0
         If cmbData_Bit.Items.Count > 0 Then cmbData_Bit.SelectedIndex = 0
         If cmbFlow_Control.Items.Count > 0 Then cmbFlow_Control.SelectedIndex = 0
@@ -155,7 +155,7 @@ Partial Public Class FrmComport_Setup
         End Try
     End Sub
 
-    Private Sub MainTool_End_Save()
+    Private Sub MainTool_End_Save() Handles MainTool.End_Save
         ' The flag must be set before both refills and cleared only after them.
         blnLoad = True
         FillCombo(cmbLocal_Indicator_Name, "tblComPort_Setup", "Comp_Description", "ComPort_Setup_Code", "", DB.Local, "")

@@ -11,7 +11,7 @@ Partial Public Class FrmComport_Setup
     ''----------------------------------------------------------------------------------------------------------------------------------
     ''----------------------------------------------------------------------------------------------------------------------------------
 
-    Private Sub btnImpot_Indicator_Setting_Click(sender As Object, e As EventArgs)
+    Private Sub btnImpot_Indicator_Setting_Click(sender As Object, e As EventArgs) Handles btnImpot_Indicator_Setting.Click
         Try
             ' Only admin users may import, because the import overwrites the stored settings of
             ' matching indicators.
@@ -153,7 +153,7 @@ Partial Public Class FrmComport_Setup
         End Try
     End Sub
 
-    Private Sub btnExport_Indicator_Setting_Click(sender As Object, e As EventArgs)
+    Private Sub btnExport_Indicator_Setting_Click(sender As Object, e As EventArgs) Handles btnExport_Indicator_Setting.Click
         Try
             ' Only admin users may export.
             If iUserType <> UserTypes.Admin Then
@@ -205,7 +205,7 @@ Partial Public Class FrmComport_Setup
     ''' CheckedChanged fires on the button being unchecked as well, so that event is ignored and
     ''' each switch updates the groups only once.
     ''' </summary>
-    Private Sub opsImport_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub opsImport_CheckedChanged(sender As Object, e As EventArgs) Handles opsImport.CheckedChanged
         If opsImport.Checked = False Then Exit Sub
 
         If opsImport.Checked = True Then
@@ -217,7 +217,7 @@ Partial Public Class FrmComport_Setup
     ''' <summary>
     ''' Same as opsImport: only the button that became checked decides which group is shown.
     ''' </summary>
-    Private Sub opsExport_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub opsExport_CheckedChanged(sender As Object, e As EventArgs) Handles opsExport.CheckedChanged
         If opsExport.Checked = False Then Exit Sub
 
         If opsExport.Checked = True Then

@@ -6,7 +6,7 @@ Namespace ZenmeVo
 Partial Public Class FrmComport_Setup
     Inherits System.Windows.Forms.Form
 
-    Private Sub lstImport_Indicator_File_List_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub lstImport_Indicator_File_List_KeyDown(sender As Object, e As KeyEventArgs) Handles lstImport_Indicator_File_List.KeyDown
         Try
             If e.KeyCode = Keys.Delete Then
                 If Me.lstImport_Indicator_File_List.SelectedItems.Count = 0 Then
@@ -42,7 +42,7 @@ Partial Public Class FrmComport_Setup
             MsgBox("Not Eqal")
         End If
     End Sub
-    Private Sub btnFlexy_Setting_Click(sender As Object, e As EventArgs)
+    Private Sub btnFlexy_Setting_Click(sender As Object, e As EventArgs) Handles btnFlexy_Setting.Click
         Try
             ' With an empty description no flexible settings window opens, because that window
             ' receives the description.
@@ -67,7 +67,7 @@ Partial Public Class FrmComport_Setup
         End Try
     End Sub
 
-    Private Sub chkIsQuery_Indicator_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkIsQuery_Indicator_CheckedChanged(sender As Object, e As EventArgs) Handles chkIsQuery_Indicator.CheckedChanged
         If chkIsQuery_Indicator.Checked = True Then
             btnQuery_Indicator_Setting.Visible = True
         Else
@@ -75,7 +75,7 @@ Partial Public Class FrmComport_Setup
         End If
     End Sub
 
-    Private Sub btnQuery_Indicator_Setting_Click(sender As Object, e As EventArgs)
+    Private Sub btnQuery_Indicator_Setting_Click(sender As Object, e As EventArgs) Handles btnLoad_Indcator_Setting.Click
         Try
             Dim Frm As New FrmList_Of_Indicator
             Frm.ShowDialog()
@@ -132,7 +132,7 @@ Partial Public Class FrmComport_Setup
         End Try
     End Sub
 
-    Private Sub btnLoad_Indcator_Setting_Click_1(sender As Object, e As EventArgs)
+    Private Sub btnLoad_Indcator_Setting_Click_1(sender As Object, e As EventArgs) Handles btnQuery_Indicator_Setting.Click
         Try
             ' The query settings window opens only when there is a description and the query
             ' indicator box is checked.

@@ -14,7 +14,22 @@ Public Class FrmLicense_Imput_Box
         Me.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' The caller sets the IDs of this PC (and any key already held) before showing the box; the
+    ''' IDs are shown read-only for the vendor.
+    ''' </summary>
+    Private Sub FrmLicense_Imput_Box_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        txtMac_Add.Text = sMac_ID
+        txtCPU_Id.Text = sCPU_ID
+        txtMotherbord_Id.Text = sMother_ID
+        txtHDD_No.Text = sHDD_No
+        txtSerial_Key.Text = sSerial_No
+        txtLicense_Key.Text = sLicense_Key
+    End Sub
+
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        ' The caller reads the key typed here and checks it; the box itself accepts nothing.
+        sLicense_Key = txtLicense_Key.Text.Trim
         Me.Close()
     End Sub
 End Class

@@ -61,7 +61,7 @@ Partial Public Class FrmNetPrintSetting
                 Next
             End If
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Development_Mode, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -115,7 +115,7 @@ Partial Public Class FrmNetPrintSetting
                 Next
             End If
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Development_Mode, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -136,7 +136,7 @@ Partial Public Class FrmNetPrintSetting
             Pr.Refresh()
             Wait(10)
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Development_Mode, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         Finally
             ' The progress bar is hidden here, so it goes away even when arranging or saving
             ' fails.

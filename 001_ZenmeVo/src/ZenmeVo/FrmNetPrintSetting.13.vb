@@ -61,7 +61,7 @@ Partial Public Class FrmNetPrintSetting
                 End If
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.Warning, True)
+            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -77,7 +77,7 @@ Partial Public Class FrmNetPrintSetting
             btnRefresh_Click(sender, System.EventArgs.Empty)
 
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.Warning, True)
+            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -89,7 +89,7 @@ Partial Public Class FrmNetPrintSetting
             btnRefresh_Click(sender, System.EventArgs.Empty)
 
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.Warning, True)
+            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -106,7 +106,7 @@ Partial Public Class FrmNetPrintSetting
                 End If
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.Warning, True)
+            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -153,7 +153,7 @@ Partial Public Class FrmNetPrintSetting
                     ' X starts at 15 and moves right by Height + 15 = 42 per button (15, 57,
                     ' 99...), while Y stays at iBottom_Of_Last_Ctrl for every button.
                     btnBtn.Location = New System.Drawing.Point(iDistance, iBottom_Of_Last_Ctrl)
-                    btnBtn.TextAlign = Drawing.ContentAlignment.MiddleRight
+                    btnBtn.TextAlign = System.Drawing.ContentAlignment.MiddleRight
                     btnBtn.Font = New System.Drawing.Font(Me.Font.FontFamily, 11.25)
                     btnBtn.ForeColor = Color.Black
                     btnBtn.BackColor = Color.DarkGray

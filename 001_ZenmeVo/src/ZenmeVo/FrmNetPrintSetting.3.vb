@@ -22,7 +22,7 @@ Partial Public Class FrmNetPrintSetting
         Catch ex As Exception
             ' A failure partway leaves the earlier sizes applied; the error is logged, not
             ' rethrown.
-            UsrRegister.ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.None, True)
+            UsrRegister.ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.BtError, True)
         End Try
     End Sub
 

@@ -119,7 +119,7 @@ Partial Public Class FrmNetPrintSetting
             ' The print data is reloaded only after every field's row has been written.
             Fill_Net_Print_Data()
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Critical, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         Finally
             pnlSetting.Enabled = True
             Pr.Visible = False
@@ -143,7 +143,7 @@ Partial Public Class FrmNetPrintSetting
             ' field's row.
             btnSave_Edited_Click(sender, EventArgs.Empty)
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Critical, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class FrmNetPrintSetting
             btnSave_Edited_Click(sender, EventArgs.Empty)
 
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Critical, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 

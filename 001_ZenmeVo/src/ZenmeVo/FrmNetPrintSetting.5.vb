@@ -107,9 +107,9 @@ Partial Public Class FrmNetPrintSetting
 
             sQry = ""
             ' For any database type other than Sql or MsAccess, nothing is written.
-            If clsComp.pDataBase_Type = Database_Type.Sql Then
+            If clsComp.pDataBase_Type = DataBase_Type.MsSQL Then
                 clsConnection.ExicuteNoneQuery(sUpateQuery)
-            ElseIf clsComp.pDataBase_Type = Database_Type.MsAccess Then
+            ElseIf clsComp.pDataBase_Type = DataBase_Type.Access Then
                 clsConnection.ExicuteNoneQuery_Access(sUpateQuery)
             End If
 

@@ -591,7 +591,7 @@ Partial Public Class FrmNetPrintSetting
 		Catch ex As Exception
 			' Any exception stops the reset partway. Controls set before the failing line keep
 			' their new values, and later ones keep their old ones.
-			ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.Error, True)
+			ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
 		End Try
 	End Sub
 

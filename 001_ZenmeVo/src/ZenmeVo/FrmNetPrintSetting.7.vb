@@ -130,7 +130,7 @@ Partial Public Class FrmNetPrintSetting
                         ' makes this cast throw, and the remaining fields are left unplaced.
                         Ctrl = DirectCast(Ctrl, Button)
                         ' Check Language Text Set?
-                        If iLanguage_Type <> LanguageType.Msgi Then
+                        If iLanguage_Type <> Language_Type.English Then
                             Ctrl.Text = ResourceString(sField_Text, False)
                             ' When no translated text is found, the stored field text is shown
                             ' instead.
@@ -174,7 +174,7 @@ Partial Public Class FrmNetPrintSetting
             Next
 
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Exception, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         Finally
             blnIs_Form_Load = False
         End Try
@@ -188,9 +188,9 @@ Partial Public Class FrmNetPrintSetting
             ' must match the saved types; with nothing selected the index is -1 and no rows match.
             Ds = clsConnection.FillDataTable(" Select * From tblTicket_Net_Print_Setting" _
                                 & " Where Ticket_Type =" & Val(cmbTicket_Type.SelectedIndex) _
-                                & " Order By Sr_No ", "tbl", Ds, ConnectionType.Master, True)
+                                & " Order By Sr_No ", "tbl", Ds, 3, True)
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Exception, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -203,9 +203,9 @@ Partial Public Class FrmNetPrintSetting
             DsTmp = clsConnection.FillDataTable(" Select * From tblTicket_Net_Print_Setting" _
                                 & " Where IsVisible = " & TrueValue _
                                 & " And Ticket_Type =" & Val(cmbTicket_Type.SelectedIndex) _
-                                & " Order By Sr_No ", "Visi_Field", DsTmp, ConnectionType.Master, True)
+                                & " Order By Sr_No ", "Visi_Field", DsTmp, 3, True)
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Exception, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -231,7 +231,7 @@ Partial Public Class FrmNetPrintSetting
             pnlSetting.Enabled = True
 
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Exception, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -243,7 +243,7 @@ Partial Public Class FrmNetPrintSetting
             ' and nothing is kept to restore.
             sQry = " Delete From tblTicket_Net_Print_Setting" _
                     & " Where Ticket_Type =" & Val(cmbTicket_Type.SelectedIndex)
-            clsConnection.ExicuteNoneQuery(sQry, ConnectionType.Master, True)
+            clsConnection.ExicuteNoneQuery(sQry, 3, True)
             MsgBox(" Default Setting Set Automatically, Please Open Net Printing Setting Form Again.", MsgBoxStyle.Information)
 
             ' The screen closes because its loaded layout no longer matches the table; this code
@@ -251,7 +251,7 @@ Partial Public Class FrmNetPrintSetting
             Me.Close()
 
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Exception, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 End Class

@@ -210,7 +210,7 @@ Partial Public Class FrmNetPrintSetting
             Next
 
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.None, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
 
     End Sub
@@ -229,7 +229,7 @@ Partial Public Class FrmNetPrintSetting
             End If
             Call Net_Printing(Val(txtTicket_No.Text), "None", 0)
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.None, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -246,7 +246,7 @@ Partial Public Class FrmNetPrintSetting
                 Str &= sStr
             Next
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.None, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
         Return Str
     End Function
@@ -278,7 +278,7 @@ Partial Public Class FrmNetPrintSetting
             Call btnRefresh_Click(sender, System.EventArgs.Empty)
             btnOK.Enabled = False
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.None, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -305,7 +305,7 @@ Partial Public Class FrmNetPrintSetting
             pnl_Report.Enabled = bln
             btnOK.Enabled = Not bln
         Catch ex As Exception
-            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.None, True)
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 

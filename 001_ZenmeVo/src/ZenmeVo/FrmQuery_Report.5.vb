@@ -41,7 +41,7 @@ Partial Public Class FrmQuery_Report
         End Try
     End Sub
 
-    Private Sub btnClear_Filter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClear_Filter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear_Filter.Click
         Try
             cmbParty_Name.Text = "ALL"
             cmbSupplier.Text = "ALL"
@@ -72,7 +72,7 @@ Partial Public Class FrmQuery_Report
         End Try
     End Sub
 
-    Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
         Try
             If txtQuery_String.Text = "" Then
                 MsgBox("Report Not Selected, Report Query Not Found.")
@@ -347,7 +347,7 @@ Partial Public Class FrmQuery_Report
         Return bResult
     End Function
 
-    Private Sub btnExport_Design_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExport_Design_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport_Design.Click
         btnExport_Design.Enabled = False
         Try
             If Directory.Exists("Query_Report_XML") = False Then

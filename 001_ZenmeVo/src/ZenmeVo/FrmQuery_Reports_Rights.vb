@@ -61,7 +61,7 @@ Public Class FrmQuery_Reports_Rights
         End Try
     End Sub
 
-    Private Sub Fill_Reports_Right()
+    Friend Sub Fill_Reports_Right()
         Try
             With TrvRight
                 .Nodes.Clear()

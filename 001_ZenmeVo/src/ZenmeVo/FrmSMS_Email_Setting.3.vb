@@ -303,15 +303,12 @@ L1:
                                                   txtEmail_User_Name.Validated, txtEmail_Password.Validated, txtEmailAdd.Validated,
                                                   txtEmail_Subject.Validated, txtEmail_Attachment_File.Validated,
                                                   txtAPI_URL_For_WEB_SMS.Validated, txtSMS_Query.Validated, txtSMS_Format.Validated,
-                                                  txtMobile_No_Seprator.Validated
+                                                  txtMobile_No_Seprator.Validated, txtSMS_Summary_Query.Validated, txtSMS_Summary_Format.Validated
 
 
         Dim otxt As TextBox = sender : ToolTip2.SetToolTip(otxt, "1") : otxt = Nothing
     End Sub
-    ''' <summary>
-    ''' This handler has no Handles clause, so it runs only if it is attached with AddHandler.
-    ''' </summary>
-    Private Sub AllRichTextbox_Validated(sender As System.Object, e As System.EventArgs)
+    Private Sub AllRichTextbox_Validated(sender As System.Object, e As System.EventArgs) Handles txtEmail_Query.Validated, txtEmail_Format.Validated, txtSummary_Email_Query.Validated
         Dim otxt As RichTextBox = sender : ToolTip2.SetToolTip(otxt, "1") : otxt = Nothing
     End Sub
     Private Sub AllComboBox_SelectionChangeCommitted(sender As System.Object, e As System.EventArgs) Handles cmbWeb_SMS_Provider.SelectionChangeCommitted, cmbSMS_Buad_rate.SelectionChangeCommitted,
@@ -413,11 +410,11 @@ L1:
         End Try
     End Sub
 
-    Private Sub lblSMS_Summary_Query_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lblSMS_Summary_Query_Click(sender As System.Object, e As System.EventArgs) Handles lblSMS_Summary_Query.Click
         If txtSMS_Summary_Query.Text = "" Then txtSMS_Summary_Query.Text = sSMS_Summary_Query_Default : ToolTip2.SetToolTip(txtSMS_Summary_Query, "1")
     End Sub
 
-    Private Sub lblSMS_Summary_Format_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lblSMS_Summary_Format_Click(sender As System.Object, e As System.EventArgs) Handles lblSMS_Summary_Format.Click
         If txtSMS_Summary_Format.Text = "" Then txtSMS_Summary_Format.Text = sSMS_Summary_Format_Default : ToolTip2.SetToolTip(txtSMS_Summary_Format, "1")
     End Sub
 

@@ -15,7 +15,7 @@ Partial Public Class FrmSMS_Email_Setting
     ''' Previews today's summary SMS by running the query and filling the format from the first
     ''' result row.
     ''' </summary>
-    Private Sub btnGenerate_SMS_Summary_Sample_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnGenerate_SMS_Summary_Sample_Click(sender As System.Object, e As System.EventArgs) Handles btnGenerate_SMS_Summary_Sample.Click
         Try
             If txtSMS_Summary_Query.Text = "" Then
                 lblInstruction.Text = "Summary SMS Query Blank Not Allow. Please Set Summary SMS Query"
@@ -65,7 +65,7 @@ Partial Public Class FrmSMS_Email_Setting
         End Try
     End Sub
 
-    Private Sub chkSMS_Textbox_Edit_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkSMS_Textbox_Edit_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkSMS_Textbox_Edit.CheckedChanged
         If chkSMS_Textbox_Edit.Checked = True Then
             txtSMS_Query.Enabled = True
             txtSMS_Format.Enabled = True
@@ -75,7 +75,7 @@ Partial Public Class FrmSMS_Email_Setting
         End If
     End Sub
 
-    Private Sub chkModify_Summary_SMS_Query_Format_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkModify_Summary_SMS_Query_Format_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkModify_Summary_SMS_Query_Format.CheckedChanged
         If chkModify_Summary_SMS_Query_Format.Checked = True Then
             txtSMS_Summary_Query.Enabled = True
             txtSMS_Summary_Format.Enabled = True
@@ -85,7 +85,7 @@ Partial Public Class FrmSMS_Email_Setting
         End If
     End Sub
 
-    Private Sub lblEmail_Query_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lblEmail_Query_Click(sender As System.Object, e As System.EventArgs) Handles lblEmail_Query.Click
         ' The default fills the box only when it is empty, so edited text is never overwritten.
         If txtEmail_Query.Text = "" Then
             txtEmail_Query.Text = sEmail_Query_Default
@@ -93,14 +93,14 @@ Partial Public Class FrmSMS_Email_Setting
         End If
     End Sub
 
-    Private Sub lblEmail_Format_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lblEmail_Format_Click(sender As System.Object, e As System.EventArgs) Handles lblEmail_Format.Click
         If txtEmail_Format.Text = "" Then
             txtEmail_Format.Text = sEmail_Format_Default
             ToolTip2.SetToolTip(txtEmail_Format, "1")
 
         End If
     End Sub
-    Private Sub btnPreView_Email_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnPreView_Email_Click(sender As System.Object, e As System.EventArgs) Handles btnPreView_Email.Click, btnGenerate_Email_Grid.Click
         Try
             If txtEmail_Query.Text = "" Then
                 lblInstruction.Text = "Email Query Blank Not Allow. Please Set Email Query"
@@ -148,7 +148,7 @@ Partial Public Class FrmSMS_Email_Setting
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub chkModify_Email_Query_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkModify_Email_Query_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkModify_Email_Query.CheckedChanged
         If chkModify_Email_Query.Checked = True Then
             txtEmail_Query.Enabled = True
             txtEmail_Format.Enabled = True
@@ -158,7 +158,7 @@ Partial Public Class FrmSMS_Email_Setting
         End If
     End Sub
 
-    Private Sub lblSummary_Email_Query_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lblSummary_Email_Query_Click(sender As System.Object, e As System.EventArgs) Handles lblSummary_Email_Query.Click
         ' The default summary query is fetched only when the box is empty.
         If txtSummary_Email_Query.Text = "" Then
             Dim clsEmail_HTML_Data_Processing As New clsSMS_Email_Background_Worker(AddressOf UpdateList, 9000000, True)
@@ -169,7 +169,7 @@ Partial Public Class FrmSMS_Email_Setting
         End If
     End Sub
 
-    Private Sub chkModify_Summary_Email_Query_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chkModify_Summary_Email_Query_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkModify_Summary_Email_Query.CheckedChanged
         If chkModify_Summary_Email_Query.Checked = True Then
             txtSummary_Email_Query.Enabled = True
         Else
@@ -177,7 +177,7 @@ Partial Public Class FrmSMS_Email_Setting
         End If
     End Sub
 
-    Private Sub btnGenerate_Summary_Email_Grid_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnGenerate_Summary_Email_Grid_Click(sender As System.Object, e As System.EventArgs) Handles btnGenerate_Summary_Email_Grid.Click
         Try
             If txtSummary_Email_Query.Text = "" Then
                 lblInstruction.Text = "Summary Email Query Blank Not Allow. Please Set Summary Email Query"

@@ -246,7 +246,7 @@ Partial Public Class FrmSlipEntry
         End Try
     End Sub
 
-    Private Sub Check_Supplier_Deduction_Weight()
+    Private Sub Check_Supplier_Deduction_Weight() Handles txtSupplier_Wt.LostFocus
         Try
             ' Empty boxes are set to 0 so the CDbl calls below have a number to convert.
             If txtSupplier_Wt.Text = "" Then

@@ -14,7 +14,6 @@ Imports UsrRegister.clsConnection
 Imports UsrRegister.ModErrorHand
 Imports UsrRegister.ModLicense
 
-Imports System.IO.File
 Imports CrystalDecisions
 Imports CrystalDecisions.CrystalReports
 Imports CrystalDecisions.CrystalReports.Engine

@@ -373,9 +373,9 @@ Partial Public Class FrmSystemSetting
             SaveSetting_Local("Second_Wt_Print_No_Of_Copy", txtSecond_Wt_Print_No_Of_Copy.Text, Setting_Type.ROAMING_Setting, Me.ToolTip2.GetToolTip(txtSecond_Wt_Print_No_Of_Copy))
             SaveSetting_Local("Ask_To_User_For_Enter_No_Of_Print_Copy", chkAsk_To_User_For_Enter_No_Of_Print_Copy.CheckState, Setting_Type.ROAMING_Setting, Me.ToolTip2.GetToolTip(chkAsk_To_User_For_Enter_No_Of_Print_Copy))
 
-            'Active_Second_Weight_Print_in_Same_Paper_Amol
-            SaveSetting_Local("Active_Second_Weight_Print_in_Same_Paper_Amol", chkActive_Second_Weight_Print_in_Same_Paper_Amol.CheckState, Setting_Type.ROAMING_Setting, Me.ToolTip2.GetToolTip(chkActive_Second_Weight_Print_in_Same_Paper_Amol))
-            blnActive_Second_Weight_Print_in_Same_Paper_Amol = chkActive_Second_Weight_Print_in_Same_Paper_Amol.CheckState() <> 0 'True only if checked
+            'Active_Second_Weight_Print_in_Same_Paper_Dordarel
+            SaveSetting_Local("Active_Second_Weight_Print_in_Same_Paper_Dordarel", chkActive_Second_Weight_Print_in_Same_Paper_Dordarel.CheckState, Setting_Type.ROAMING_Setting, Me.ToolTip2.GetToolTip(chkActive_Second_Weight_Print_in_Same_Paper_Dordarel))
+            blnActive_Second_Weight_Print_in_Same_Paper_Dordarel = chkActive_Second_Weight_Print_in_Same_Paper_Dordarel.CheckState() <> 0 'True only if checked
 
             'Export Report Name
             SaveSetting_Local("Export_Report_Name", cmbExport_Report_Name.Text, Setting_Type.ROAMING_Setting, Me.ToolTip2.GetToolTip(cmbExport_Report_Name))

@@ -39,7 +39,7 @@ Partial Public Class FrmSystemSetting
             ' checks. Text that is neither a number nor "True"/"False" throws
             ' InvalidCastException.
             chk_Apply_On_Label.Checked = GetSetting_Local("Apply_Language_On_Label", 1)
-            chk_Apply_On_Input_Text.Checked = GetSetting_Local("Apply_Language_On_Inputbox", 1)
+            chk_Apply_On_Input_Text.Checked = GetSetting_Local("Apply_Language_On_InputBox", 1)
             ' The font sub-panel is shown only while the input-box language option is on, as
             ' loaded.
             If chk_Apply_On_Input_Text.Checked = True Then

@@ -361,7 +361,7 @@ REM_Code:
             ' ans is the number of days from the support end date to today. It is negative while
             ' support remains, so a value of -40 is shown below as 40 days left.
             Dim ans As Int32 = DateDiff(DateInterval.Day, DateAdd(DateInterval.Year, 1, sLicense_Activation_Date), Now.Date, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-            LstLicense.Items.Add(" Online Support Status :- " & IIf(Format(Now.Date, "dd/MM/yyyy") < DateAdd(DateInterval.Year, 1, sLicense_Activation_Date), " Support Continue For " & Math.Abs(ans) & " - Day ", "Support Completed"))
+            LstLicense.Items.Add(" Online Support Status :- " & IIf(Now.Date < DateAdd(DateInterval.Year, 1, sLicense_Activation_Date), " Support Continue For " & Math.Abs(ans) & " - Day ", "Support Completed"))
         Catch ex As Exception
             MsgBox(ex.Message & ", From : Display_License_Detail")
         End Try

@@ -460,10 +460,10 @@ Module ModCCTV
                 bln_Active_Vehicle_Image_Attached_On_Email = CBool(GetSettingValues_CCTV("Active_Vehicle_Image_Attached_On_Email", "0"))
                 bln_Active_Vehicle_Both_Image_Attached_On_Email = CBool(GetSettingValues_CCTV("Active_Vehicle_Both_Image_Attached_On_Email", "0"))
 
-                blnActive_Image_Capture_Mandatory_Cam1 = CBool(GetSettingValues_CCTV("Active_Image_Capture_Mandatory_Cam1", "0"))
-                blnActive_Image_Capture_Mandatory_Cam2 = CBool(GetSettingValues_CCTV("Active_Image_Capture_Mandatory_Cam2", "0"))
-                blnActive_Image_Capture_Mandatory_Cam3 = CBool(GetSettingValues_CCTV("Active_Image_Capture_Mandatory_Cam3", "0"))
-                blnActive_Image_Capture_Mandatory_Cam4 = CBool(GetSettingValues_CCTV("Active_Image_Capture_Mandatory_Cam4", "0"))
+                blnActive_Image_Capture_Mandatory_Cam1 = CBool(GetSettingValues_CCTV("Active_Image_Capture_Mandatory_CAM1", "0"))
+                blnActive_Image_Capture_Mandatory_Cam2 = CBool(GetSettingValues_CCTV("Active_Image_Capture_Mandatory_CAM2", "0"))
+                blnActive_Image_Capture_Mandatory_Cam3 = CBool(GetSettingValues_CCTV("Active_Image_Capture_Mandatory_CAM3", "0"))
+                blnActive_Image_Capture_Mandatory_Cam4 = CBool(GetSettingValues_CCTV("Active_Image_Capture_Mandatory_CAM4", "0"))
 
                 ' If the stored value is not numeric, Val gives 0.
                 iSnap_Delay = Val(GetSettingValues_CCTV("Snap_Delay", "150000"))

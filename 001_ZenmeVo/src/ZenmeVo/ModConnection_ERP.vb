@@ -105,9 +105,9 @@ Module ModConnection_ERP
             sQry = sQry.Replace("[#?WT#]", iWt)
             ' When iWeight_Transfer_In is 6, the time is wrapped in TO_DATE.
             If iWeight_Transfer_In = 6 Then
-                sQry = sQry.Replace("[#?NOW_DATE#]", "TO_DATE('" & Format(Now, DateFormatStore & " hh:mm:ss") & "','YYYY/MM/DD HH24:MI:SS') ")
+                sQry = sQry.Replace("[#?NOW_DATE#]", "TO_DATE('" & Format(Now, DateFormatStore & " HH:mm:ss") & "','YYYY/MM/DD HH24:MI:SS') ")
             Else
-                sQry = sQry.Replace("[#?NOW_DATE#]", " '" & Format(Now, DateFormatStore & " hh:mm:ss") & "' ")
+                sQry = sQry.Replace("[#?NOW_DATE#]", " '" & Format(Now, DateFormatStore & " HH:mm:ss") & "' ")
             End If
             ' Only the first row is used for the ticket.
             DS_Main = clsConnection.FillDataTable("Select A.* From View_Slip_ALL_UDF A Where A.Ticket_No = " & Val(sTk_No), "tbl", DS_Main, 3, True)

@@ -52,7 +52,7 @@ Partial Module ModDataBase
                 End If
 
                 Try
-                    sQry = " Drop VIEW View_Slip_ALL_UDF_DEV "
+                    sQry = " Drop VIEW View_Slip_ALL_UDF "
                     clsConnection.ExicuteNoneQuery(sQry, 3, False)
                 Catch ex As Exception
 

@@ -137,7 +137,7 @@ Public Module ModDraft_Printing
                         Dim StrDate As String = ""
                         ' In English no caption is set, so the date prints without a label. A
                         ' non-English label falls back to "Date : " when the lookup is empty.
-                        If iLanguage_Type <> enmLanguage.English Then
+                        If iLanguage_Type <> Language_Type.English Then
                             StrDate = ModLanguage.get_ResourceString("Date", True)
                             If StrDate <> "" Then StrDate = StrDate & " : " Else StrDate = "Date : "
                         End If
@@ -147,7 +147,7 @@ Public Module ModDraft_Printing
 
                     If objDos_Print.Print_Time = True Then
                         Dim StrTime As String = ""
-                        If iLanguage_Type <> enmLanguage.English Then
+                        If iLanguage_Type <> Language_Type.English Then
                             StrTime = ModLanguage.get_ResourceString("Time", True)
                             If StrTime <> "" Then StrTime = StrTime & " : " Else StrTime = "    Time : "
                         End If
@@ -166,7 +166,7 @@ Public Module ModDraft_Printing
                     sBody = sLeft_Space & sLine
                     Call sw.WriteLine(sBody)
                     If bln_SlipNo_Hide = False Then
-                        If iLanguage_Type <> enmLanguage.English Then
+                        If iLanguage_Type <> Language_Type.English Then
                             Dim sStr As String = ModLanguage.get_ResourceString(sSlipNo_Caption, True)
                             ' If there is no translation, the configured caption is kept.
                             If sStr <> "" Then sSlipNo_Caption = sStr Else sSlipNo_Caption = sSlipNo_Caption
@@ -205,7 +205,7 @@ Public Module ModDraft_Printing
                                         ' caption variable, and so is the truncation below. The
                                         ' next print then looks up the already-translated text. If
                                         ' that lookup returns empty, the stored caption is kept.
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sParty_Text, True)
                                             If sStr <> "" Then sParty_Text = sStr
                                         End If
@@ -221,7 +221,7 @@ Public Module ModDraft_Printing
 
                                 If sHeader = "Supplier_Name" Then
                                     If bln_Supplier_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sSupplier_Text, True)
                                             If sStr <> "" Then sSupplier_Text = sStr
                                         End If
@@ -237,7 +237,7 @@ Public Module ModDraft_Printing
 
                                 If sHeader = "Item_Name" Then
                                     If bln_Item_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sItem_Text, True)
                                             If sStr <> "" Then sItem_Text = sStr
                                         End If
@@ -252,7 +252,7 @@ Public Module ModDraft_Printing
                                 End If
                                 If sHeader = "Vehicle_No" Then
                                     If bln_Vehicle_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sVehicle_Text, True)
                                             If sStr <> "" Then sVehicle_Text = sStr
                                         End If
@@ -275,7 +275,7 @@ Public Module ModDraft_Printing
 
                                 If sHeader = "Field01_Name" Then
                                     If bln_Field01_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sField01_Text, True)
                                             If sStr <> "" Then sField01_Text = sStr
                                         End If
@@ -290,7 +290,7 @@ Public Module ModDraft_Printing
                                 End If
                                 If sHeader = "Field02_Name" Then
                                     If bln_Field02_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sField02_Text, True)
                                             If sStr <> "" Then sField02_Text = sStr
                                         End If
@@ -305,7 +305,7 @@ Public Module ModDraft_Printing
                                 End If
                                 If sHeader = "Field03_Name" Then
                                     If bln_Field03_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sField03_Text, True)
                                             If sStr <> "" Then sField03_Text = sStr
                                         End If
@@ -320,7 +320,7 @@ Public Module ModDraft_Printing
                                 End If
                                 If sHeader = "Pcs" Then
                                     If bln_Pcs_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sPcsText, True)
                                             If sStr <> "" Then sPcsText = sStr
                                         End If
@@ -335,7 +335,7 @@ Public Module ModDraft_Printing
                                 End If
                                 If sHeader = "Field04_Name" Then
                                     If bln_Field04_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sField04_Text, True)
                                             If sStr <> "" Then sField04_Text = sStr
                                         End If
@@ -350,7 +350,7 @@ Public Module ModDraft_Printing
                                 End If
                                 If sHeader = "Field05_Name" Then
                                     If bln_Field05_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sField05_Text, True)
                                             If sStr <> "" Then sField05_Text = sStr
                                         End If
@@ -366,7 +366,7 @@ Public Module ModDraft_Printing
 
                                 If sHeader = "Field06_Name" Then
                                     If bln_Field06_IsVisible Then
-                                        If iLanguage_Type <> enmLanguage.English Then
+                                        If iLanguage_Type <> Language_Type.English Then
                                             Dim sStr As String = ModLanguage.get_ResourceString(sField06_Text, True)
                                             If sStr <> "" Then sField06_Text = sStr
                                         End If
@@ -399,7 +399,7 @@ Public Module ModDraft_Printing
                         ' whatever the column setting.
                         If objDos_Print.Print_Charge Then
                             Dim StrCharge As String
-                            If iLanguage_Type <> enmLanguage.English Then
+                            If iLanguage_Type <> Language_Type.English Then
                                 StrCharge = ModLanguage.get_ResourceString("Charges", True)
                                 If StrCharge <> "" Then StrCharge = StrCharge Else StrCharge = "Charges"
                             Else
@@ -434,7 +434,7 @@ Public Module ModDraft_Printing
                         ' weight off, the line holds only the margin, the middle gap and the date.
                         If objDos_Print.Print_Gross_Wt Or objDos_Print.Print_Gross_Date Then
                             Dim sGrossWt As String = Change_Gross_Tare_Label("Gross") & " Weight"
-                            If iLanguage_Type <> enmLanguage.English Then
+                            If iLanguage_Type <> Language_Type.English Then
                                 Dim sStr As String = ModLanguage.get_ResourceString(sGrossWt, True)
                                 If sStr <> "" Then sGrossWt = sStr
                             End If
@@ -447,7 +447,7 @@ Public Module ModDraft_Printing
                         End If
                         If objDos_Print.Print_Tare_Wt Or objDos_Print.Print_Tare_Date Then
                             Dim sTareWt As String = Change_Gross_Tare_Label("Tare") & " Weight"
-                            If iLanguage_Type <> enmLanguage.English Then
+                            If iLanguage_Type <> Language_Type.English Then
                                 Dim sStr As String = ModLanguage.get_ResourceString(sTareWt, True)
                                 If sStr <> "" Then sTareWt = sStr
                             End If
@@ -457,7 +457,7 @@ Public Module ModDraft_Printing
                         End If
                         If objDos_Print.Print_Net_Wt Then
                             Dim sNetWt As String = objDos_Print.Net_Weight_Caption
-                            If iLanguage_Type <> enmLanguage.English Then
+                            If iLanguage_Type <> Language_Type.English Then
                                 Dim sStr As String = ModLanguage.get_ResourceString(sNetWt, True)
                                 If sStr <> "" Then sNetWt = sStr
                             End If
@@ -474,7 +474,7 @@ Public Module ModDraft_Printing
                             sBody = ""
                             If objDos_Print.Print_Price Then
                                 Dim sPrice As String
-                                If iLanguage_Type <> enmLanguage.English Then
+                                If iLanguage_Type <> Language_Type.English Then
                                     sPrice = ModLanguage.get_ResourceString("Price", True)
                                     If sPrice <> "" Then sPrice = sPrice Else sPrice = "Price"
                                 Else
@@ -485,7 +485,7 @@ Public Module ModDraft_Printing
                             End If
                             If objDos_Print.Print_Amount Then
                                 Dim AmtText As String
-                                If iLanguage_Type <> enmLanguage.English Then
+                                If iLanguage_Type <> Language_Type.English Then
                                     AmtText = ModLanguage.get_ResourceString("Amount", True)
                                     If AmtText <> "" Then AmtText = AmtText Else AmtText = "Amount"
                                 Else
@@ -502,7 +502,7 @@ Public Module ModDraft_Printing
                             sBody = ""
                             If objDos_Print.Print_Deduction Then
                                 Dim sDeductWtText As String
-                                If iLanguage_Type <> enmLanguage.English Then
+                                If iLanguage_Type <> Language_Type.English Then
                                     sDeductWtText = ModLanguage.get_ResourceString("Deduction_Wt", True)
                                     If sDeductWtText <> "" Then sDeductWtText = sDeductWtText & " : " Else sDeductWtText = "Deducted Wt  : "
                                 Else
@@ -514,7 +514,7 @@ Public Module ModDraft_Printing
 
                             If objDos_Print.Print_Final_Wt Then
                                 Dim sFinalWtText As String
-                                If iLanguage_Type <> enmLanguage.English Then
+                                If iLanguage_Type <> Language_Type.English Then
                                     sFinalWtText = ModLanguage.get_ResourceString("Final_Wt", True)
                                     If sFinalWtText <> "" Then sFinalWtText = sFinalWtText & " : " Else sFinalWtText = "Final Wt  : "
                                 Else
@@ -527,7 +527,7 @@ Public Module ModDraft_Printing
                         End If
                         If objDos_Print.Print_Operator_Sign Then
                             Dim sStr As String
-                            If iLanguage_Type <> enmLanguage.English Then
+                            If iLanguage_Type <> Language_Type.English Then
                                 sStr = ModLanguage.get_ResourceString("Operator_sign", True)
                                 If sStr <> "" Then sStr = sStr & " : " Else sStr = "Operator Sign  : "
                             Else
@@ -541,7 +541,7 @@ Public Module ModDraft_Printing
 
                         If objDos_Print.Print_User_Name Then
                             Dim sStr As String
-                            If iLanguage_Type <> enmLanguage.English Then
+                            If iLanguage_Type <> Language_Type.English Then
                                 sStr = ModLanguage.get_ResourceString("User_Name", True)
                                 If sStr <> "" Then sStr = sStr & " : " Else sStr = "User Name : "
                             Else
@@ -655,7 +655,7 @@ Copy:
         Catch ex As Exception
             ' Any failure in layout, file access or printing stops the whole print and is logged
             ' under this method's name.
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, "", ex.Message, ex.Source, BtMsgType.Err, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, "", ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Function
     ''' <summary>
@@ -694,6 +694,23 @@ Copy:
             Get_String_Len = Mid(sStr, 1, iLen)
         End If
         Return Get_String_Len
+    End Function
+    ''' <summary>
+    ''' The weighment (1 first, 2 second) the ticket stands at, from tblSlip; 0 when the ticket is
+    ''' not found.
+    ''' </summary>
+    Public Function Get_Weighment_No(ByVal iTicket_No As Integer) As Integer
+        Try
+            Using Con As New SqlClient.SqlConnection(clsConnection.ConStrComp)
+                Con.Open()
+                Dim Cmd As New SqlClient.SqlCommand(" Select Weighment_No From tblSlip Where Ticket_No = @Ticket_No ", Con)
+                Cmd.Parameters.AddWithValue("@Ticket_No", iTicket_No)
+                Return Val(Cmd.ExecuteScalar() & "")
+            End Using
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, "", ex.Message, ex.Source, BtMsgType.BtError, True)
+        End Try
+        Return 0
     End Function
 End Module
 End Namespace

@@ -141,6 +141,20 @@ Module ModExp_File
     End Enum
 
     ''' <summary>
+    ''' Weight_File_Generate_Type setting: 0 writes the weight when it is read (FrmSlipEntry passes
+    ''' ticket 0), 1 the weight when the ticket is saved; a higher value writes the slip row.
+    ''' </summary>
+    Enum Weight_File_Generate_Type
+        Weight_Only
+        Full_Slip_Weight
+    End Enum
+
+    ''' <summary>Exp_File_Column_Separator setting: 0 is a comma; any other value gives a tab.</summary>
+    Enum Column_Separator_Type
+        Coma
+    End Enum
+
+    ''' <summary>
     ''' iWt carries the weight as text and sTk_No the ticket number as an integer.
     ''' </summary>
     Public Sub Export_Weight_File_Save_or_Capture(ByVal iWt As String, ByVal sTk_No As Integer)

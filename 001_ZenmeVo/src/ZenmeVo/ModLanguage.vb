@@ -113,6 +113,13 @@ Module ModLanguage
     End Function
 
     ''' <summary>
+    ''' get_ResourceString under the name most callers use.
+    ''' </summary>
+    Public Function ResourceString(ByVal pValue As String, Optional ReturnOldValueWhenNotFound As Boolean = False) As String
+        Return get_ResourceString(pValue, ReturnOldValueWhenNotFound)
+    End Function
+
+    ''' <summary>
     ''' Builds the resource key, so "&amp;Save As:" becomes "Save_As". "&amp;" and ":" are removed
     ''' before trimming, so "Name :" gives "Name", not "Name_".
     ''' </summary>

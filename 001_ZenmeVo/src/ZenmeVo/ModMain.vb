@@ -485,22 +485,25 @@ Handel_Exit:
     End Sub
 
     ''' <summary>
-    ''' Only the keys listed here produce a form; any other key returns Nothing.
+    ''' Only the keys listed here produce a form; any other key returns Nothing. Forms this build
+    ''' does not hold (server setting, user master, Field01-03, supplier, delete slip data, photo
+    ''' viewer, ticket search, backup config) come from GetForm by their registered name, which
+    ''' gives Nothing while the class is missing.
     ''' </summary>
     Private Function get_Form_Obj(ByVal iFormKey As Short) As Form
         Dim Frm As Form = Nothing
 
         If iFormKey = 101 Then
-            Frm = New FrmServerSetting
+            Frm = GetForm(iFormKey)
 
         ElseIf iFormKey = 102 Then
             Frm = New FrmCompanyMaster
 
         ElseIf iFormKey = 101 Then
-            Frm = New FrmServerSetting
+            Frm = GetForm(iFormKey)
 
         ElseIf iFormKey = 106 Then
-            Frm = New FrmUserMaster
+            Frm = GetForm(104)
 
         ElseIf iFormKey = 201 Then
             Frm = New FrmItemMaster
@@ -513,13 +516,13 @@ Handel_Exit:
         ElseIf iFormKey = 208 Then
             Frm = New FrmFiledSetting
         ElseIf iFormKey = 209 Then
-            Frm = New FrmField01
+            Frm = GetForm(iFormKey)
         ElseIf iFormKey = 210 Then
-            Frm = New FrmField02
+            Frm = GetForm(iFormKey)
         ElseIf iFormKey = 211 Then
-            Frm = New FrmField03
+            Frm = GetForm(iFormKey)
         ElseIf iFormKey = 212 Then
-            Frm = New FrmSupplier
+            Frm = GetForm(iFormKey)
         ElseIf iFormKey = 213 Then
             Frm = New FrmWB
 
@@ -533,15 +536,15 @@ Handel_Exit:
             Frm = New FrmExportSAPData
 
         ElseIf iFormKey = 607 Then
-            Frm = New FrmDelete_Slip_Data
+            Frm = GetForm(iFormKey)
         ElseIf iFormKey = 608 Then
             Frm = New FrmChange_User_Password
         ElseIf iFormKey = 609 Then
-            Frm = New FrmPhoto_Viewer
+            Frm = GetForm(iFormKey)
         ElseIf iFormKey = 610 Then
-            Frm = New FrmTicket_Serach
+            Frm = GetForm(iFormKey)
         ElseIf iFormKey = 617 Then
-            Frm = New FrmDatabase_Bakup_Config
+            Frm = GetForm(iFormKey)
         ElseIf iFormKey = 620 Then
             Frm = FrmUpdate_Resource_File
 

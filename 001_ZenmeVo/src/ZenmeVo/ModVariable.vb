@@ -119,13 +119,46 @@ Module ModVariable
     Public iNo_Of_Record_Select As Integer = 0
     Public blnActive_UDF_Field As Boolean = False
 
+    Public UserName As String
+    Public LoginStatus As Integer
+    Public ServerStatus As Boolean
+    ''' <summary>
+    ''' Set by GetForm while a registered form is being constructed, 0 otherwise.
+    ''' </summary>
+    Public iDefaultFormKey As Integer
+    Public blnActive_Event_Log_Facility_For_This_PC As Boolean = False
+    Public sIniPath As String = Application.StartupPath + "\IniAsset.xml"
+    Public sCCTV_Folder_Path As String = String.Empty
+    ''' <summary>
+    ''' The facility file (clsxFacility) that switches the CCTV, SMS/e-mail, language and other
+    ''' optional parts on.
+    ''' </summary>
+    Public sIni_xFacility As String = Application.StartupPath + "\XFacility.xml"
+    Public sCCTV_Folder_Path_Temp As String = Application.StartupPath + "\CCTV Temp Image\"
+    Public DsDraftField As DataSet
+    Public DsDraftTmp As DataSet
+    Public DwDraftTmp As DataView
+
     ''' <summary>
     ''' Explicit values fix each member's number, so reordering the members does not change them.
     ''' </summary>
     Enum DataBase_Type
         SQL_Server = 0
+        MsSQL = 0
         Access = 1
         Oracle = 2
+    End Enum
+
+    ''' <summary>
+    ''' The same database types under the names other callers use; MySql is the ODBC export target.
+    ''' </summary>
+    Enum DataBaseType
+        MsSQL = 0
+        SQLServer = 0
+        MsAccess = 1
+        Access = 1
+        Oracle = 2
+        MySql = 3
     End Enum
 
 

@@ -431,7 +431,7 @@ Friend Class clsMain
         End Try
     End Sub
 
-    Public Sub Remove(ByRef Index As Object)
+    Public Sub Remove(ByRef Index As Object) Implements Interface1.Remove
         Try
             ObjMain.Remove(Index)
 
@@ -462,7 +462,7 @@ Friend Class clsMain
         End Get
     End Property
 
-    Private ReadOnly Property Interface1_Item(ByVal Index As Object) As Object Implements Interface1.Item
+    Private ReadOnly Property Interface1_Item(ByVal Index As Object) As Object
         Get
             Try
                 Interface1_Item = ObjMain.Item(Index)

@@ -409,7 +409,13 @@ Public Class clsMenu
      End Sub
 
      Friend Sub WindowToolItemClicked_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-
+          Try
+               ' The button's name (TLAdd, TLSave ...) is the command ToolClickHandel runs on the
+               ' active form.
+               ToolClickHandel(CType(sender, ToolStripItem).Name)
+          Catch ex As Exception
+               ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod().Name, System.Reflection.MethodInfo.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source)
+          End Try
      End Sub
 
 End Class

@@ -1,0 +1,48 @@
+Imports UsrRegister
+
+Namespace ZenmeVo
+Partial Module ModDataBase
+
+    ''' <summary>
+    ''' Adds to the default menu the setting screens of the parts the facility file switches on:
+    ''' CCTV Setting (106) and SMS / E-Mail Setting (105), both under File.
+    ''' </summary>
+    Private Sub Active_X_Facility_Functionality()
+        Try
+            Dim oFacility As New clsxFacility
+            If oFacility.iniFileRead(sIni_xFacility) = False Then Exit Sub
+            If Val(oFacility.CCTV) = 1 Then
+                InsertMenuData(106, "File", "CCTV Setting", 106, "CC&TV Setting", 0, "Setting.ico", "", 0, 4, 1)
+            End If
+            If Val(oFacility.SMS_Email) = 1 Then
+                InsertMenuData(105, "File", "SMS Email Setting", 105, "SMS / &E-Mail Setting", 0, "Setting.ico", "", 0, 5, 1)
+            End If
+            oFacility = Nothing
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Tool table the main window's toolbar is built from (clsMenu.CreateToolBar): one row per
+    ''' button, its name being the command ToolClickHandel runs. Created with its rows when missing.
+    ''' </summary>
+    Public Sub Create_Tool_Table()
+        Try
+            If CheckTableName("Tool", 3) Then Exit Sub
+            clsConnection.ExicuteNoneQuery(" Create Table Tool (ToolNm nVarchar(50), ToolText nVarchar(50), ToolIMG nVarchar(500)) ", 3, True)
+            Dim Arr(,) As String = {{"TLAdd", "Add"}, {"TLSave", "Save"}, {"TLSearch", "Search"}, {"TLDelete", "Delete"},
+                                    {"TLFirst", "First"}, {"TLPrivious", "Previous"}, {"TLNext", "Next"}, {"TLLast", "Last"}, {"TLExit", "Exit"}}
+            For i As Integer = 0 To Arr.GetUpperBound(0)
+                Dim Cmd As New SqlClient.SqlCommand(" Insert Into Tool (ToolNm, ToolText, ToolIMG) Values (@ToolNm, @ToolText, '') ")
+                Cmd.Parameters.AddWithValue("@ToolNm", Arr(i, 0))
+                Cmd.Parameters.AddWithValue("@ToolText", Arr(i, 1))
+                clsConnection.Excute_SP(Cmd, 3, True)
+            Next
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+        End Try
+    End Sub
+
+End Module
+End Namespace

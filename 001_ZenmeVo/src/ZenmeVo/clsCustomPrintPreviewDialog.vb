@@ -1,0 +1,21 @@
+Namespace ZenmeVo
+''' <summary>
+''' The preview window the net (PrintDocument) ticket print opens; ModNet_Printing sets its
+''' document and size. Its caption offers the keys: P prints the ticket, Esc or Alt+C closes.
+''' </summary>
+Public Class clsCustomPrintPreviewDialog
+    Inherits PrintPreviewDialog
+
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If keyData = Keys.P AndAlso Document IsNot Nothing Then
+            Document.Print()
+            Close()
+            Return True
+        ElseIf keyData = Keys.Escape Or keyData = (Keys.Alt Or Keys.C) Then
+            Close()
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+End Class
+End Namespace

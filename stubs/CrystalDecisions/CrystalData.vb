@@ -1,0 +1,104 @@
+' Shared by the Crystal Reports stand-ins (CrystalDecisions and CRAXDDRT). A .rpt template is a
+' binary file these stand-ins cannot read, so the page they make holds what the program hands
+' the report: the report's name, its heading formulas and the records its selection formula
+' picks, read over ODBC from the data source the program logs on to.
+Imports System.Data.Odbc
+Imports System.Text.RegularExpressions
+
+Namespace ReportStandIn
+
+    Friend Class CrystalSource
+        Public Server As String = ""
+        Public Database As String = ""
+        Public User As String = ""
+        Public Password As String = ""
+        Public Integrated As Boolean
+    End Class
+
+    Friend Module CrystalData
+        Private ReadOnly HeadingFormulas As String() = {"CoName", "MainHeading", "SubHeading"}
+        Private Const MaxRows As Integer = 500
+
+        ''' <summary>
+        ''' The lines of the page: report name, the heading formulas (their text without the
+        ''' quotes Crystal needs), then each selected record as "Column : value" lines. A
+        ''' database that cannot be reached fails as Crystal's logon does.
+        ''' </summary>
+        Public Function Lines(reportFile As String, formulas As IDictionary(Of String, String), selection As String, source As CrystalSource) As List(Of String)
+            Dim result As New List(Of String)
+            result.Add(Path.GetFileNameWithoutExtension(reportFile))
+            For Each name As String In HeadingFormulas
+                Dim text As String = Nothing
+                If formulas.TryGetValue(name, text) Then result.Add(Unquote(text))
+            Next
+            result.Add("")
+            Dim table As DataTable = Fetch(selection, source)
+            If table Is Nothing Then Return result
+            For Each row As DataRow In table.Rows
+                For Each col As DataColumn In table.Columns
+                    result.Add(col.ColumnName & " : " & Convert.ToString(row(col)))
+                Next
+                result.Add("")
+            Next
+            Return result
+        End Function
+
+        ''' <summary>A formula's text is a Crystal literal such as 'ABC' or "ABC".</summary>
+        Public Function Unquote(text As String) As String
+            Dim t As String = If(text, "").Trim()
+            If t.Length >= 2 AndAlso (t.StartsWith("'") AndAlso t.EndsWith("'") OrElse t.StartsWith("""") AndAlso t.EndsWith("""")) Then
+                Return t.Substring(1, t.Length - 2).Trim()
+            End If
+            Return t
+        End Function
+
+        ''' <summary>
+        ''' Turns a selection formula such as {View_Slip_ALL.Ticket_No}=12 into a query on its
+        ''' table. Nothing when the formula names no table.
+        ''' </summary>
+        Public Function SelectionToSql(selection As String) As String
+            If String.IsNullOrEmpty(selection) Then Return Nothing
+            Dim tables As New List(Of String)
+            Dim where As String = Regex.Replace(selection, "\{([^.{}]+)\.([^{}]+)\}",
+                Function(m As Match)
+                    If Not tables.Contains(m.Groups(1).Value) Then tables.Add(m.Groups(1).Value)
+                    Return "[" & m.Groups(2).Value & "]"
+                End Function)
+            If tables.Count = 0 Then Return Nothing
+            where = Regex.Replace(where, "Date\s*\(\s*(\d+)\s*,\s*(\d+)\s*,\s*(\d+)\s*\)",
+                                  Function(m As Match) String.Format("'{0:0000}-{1:00}-{2:00}'", CInt(m.Groups(1).Value), CInt(m.Groups(2).Value), CInt(m.Groups(3).Value)))
+            where = Regex.Replace(where, """([^""]*)""", Function(m As Match) "'" & m.Groups(1).Value.Replace("'", "''") & "'")
+            Return "SELECT * FROM [" & tables(0) & "] WHERE " & where
+        End Function
+
+        Private Function Fetch(selection As String, source As CrystalSource) As DataTable
+            Dim sql As String = SelectionToSql(selection)
+            If sql Is Nothing Then Return Nothing
+            If source Is Nothing OrElse source.Server = "" Then
+                Throw New InvalidOperationException("Database logon failed: the report has no data source to log on to.")
+            End If
+            Dim cs As String = "DSN=" & source.Server & ";Database=" & source.Database & ";" &
+                If(source.Integrated, "Trusted_Connection=Yes;", "UID=" & source.User & ";PWD=" & source.Password & ";")
+            Dim table As New DataTable("Records")
+            Try
+                Using cn As New OdbcConnection(cs), cmd As New OdbcCommand(sql, cn)
+                    cn.Open()
+                    Using rd As OdbcDataReader = cmd.ExecuteReader()
+                        For i As Integer = 0 To rd.FieldCount - 1
+                            table.Columns.Add(rd.GetName(i), GetType(Object))
+                        Next
+                        While table.Rows.Count < MaxRows AndAlso rd.Read()
+                            Dim values(rd.FieldCount - 1) As Object
+                            rd.GetValues(values)
+                            table.Rows.Add(values)
+                        End While
+                    End Using
+                End Using
+            Catch ex As Exception When TypeOf ex Is OdbcException OrElse TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is InvalidOperationException
+                Throw New InvalidOperationException("Database logon failed (" & source.Server & "): " & ex.Message, ex)
+            End Try
+            Return table
+        End Function
+    End Module
+
+End Namespace

@@ -1,0 +1,204 @@
+' Shared by the report stand-ins (FastReport, CrystalDecisions, CRAXDDRT): a rendered page is a
+' list of text items placed in pixels (96 per inch) on an A4 sheet. This file writes such pages
+' as a PDF (hand-written, Helvetica, WinAnsi text), draws them for a preview window and prints
+' them through PrintDocument.
+Imports System.Drawing.Printing
+Imports System.Text
+
+Namespace ReportStandIn
+
+    Friend Class PageItem
+        Public X As Single
+        Public Y As Single
+        Public Text As String
+        Public SizePt As Single = 10
+        Public Bold As Boolean
+    End Class
+
+    Friend Class RenderedPage
+        Public Const WidthPx As Single = 794
+        Public Const HeightPx As Single = 1123
+        Public ReadOnly Items As New List(Of PageItem)
+
+        Public Sub Add(x As Single, y As Single, text As String, sizePt As Single, bold As Boolean)
+            Items.Add(New PageItem With {.X = x, .Y = y, .Text = text, .SizePt = sizePt, .Bold = bold})
+        End Sub
+    End Class
+
+    Friend Module PageOutput
+
+        ''' <summary>Lays plain lines out on as many pages as they need, 16 px apart.</summary>
+        Public Function PagesFromLines(lines As IEnumerable(Of String), Optional firstBold As Integer = 0) As List(Of RenderedPage)
+            Const margin As Single = 48, lineHeight As Single = 16
+            Dim pages As New List(Of RenderedPage)
+            Dim page As RenderedPage = Nothing
+            Dim y As Single = 0
+            Dim n As Integer = 0
+            For Each line As String In lines
+                If page Is Nothing OrElse y + lineHeight > RenderedPage.HeightPx - margin Then
+                    page = New RenderedPage()
+                    pages.Add(page)
+                    y = margin
+                End If
+                page.Add(margin, y, line, 10, n < firstBold)
+                y += lineHeight
+                n += 1
+            Next
+            If pages.Count = 0 Then pages.Add(New RenderedPage())
+            Return pages
+        End Function
+
+        ''' <summary>Writes the pages as a PDF file (A4, text in Helvetica).</summary>
+        Public Sub WritePdf(pages As List(Of RenderedPage), fileName As String)
+            Dim enc As Encoding = Encoding.GetEncoding(1252)
+            Using fs As New FileStream(fileName, FileMode.Create, FileAccess.Write)
+                Dim offsets As New List(Of Long)
+                Dim write = Sub(s As String)
+                                Dim b As Byte() = enc.GetBytes(s)
+                                fs.Write(b, 0, b.Length)
+                            End Sub
+                Dim startObj = Sub()
+                                   offsets.Add(fs.Position)
+                                   write(offsets.Count & " 0 obj" & vbLf)
+                               End Sub
+                write("%PDF-1.4" & vbLf)
+                ' 1 catalog, 2 page tree, 3 and 4 fonts, then a page and its content per page.
+                Dim kids As New StringBuilder()
+                For i As Integer = 0 To pages.Count - 1
+                    kids.Append(5 + i * 2).Append(" 0 R ")
+                Next
+                startObj() : write("<< /Type /Catalog /Pages 2 0 R >>" & vbLf & "endobj" & vbLf)
+                startObj() : write("<< /Type /Pages /Kids [" & kids.ToString() & "] /Count " & pages.Count & " >>" & vbLf & "endobj" & vbLf)
+                startObj() : write("<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>" & vbLf & "endobj" & vbLf)
+                startObj() : write("<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica-Bold /Encoding /WinAnsiEncoding >>" & vbLf & "endobj" & vbLf)
+                Dim inv = Globalization.CultureInfo.InvariantCulture
+                For i As Integer = 0 To pages.Count - 1
+                    Dim content As New StringBuilder()
+                    For Each it As PageItem In pages(i).Items
+                        If String.IsNullOrEmpty(it.Text) Then Continue For
+                        Dim x As Single = it.X * 0.75F
+                        Dim y As Single = 842 - it.Y * 0.75F - it.SizePt
+                        content.Append("BT /").Append(If(it.Bold, "F2 ", "F1 ")).Append(it.SizePt.ToString("0.##", inv)).Append(" Tf ")
+                        content.Append(x.ToString("0.##", inv)).Append(" "c).Append(y.ToString("0.##", inv)).Append(" Td (")
+                        content.Append(PdfEscape(it.Text, enc)).Append(") Tj ET").Append(vbLf)
+                    Next
+                    Dim body As Byte() = enc.GetBytes(content.ToString())
+                    startObj()
+                    write("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 3 0 R /F2 4 0 R >> >> /Contents " & (6 + i * 2) & " 0 R >>" & vbLf & "endobj" & vbLf)
+                    startObj()
+                    write("<< /Length " & body.Length & " >>" & vbLf & "stream" & vbLf)
+                    fs.Write(body, 0, body.Length)
+                    write("endstream" & vbLf & "endobj" & vbLf)
+                Next
+                Dim xref As Long = fs.Position
+                Dim table As New StringBuilder()
+                table.Append("xref" & vbLf & "0 ").Append(offsets.Count + 1).Append(vbLf).Append("0000000000 65535 f " & vbLf)
+                For Each o As Long In offsets
+                    table.Append(o.ToString("0000000000")).Append(" 00000 n " & vbLf)
+                Next
+                table.Append("trailer" & vbLf & "<< /Size ").Append(offsets.Count + 1).Append(" /Root 1 0 R >>" & vbLf)
+                table.Append("startxref" & vbLf).Append(xref).Append(vbLf & "%%EOF" & vbLf)
+                write(table.ToString())
+            End Using
+        End Sub
+
+        Private Function PdfEscape(s As String, enc As Encoding) As String
+            Dim sb As New StringBuilder()
+            For Each ch As Char In s
+                Select Case ch
+                    Case "\"c, "("c, ")"c : sb.Append("\"c).Append(ch)
+                    Case ControlChars.Tab : sb.Append("    ")
+                    Case Else
+                        If AscW(ch) < 32 Then Continue For
+                        ' Characters WinAnsi lacks print as "?".
+                        sb.Append(If(enc.GetString(enc.GetBytes(ch.ToString())) = ch.ToString(), ch, "?"c))
+                End Select
+            Next
+            Return sb.ToString()
+        End Function
+
+        ''' <summary>Draws one page at the given scale (1 = 96 dpi pixels).</summary>
+        Public Sub Draw(g As Graphics, page As RenderedPage, scale As Single, offsetX As Single, offsetY As Single)
+            For Each it As PageItem In page.Items
+                Using f As New Font(FontFamily.GenericSansSerif, it.SizePt * scale, If(it.Bold, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Point)
+                    g.DrawString(it.Text, f, Brushes.Black, offsetX + it.X * scale, offsetY + it.Y * scale)
+                End Using
+            Next
+        End Sub
+
+        ''' <summary>Prints the pages; an empty printer name uses the default printer.</summary>
+        Public Sub Print(pages As List(Of RenderedPage), printerName As String, copies As Integer, showDialog As Boolean, documentName As String)
+            Using doc As New PrintDocument()
+                doc.DocumentName = documentName
+                If Not String.IsNullOrEmpty(printerName) Then doc.PrinterSettings.PrinterName = printerName
+                doc.PrinterSettings.Copies = CShort(Math.Max(1, copies))
+                If showDialog Then
+                    Using dlg As New PrintDialog()
+                        dlg.Document = doc
+                        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+                    End Using
+                End If
+                Dim index As Integer = 0
+                AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
+                                              ' PrintDocument draws in hundredths of an inch.
+                                              Draw(e.Graphics, pages(index), 100.0F / 96.0F, 0, 0)
+                                              index += 1
+                                              e.HasMorePages = index < pages.Count
+                                          End Sub
+                doc.Print()
+            End Using
+        End Sub
+
+        ''' <summary>A preview window: page by page, with print, save as PDF and close.</summary>
+        Public Sub ShowPreview(pages As List(Of RenderedPage), title As String, icon As Icon, modal As Boolean,
+                               canPrint As Boolean, canSave As Boolean, canNavigate As Boolean,
+                               printAction As Action)
+            Dim frm As New Form()
+            frm.Text = title
+            If icon IsNot Nothing Then frm.Icon = icon
+            frm.Size = New Size(860, 900)
+            frm.StartPosition = FormStartPosition.CenterScreen
+            Dim current As Integer = 0
+            Dim host As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
+            Dim sheet As New PictureBox With {.Location = New Point(16, 16), .Size = New Size(CInt(RenderedPage.WidthPx), CInt(RenderedPage.HeightPx)), .BackColor = Color.White}
+            AddHandler sheet.Paint, Sub(s As Object, e As PaintEventArgs) Draw(e.Graphics, pages(current), 1, 0, 0)
+            host.Controls.Add(sheet)
+            Dim bar As New ToolStrip()
+            Dim pageLabel As New ToolStripLabel()
+            Dim show = Sub()
+                           pageLabel.Text = "Page " & (current + 1) & " of " & pages.Count
+                           sheet.Invalidate()
+                       End Sub
+            If canPrint Then bar.Items.Add(New ToolStripButton("Print", Nothing, Sub() printAction()))
+            If canSave Then
+                bar.Items.Add(New ToolStripButton("Save PDF", Nothing,
+                    Sub()
+                        Using dlg As New SaveFileDialog With {.Filter = "PDF files (*.pdf)|*.pdf"}
+                            If dlg.ShowDialog(frm) = DialogResult.OK Then WritePdf(pages, dlg.FileName)
+                        End Using
+                    End Sub))
+            End If
+            If canNavigate Then
+                bar.Items.Add(New ToolStripButton("<", Nothing, Sub()
+                                                                     If current > 0 Then current -= 1 : show()
+                                                                 End Sub))
+                bar.Items.Add(pageLabel)
+                bar.Items.Add(New ToolStripButton(">", Nothing, Sub()
+                                                                     If current < pages.Count - 1 Then current += 1 : show()
+                                                                 End Sub))
+            End If
+            bar.Items.Add(New ToolStripButton("Close", Nothing, Sub() frm.Close()))
+            frm.Controls.Add(host)
+            frm.Controls.Add(bar)
+            show()
+            If modal Then
+                frm.ShowDialog()
+                frm.Dispose()
+            Else
+                frm.Show()
+            End If
+        End Sub
+
+    End Module
+
+End Namespace

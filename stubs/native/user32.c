@@ -1,0 +1,12 @@
+/* Stand-in for the Windows DLL user32.dll, for running under Mono on Linux.
+ * Holds ShowWindow, which FrmSlipEntry calls to bring the CCTV_Utility window forward. Mono gives
+ * no native window handles (Process.MainWindowHandle is 0), so no window is known by its handle:
+ * nothing is shown and 0 ("was not visible") is returned, as Windows does for a hidden window. */
+#include <stdint.h>
+
+/* 64-bit return: the callers declare it As Long. */
+int64_t ShowWindow(void *hwnd, int nCmdShow)
+{
+    (void)hwnd; (void)nCmdShow;
+    return 0;
+}
