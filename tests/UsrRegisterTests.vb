@@ -10,6 +10,9 @@ Imports UsrRegister
 ''' Licence checks run on a clean Application_Info.ini (kernel32 stand-in) and must refuse.
 ''' The tests begin behind Check_Developer_License as the program does, with
 ''' blnLic_Function_Called_From_Software set. Message boxes are counted and closed by a timer.
+''' Needs, as .ci/standins provides: the PTY modem-line stand-in loaded into the test process
+''' (LD_PRELOAD=stubs/PtySerial/bin/libptyserial.so) and the SQL Server stand-in on 127.0.0.1
+''' (port WB_SQL_PORT, else 14330) for the variable-length indicator.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class UsrRegisterTests
@@ -68,6 +71,33 @@ Public Class UsrRegisterTests
         Dim ds As DataSet = Setup_Row("S", 10, 2, 7)
         Dim s As String = vbLf & "S+001234" & vbCr & vbLf & "S-000040" & vbCr & vbLf & "S+0009"
         Assert.That(Serial_Weight(ds, s), [Is].EqualTo("-40.00"))
+    End Sub
+
+    <Test>
+    Public Sub Variable_Length_Frames_End_At_The_End_Char()
+        ' The end character comes from tblComPort_Setup_Flexy, read through clsConnection from the
+        ' SQL Server stand-in (stubs/SqlServer, port WB_SQL_PORT or 14330).
+        Dim sPort As String = If(Environment.GetEnvironmentVariable("WB_SQL_PORT"), "14330")
+        Dim sDb As String = "UsrRegister_Test_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        ModVariable.pDataBase_Type = clsConnection.DataBase_Type.SQL_Server
+        clsConnection.ConStrMaster = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=master;User ID=sa;Password=x"
+        clsConnection.ConStrComp = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=" & sDb & ";User ID=sa;Password=x"
+        Assert.That(clsConnection.ExicuteNoneQuery("Create Database " & sDb, 1, False), [Is].True, "SQL Server stand-in not reachable")
+        Try
+            Assert.That(clsConnection.ExicuteNoneQuery("Create Table tblComPort_Setup_Flexy (Comp_Description nvarchar(50), End_Char nvarchar(20), Indicator_Type int)", 3, False), [Is].True)
+            Dim cmd As New SqlClient.SqlCommand("Insert Into tblComPort_Setup_Flexy (Comp_Description, End_Char, Indicator_Type) Values (@Name, @End, @Type)")
+            cmd.Parameters.AddWithValue("@Name", "Test Indicator")
+            cmd.Parameters.AddWithValue("@End", "New_Cr")
+            cmd.Parameters.AddWithValue("@Type", 0)
+            Assert.That(clsConnection.Excute_SP(cmd, 3, False), [Is].True)
+
+            Dim ds As DataSet = Setup_Row("STX", 10, 1, 7)
+            ds.Tables("tbl").Rows(0)("Weighing_Type") = "1"
+            Dim s As String = Chr(2) & "-1250" & vbCr & Chr(2) & "+980" & vbCr & Chr(2) & "+7"
+            Assert.That(Serial_Weight(ds, s), [Is].EqualTo("980.00"))
+        Finally
+            clsConnection.ExicuteNoneQuery("Drop Database " & sDb, 1, False)
+        End Try
     End Sub
 
     <Test>
@@ -134,8 +164,12 @@ Public Class UsrRegisterTests
                 End While
                 ds.Tables("tbl").Rows(0)("Port_Name") = sPort
                 Dim com As New clsComPort()
-                com.OpenComPort(ds, False)
-                Assert.That(com.IsOpen(), [Is].True, "port not open")
+                Closing_Boxes(Function()
+                                  com.OpenComPort(ds, False)
+                                  Return True
+                              End Function)
+                ' Mono opens a PTY only with the modem-line stand-in stubs/PtySerial loaded (LD_PRELOAD).
+                Assert.That(com.IsOpen(), [Is].True, "port not open (a PTY needs LD_PRELOAD=stubs/PtySerial/bin/libptyserial.so)")
                 Using fs As New FileStream(sIndicator, FileMode.Open, FileAccess.Write)
                     Dim b As Byte() = Text.Encoding.ASCII.GetBytes(sFrames)
                     fs.Write(b, 0, b.Length)
@@ -175,42 +209,41 @@ Public Class UsrRegisterTests
 #Region "Licence"
     <Test>
     Public Sub Main_Licence_Not_Verified_On_A_Clean_Ini()
-        Assert.That(New clsVerify_Lic().Verify_Lic_Main(), [Is].False)
+        Assert.That(Closing_Boxes(Function() New clsVerify_Lic().Verify_Lic_Main()), [Is].False)
+        Assert.That(iMsgBoxes, [Is].EqualTo(0))
     End Sub
 
     <Test>
     Public Sub Serial_Key_Licence_Refuses_Without_A_Key()
         ModLicense.iLicense_Type = ModLicense.License_Type.Serial_Key_Licnese
-        Assert.That(ModLicense.Check_License_On_Today_Date(), [Is].False)
+        Assert.That(Closing_Boxes(Function() ModLicense.Check_License_On_Today_Date()), [Is].False)
         Assert.That(ModLicense.Check_Validity(), [Is].True)
-        Assert.That(ModLicense.Check_Validity_New(), [Is].True)
+        Assert.That(Closing_Boxes(Function() ModLicense.Check_Validity_New()), [Is].True)
+        Assert.That(iMsgBoxes, [Is].EqualTo(0))
     End Sub
 
     <Test>
     Public Sub Reg_Key_Licence_Refuses_Without_A_Key()
         ModLicense.iLicense_Type = ModLicense.License_Type.Reg_Key_Licnese
         ModVariable.sComp_Name = "Test Company"
-        Assert.That(ModLicense.Check_License(), [Is].False)
+        Assert.That(Closing_Boxes(Function() ModLicense.Check_License()), [Is].False)
         Assert.That(ModLicense.Check_Validity(), [Is].True)
+        Assert.That(iMsgBoxes, [Is].EqualTo(0))
     End Sub
 
     <Test>
     Public Sub Sms_Licence_Refuses_Without_A_Key()
-        Assert.That(ModLicense.SMS_License_Checking_5_12("Check"), [Is].False)
+        Assert.That(Closing_Boxes(Function() ModLicense.SMS_License_Checking_5_12("Check")), [Is].False)
         Assert.That(ModVariable.Is_SMS_License_Enable, [Is].False)
+        Assert.That(iMsgBoxes, [Is].EqualTo(0))
     End Sub
 
     <Test>
     Public Sub Library_Refuses_A_Caller_Without_Developer_Licence()
         ModVariable.blnLic_Function_Called_From_Software = False
-        ' The key prompt is answered with nothing (the timer closes it).
-        Using tmr As New Timer With {.Interval = 300}
-            AddHandler tmr.Tick, Sub() Close_Message_Boxes()
-            tmr.Start()
-            Assert.Throws(Of UnauthorizedAccessException)(Sub()
-                                                               Dim c As New clsComPort()
-                                                           End Sub)
-        End Using
+        ' The key prompt is closed unanswered by the timer.
+        Assert.Throws(Of UnauthorizedAccessException)(Sub() Closing_Boxes(Function() New clsComPort()))
+        Assert.That(iMsgBoxes, [Is].EqualTo(1))
         Assert.That(ModVariable.blnLic_Function_Called_From_Software, [Is].False)
     End Sub
 #End Region
@@ -229,6 +262,17 @@ Public Class UsrRegisterTests
         Assert.That(clsConnection.FillDataSet("Select * From tblSlip", 3, False).Tables.Count, [Is].EqualTo(0))
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' Runs f while a timer on this thread closes (and counts) any message box or prompt it opens.
+    ''' </summary>
+    Private Function Closing_Boxes(Of T)(ByVal f As Func(Of T)) As T
+        Using tmr As New Timer With {.Interval = 300}
+            AddHandler tmr.Tick, Sub() Close_Message_Boxes()
+            tmr.Start()
+            Return f()
+        End Using
+    End Function
 
     Private Sub Close_Message_Boxes()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()

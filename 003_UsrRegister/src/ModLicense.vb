@@ -128,13 +128,13 @@ Public Module ModLicense
     End Function
 
     ''' <summary>
-    ''' Deletes the stored serial key and its date, so the next Check_License asks for a new key.
+    ''' Clears the stored serial key and its date, so the next Check_License asks for a new key.
     ''' </summary>
     Public Sub Remove_Licence_Key()
         Try
             Dim clsApp As New clsApplicationSetting
-            clsApp.INIDelete("", sSection_Name, KEY_WB_LIC)
-            clsApp.INIDelete("", sSection_Name, KEY_WB_DATE)
+            clsApp.INIWrite("", sSection_Name, KEY_WB_LIC, "")
+            clsApp.INIWrite("", sSection_Name, KEY_WB_DATE, "")
             blnLicense_Valid = False
         Catch ex As Exception
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, True)

@@ -372,11 +372,11 @@ Public Class clsComPort
                     Send_Data_To_Comport()
                 End If
 
-                If com1.ReceivedBytesThreshold > 0 Then
+                If com1.BytesToRead > 0 Then
                     ' ReadExisting and then DiscardInBuffer drops bytes that arrive between the
                     ' two calls, so each tick parses only what was buffered at the read.
-                    ' SerialPort does not allow ReceivedBytesThreshold below 1, so this read runs
-                    ' every tick.
+                    ' The read runs only when bytes are waiting: under Mono, ReadExisting on an
+                    ' empty port waits for data, and ReceivedBytesThreshold is not implemented.
                     ReturnStr = com1.ReadExisting()
                     com1.DiscardInBuffer()
                 End If
@@ -570,7 +570,7 @@ Public Class clsComPort
             ReturnStr = ""
             Val = ""
             Try
-                If com1.ReceivedBytesThreshold > 0 Then
+                If com1.BytesToRead > 0 Then
                     ReturnStr = com1.ReadExisting()
                     com1.DiscardInBuffer()
                 End If
@@ -702,9 +702,10 @@ Public Class clsComPort
             iTmp = ""
             iTmp1 = ""
 
-            ' ReturnStr is not cleared first here, but the read replaces it on every tick.
+            ' ReturnStr is not cleared first here. A read replaces it, and what the last read
+            ' left in it holds no frame that would still parse.
             Try
-                If com1.ReceivedBytesThreshold > 0 Then
+                If com1.BytesToRead > 0 Then
                     ReturnStr = com1.ReadExisting()
                     com1.DiscardInBuffer()
                 End If

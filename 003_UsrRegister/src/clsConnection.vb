@@ -31,8 +31,8 @@ Public Class clsConnection
     Public Shared ConStrSys As String
     Public Shared ConStrComp As String
     Public Shared ConStrMaster As String
-    Private Shared Access_ConTest As New OleDbConnection
-    Private Shared Access_Con As New OleDbConnection
+    Private Shared Access_ConTest As OleDbConnection
+    Private Shared Access_Con As OleDbConnection
     Private Shared Con As New SqlConnection
     Public Shared DataCon As New SqlConnection
     Private Shared TmpDs As DataSet
@@ -729,6 +729,7 @@ Public Class clsConnection
                 DataCon.Open()
                 blnResult = True
             ElseIf pDataBase_Type = 1 Then
+                If Access_ConTest Is Nothing Then Access_ConTest = New OleDbConnection
                 If Access_ConTest.State = ConnectionState.Open Then Access_ConTest.Close()
                 If ConType = 1 Then
                     Access_ConTest.ConnectionString = ConStrMaster
@@ -763,7 +764,7 @@ Public Class clsConnection
             If pDataBase_Type = 0 Then
                 If DataCon.State = ConnectionState.Open Then DataCon.Close()
             ElseIf pDataBase_Type = 1 Then
-                If Access_ConTest.State = ConnectionState.Open Then Access_ConTest.Close()
+                If Access_ConTest IsNot Nothing AndAlso Access_ConTest.State = ConnectionState.Open Then Access_ConTest.Close()
             ElseIf pDataBase_Type = 2 Then
             End If
         Catch ex As Exception
@@ -772,7 +773,7 @@ Public Class clsConnection
             If pDataBase_Type = 0 Then
                 If DataCon.State = ConnectionState.Open Then DataCon.Close()
             ElseIf pDataBase_Type = 1 Then
-                If Access_ConTest.State = ConnectionState.Open Then Access_ConTest.Close()
+                If Access_ConTest IsNot Nothing AndAlso Access_ConTest.State = ConnectionState.Open Then Access_ConTest.Close()
             ElseIf pDataBase_Type = 2 Then
             End If
         End Try

@@ -30,6 +30,25 @@ Public Enum BtMsgType
     BtMessage
     BtQuestion
     BtAbortRetry
+    ' The names the program also passes: they log without a box.
+    [Error]
+    Err
+    Errr
+    Exception
+    Critical
+    Warning
+    None
+    Information
+    OkOnly
+    OnlyMsg
+    ShowOnlyMessage
+    ShowMessage
+    Show
+    Hide
+    StopMess
+    Err_Log_Msg
+    Development_Mode
+    Tag
 End Enum 'BtMsgType
 
 Public Interface Interface1

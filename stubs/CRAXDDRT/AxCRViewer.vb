@@ -40,7 +40,7 @@ Namespace AxCRVIEWERLib
         Public Sub New()
             Dim host As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
             mSheet.Location = New Point(8, 8)
-            mSheet.Size = New Size(CInt(RenderedPage.WidthPx), CInt(RenderedPage.HeightPx))
+            mSheet.Size = New Size(794, 1123)
             AddHandler mSheet.Paint, AddressOf PaintSheet
             host.Controls.Add(mSheet)
             mBar.Items.Add(New ToolStripButton("Print", Nothing, Sub() RaiseEvent PrintButtonClicked(Me, New _ICRViewerEvents_PrintButtonClickedEvent(True))))

@@ -1,7 +1,8 @@
 ' Shared by the Crystal Reports stand-ins (CrystalDecisions and CRAXDDRT). A .rpt template is a
 ' binary file these stand-ins cannot read, so the page they make holds what the program hands
-' the report: the report's name, its heading formulas and the records its selection formula
-' picks, read over ODBC from the data source the program logs on to.
+' the report: the report's name, its heading formulas and its records: the data the program
+' set as the report's data source, or else the records its selection formula picks, read over
+' ODBC from the data source the program logs on to.
 Imports System.Data.Odbc
 Imports System.Text.RegularExpressions
 
@@ -21,10 +22,11 @@ Namespace ReportStandIn
 
         ''' <summary>
         ''' The lines of the page: report name, the heading formulas (their text without the
-        ''' quotes Crystal needs), then each selected record as "Column : value" lines. A
-        ''' database that cannot be reached fails as Crystal's logon does.
+        ''' quotes Crystal needs), then the records: one record as "Column : value" lines, more
+        ''' as a table (cells split by tabs). A database that cannot be reached fails as
+        ''' Crystal's logon does.
         ''' </summary>
-        Public Function Lines(reportFile As String, formulas As IDictionary(Of String, String), selection As String, source As CrystalSource) As List(Of String)
+        Public Function Lines(reportFile As String, formulas As IDictionary(Of String, String), selection As String, source As CrystalSource, Optional data As DataTable = Nothing) As List(Of String)
             Dim result As New List(Of String)
             result.Add(Path.GetFileNameWithoutExtension(reportFile))
             For Each name As String In HeadingFormulas
@@ -32,13 +34,25 @@ Namespace ReportStandIn
                 If formulas.TryGetValue(name, text) Then result.Add(Unquote(text))
             Next
             result.Add("")
-            Dim table As DataTable = Fetch(selection, source)
+            Dim table As DataTable = If(data, Fetch(selection, source))
             If table Is Nothing Then Return result
-            For Each row As DataRow In table.Rows
+            If table.Rows.Count = 1 Then
                 For Each col As DataColumn In table.Columns
-                    result.Add(col.ColumnName & " : " & Convert.ToString(row(col)))
+                    result.Add(col.ColumnName & " : " & Convert.ToString(table.Rows(0)(col)))
                 Next
-                result.Add("")
+                Return result
+            End If
+            Dim cells As New List(Of String)
+            For Each col As DataColumn In table.Columns
+                cells.Add(col.ColumnName)
+            Next
+            result.Add(String.Join(vbTab, cells))
+            For Each row As DataRow In table.Rows
+                cells.Clear()
+                For Each col As DataColumn In table.Columns
+                    cells.Add(Convert.ToString(row(col)))
+                Next
+                result.Add(String.Join(vbTab, cells))
             Next
             Return result
         End Function

@@ -2,8 +2,9 @@
 ' band by band: a data band once per row of its data source, other bands once, with [Table.Column]
 ' and [Parameter] expressions filled from the data and parameters the program registered. When
 ' a template has no text objects, the page lists the parameters and the enabled data instead.
-' Show opens a preview window, Print prints through PrintDocument, Export(PDFExport) writes a PDF
-' and Design opens the template's text for editing.
+' Show opens a preview window, Print prints through PrintDocument, Export(PDFExport) writes a PDF,
+' Design opens the template's text for editing and Save writes it; a new report starts from a
+' plain template made from its data.
 Imports System.Globalization
 Imports System.Text.RegularExpressions
 Imports System.Xml
@@ -86,16 +87,81 @@ Namespace FastReport
             End If
         End Sub
 
+        ''' <summary>Writes the template to a .frx file (a new report gets the starter template).</summary>
+        Public Sub Save(fileName As String)
+            If mTemplate Is Nothing Then mTemplate = StarterTemplate()
+            mTemplate.Save(fileName)
+            mFileName = fileName
+        End Sub
+
         ''' <summary>
-        ''' Opens the template's text in an editor window; Save writes it back to the file it was
-        ''' loaded from.
+        ''' The template of a new report: a page header with the column names of the first
+        ''' enabled data source, a data band with its values, and page numbers in the footer.
+        ''' </summary>
+        Private Function StarterTemplate() As XmlDocument
+            Dim doc As New XmlDocument()
+            Dim root As XmlElement = doc.CreateElement("Report")
+            doc.AppendChild(root)
+            Dim dict As XmlElement = doc.CreateElement("Dictionary")
+            root.AppendChild(dict)
+            Dim first As DataSourceBase = Nothing
+            For Each kv As KeyValuePair(Of String, DataSourceBase) In mSources
+                Dim tds As XmlElement = doc.CreateElement("TableDataSource")
+                tds.SetAttribute("Name", kv.Key)
+                tds.SetAttribute("ReferenceName", "Data." & kv.Key)
+                tds.SetAttribute("Enabled", If(kv.Value.Enabled, "true", "false"))
+                dict.AppendChild(tds)
+                If first Is Nothing AndAlso kv.Value.Enabled Then first = kv.Value
+            Next
+            Dim page As XmlElement = doc.CreateElement("ReportPage")
+            page.SetAttribute("Name", "Page1")
+            root.AppendChild(page)
+            Dim band = Function(kind As String, name As String) As XmlElement
+                           Dim b As XmlElement = doc.CreateElement(kind)
+                           b.SetAttribute("Name", name)
+                           b.SetAttribute("Width", "718.2")
+                           b.SetAttribute("Height", "18.9")
+                           page.AppendChild(b)
+                           Return b
+                       End Function
+            Dim text = Sub(b As XmlElement, left As Single, width As Single, value As String, bold As Boolean)
+                           Dim t As XmlElement = doc.CreateElement("TextObject")
+                           t.SetAttribute("Name", "Text" & doc.SelectNodes("//TextObject").Count + 1)
+                           t.SetAttribute("Left", left.ToString(CultureInfo.InvariantCulture))
+                           t.SetAttribute("Width", width.ToString(CultureInfo.InvariantCulture))
+                           t.SetAttribute("Height", "18.9")
+                           t.SetAttribute("Text", value)
+                           If bold Then t.SetAttribute("Font", "Arial, 10pt, style=Bold")
+                           b.AppendChild(t)
+                       End Sub
+            Dim header As XmlElement = band("PageHeaderBand", "PageHeader1")
+            If first IsNot Nothing Then
+                Dim data As XmlElement = band("DataBand", "Data1")
+                data.SetAttribute("DataSource", first.Table.TableName)
+                Dim cols As Integer = Math.Max(1, first.Table.Columns.Count)
+                Dim w As Single = CSng(Math.Floor(718.2 / cols))
+                For i As Integer = 0 To first.Table.Columns.Count - 1
+                    Dim c As String = first.Table.Columns(i).ColumnName
+                    text(header, i * w, w, c, True)
+                    text(data, i * w, w, "[" & first.Table.TableName & "." & c & "]", False)
+                Next
+            End If
+            Dim footer As XmlElement = band("PageFooterBand", "PageFooter1")
+            text(footer, 0, 718.2F, "Page [Page#] of [TotalPages#]", False)
+            Return doc
+        End Function
+
+        ''' <summary>
+        ''' Opens the template's text in an editor window (a new report starts from the starter
+        ''' template); Save writes it back to the file it was loaded from.
         ''' </summary>
         Public Function Design() As Boolean
+            If mTemplate Is Nothing Then mTemplate = StarterTemplate()
             Dim frm As New Form With {.Text = EnvironmentSettings.SharedDesigner.Text & " - " & mFileName, .Size = New Size(900, 700)}
             If EnvironmentSettings.SharedDesigner.Icon IsNot Nothing Then frm.Icon = EnvironmentSettings.SharedDesigner.Icon
             Dim box As New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Both, .WordWrap = False, .Dock = DockStyle.Fill,
                                          .Font = New Font(FontFamily.GenericMonospace, 9),
-                                         .Text = If(mTemplate Is Nothing, "", mTemplate.OuterXml.Replace("><", ">" & Environment.NewLine & "<"))}
+                                         .Text = mTemplate.OuterXml.Replace("><", ">" & Environment.NewLine & "<")}
             Dim bar As New ToolStrip()
             bar.Items.Add(New ToolStripButton("Save", Nothing,
                 Sub()
@@ -129,6 +195,8 @@ Namespace FastReport
             Public Left As Single
             Public PageHeader As XmlElement
             Public PageFooter As XmlElement
+            Public WidthPx As Single
+            Public HeightPx As Single
             Public Rows As New Dictionary(Of String, DataRow)(StringComparer.OrdinalIgnoreCase)
         End Class
 
@@ -137,9 +205,11 @@ Namespace FastReport
             If pagesEl Is Nothing OrElse mTemplate.SelectNodes("//TextObject").Count = 0 Then Return RenderPlain()
             Dim st As New RenderState()
             For Each rp As XmlElement In pagesEl
+                st.WidthPx = Mm(rp, "PaperWidth", 210)
+                st.HeightPx = Mm(rp, "PaperHeight", 297)
                 st.Left = Mm(rp, "LeftMargin", 10)
                 st.Top = Mm(rp, "TopMargin", 10)
-                st.Bottom = RenderedPage.HeightPx - Mm(rp, "BottomMargin", 10)
+                st.Bottom = st.HeightPx - Mm(rp, "BottomMargin", 10)
                 st.PageHeader = TryCast(rp.SelectSingleNode("PageHeaderBand"), XmlElement)
                 st.PageFooter = TryCast(rp.SelectSingleNode("PageFooterBand"), XmlElement)
                 NewPage(st)
@@ -172,7 +242,7 @@ Namespace FastReport
         End Function
 
         Private Sub NewPage(st As RenderState)
-            st.Page = New RenderedPage()
+            st.Page = New RenderedPage With {.WidthPx = st.WidthPx, .HeightPx = st.HeightPx}
             st.Pages.Add(st.Page)
             st.Y = st.Top
             If st.PageHeader IsNot Nothing Then PlaceBand(st, st.PageHeader)

@@ -16,8 +16,9 @@ Namespace ReportStandIn
     End Class
 
     Friend Class RenderedPage
-        Public Const WidthPx As Single = 794
-        Public Const HeightPx As Single = 1123
+        ''' <summary>A4 unless the template gives the paper size.</summary>
+        Public WidthPx As Single = 794
+        Public HeightPx As Single = 1123
         Public ReadOnly Items As New List(Of PageItem)
 
         Public Sub Add(x As Single, y As Single, text As String, sizePt As Single, bold As Boolean)
@@ -27,20 +28,41 @@ Namespace ReportStandIn
 
     Friend Module PageOutput
 
-        ''' <summary>Lays plain lines out on as many pages as they need, 16 px apart.</summary>
+        ''' <summary>
+        ''' Lays plain lines out on as many pages as they need, 16 px apart. Cells of a line
+        ''' split by tabs line up in columns as wide as their longest text.
+        ''' </summary>
         Public Function PagesFromLines(lines As IEnumerable(Of String), Optional firstBold As Integer = 0) As List(Of RenderedPage)
-            Const margin As Single = 48, lineHeight As Single = 16
+            Const margin As Single = 48, lineHeight As Single = 16, charWidth As Single = 6.5F
+            Dim widths As New List(Of Integer)
+            For Each line As String In lines
+                If line.IndexOf(ControlChars.Tab) < 0 Then Continue For
+                Dim cells As String() = line.Split(ControlChars.Tab)
+                For i As Integer = 0 To cells.Length - 1
+                    If i = widths.Count Then widths.Add(0)
+                    widths(i) = Math.Max(widths(i), cells(i).Length)
+                Next
+            Next
             Dim pages As New List(Of RenderedPage)
             Dim page As RenderedPage = Nothing
             Dim y As Single = 0
             Dim n As Integer = 0
             For Each line As String In lines
-                If page Is Nothing OrElse y + lineHeight > RenderedPage.HeightPx - margin Then
+                If page Is Nothing OrElse y + lineHeight > page.HeightPx - margin Then
                     page = New RenderedPage()
                     pages.Add(page)
                     y = margin
                 End If
-                page.Add(margin, y, line, 10, n < firstBold)
+                If line.IndexOf(ControlChars.Tab) < 0 Then
+                    page.Add(margin, y, line, 10, n < firstBold)
+                Else
+                    Dim x As Single = margin
+                    Dim cells As String() = line.Split(ControlChars.Tab)
+                    For i As Integer = 0 To cells.Length - 1
+                        page.Add(x, y, cells(i), 10, n < firstBold)
+                        x += widths(i) * charWidth + 14
+                    Next
+                End If
                 y += lineHeight
                 n += 1
             Next
@@ -77,14 +99,14 @@ Namespace ReportStandIn
                     For Each it As PageItem In pages(i).Items
                         If String.IsNullOrEmpty(it.Text) Then Continue For
                         Dim x As Single = it.X * 0.75F
-                        Dim y As Single = 842 - it.Y * 0.75F - it.SizePt
+                        Dim y As Single = pages(i).HeightPx * 0.75F - it.Y * 0.75F - it.SizePt
                         content.Append("BT /").Append(If(it.Bold, "F2 ", "F1 ")).Append(it.SizePt.ToString("0.##", inv)).Append(" Tf ")
                         content.Append(x.ToString("0.##", inv)).Append(" "c).Append(y.ToString("0.##", inv)).Append(" Td (")
                         content.Append(PdfEscape(it.Text, enc)).Append(") Tj ET").Append(vbLf)
                     Next
                     Dim body As Byte() = enc.GetBytes(content.ToString())
                     startObj()
-                    write("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 3 0 R /F2 4 0 R >> >> /Contents " & (6 + i * 2) & " 0 R >>" & vbLf & "endobj" & vbLf)
+                    write("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 " & (pages(i).WidthPx * 0.75F).ToString("0.##", inv) & " " & (pages(i).HeightPx * 0.75F).ToString("0.##", inv) & "] /Resources << /Font << /F1 3 0 R /F2 4 0 R >> >> /Contents " & (6 + i * 2) & " 0 R >>" & vbLf & "endobj" & vbLf)
                     startObj()
                     write("<< /Length " & body.Length & " >>" & vbLf & "stream" & vbLf)
                     fs.Write(body, 0, body.Length)
@@ -160,13 +182,14 @@ Namespace ReportStandIn
             frm.StartPosition = FormStartPosition.CenterScreen
             Dim current As Integer = 0
             Dim host As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
-            Dim sheet As New PictureBox With {.Location = New Point(16, 16), .Size = New Size(CInt(RenderedPage.WidthPx), CInt(RenderedPage.HeightPx)), .BackColor = Color.White}
+            Dim sheet As New PictureBox With {.Location = New Point(16, 16), .BackColor = Color.White}
             AddHandler sheet.Paint, Sub(s As Object, e As PaintEventArgs) Draw(e.Graphics, pages(current), 1, 0, 0)
             host.Controls.Add(sheet)
             Dim bar As New ToolStrip()
             Dim pageLabel As New ToolStripLabel()
             Dim show = Sub()
                            pageLabel.Text = "Page " & (current + 1) & " of " & pages.Count
+                           sheet.Size = New Size(CInt(pages(current).WidthPx), CInt(pages(current).HeightPx))
                            sheet.Invalidate()
                        End Sub
             If canPrint Then bar.Items.Add(New ToolStripButton("Print", Nothing, Sub() printAction()))

@@ -8,9 +8,9 @@
 ' outside a frame (clsLED_Dislay.Write_Data) are recorded as "<time> raw |<bytes>|".
 '
 ' Start (the program opens COM<n> in its working folder, the LED_Display_Comport setting):
-'   socat pty,raw,echo=0,link=/tmp/wb_run/COM4 pty,raw,echo=0,link=/tmp/wb_run/led_display &
-'   ln -sf /tmp/wb_run/COM4 <program folder>/COM4
-'   mono stubs/LedDisplay/bin/Debug/LedDisplay.exe --device /tmp/wb_run/led_display --record /tmp/wb_run/led_display.txt
+'   socat pty,raw,echo=0,link=$WB_RUN/led_app pty,raw,echo=0,link=$WB_RUN/led_dev &
+'   ln -sf $WB_RUN/led_app <program's working folder>/COM4
+'   mono stubs/LedDisplay/bin/Debug/LedDisplay.exe --device $WB_RUN/led_dev --record $WB_RUN/led_display.txt
 ' Mono's SerialPort needs stubs/PtySerial (LD_PRELOAD) to open a PTY.
 Imports System.IO
 Imports System.Threading

@@ -197,12 +197,12 @@ Namespace UserControlLibrery
         End Function
 
         ''' <summary>
-        ''' A number box holds its value in iFormat once left: pasted or partial text is read as
-        ''' a number (Val), kept within iMin..iMax when that range is set, and written back.
-        ''' An empty box stays empty.
+        ''' A number box the user can type in holds its value in iFormat once left: pasted or
+        ''' partial text is read as a number (Val), kept within iMin..iMax when that range is set,
+        ''' and written back. An empty box stays empty; a read-only box keeps the program's text.
         ''' </summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
-            If IsNumberBox AndAlso Text.Trim() <> "" Then
+            If IsNumberBox AndAlso Not [ReadOnly] AndAlso Text.Trim() <> "" Then
                 Dim value As Double = Val(Text.Trim())
                 If Not mAllowNegative AndAlso value < 0 Then value = -value
                 If Not mAllowDecimal AndAlso mFormat.IndexOf("."c) < 0 Then value = Math.Truncate(value)

@@ -103,6 +103,9 @@ Public Class FrmSplashScreen
             ' A login after Log Out opens the menu again by the new user's rights.
             If LoginStatus = LoginStatusType.LogOut Then LogInOut()
             MDI.Show()
+            ' The Log In menu shows this form modally; its result ends the dialog (Mono keeps a
+            ' hidden modal form's loop running).
+            If Me.Modal Then Me.DialogResult = DialogResult.OK
         Else
             MsgBox("Try Again...")
             Me.txtUserName.SelectAll()

@@ -62,6 +62,7 @@ Module ModLoad
             CreateMainDataBaseTable()
             CreateCompanyDataBaseTable()
             Create_Tool_Table()
+            Create_Party_Type_Table()
             If blnNew_DataBase Then PrepareSqlProcedure()
             ' Default values first: the default menu takes its master captions from tblField_Setting.
             InsertDefaultValue(1, 1)
@@ -72,7 +73,8 @@ Module ModLoad
         SetRegionalSetting("dd/MM/yyyy")
         FillDsGlobalMaster()
 
-        StartMainFillForm(301)
+        ' The form registry is built once by the main window (MDI) under key 1, where FormShow and
+        ' GetForm read it; the login form runs this again at each Log In.
 
         clsComp.pCompCode = 1
         clsComp.pCompNm = GetSettingValues("Company_Name", "Demo Company")

@@ -11,7 +11,4 @@ End Class
 Partial Public Class FrmAnalysisReports
     Inherits Form
 End Class
-Partial Public Class FrmNetPrintSetting
-    Inherits Form
-End Class
 End Namespace

@@ -239,7 +239,7 @@ Jump:
         Catch ex As Exception
             ' Any error is logged and the function returns False. Rows already inserted for this
             ' user stay in the table until the next run deletes them.
-            ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, "", BtMsgType.Error, True)
+            ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, "", BtMsgType.BtError, True)
         End Try
     End Function
 
@@ -388,7 +388,7 @@ Jump:
         Catch ex As Exception
             ' Errors are logged and the function returns False. Rows already written for this user
             ' remain until the next run.
-            ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, "", BtMsgType.Error, True)
+            ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, "", BtMsgType.BtError, True)
         End Try
     End Function
 

@@ -17,7 +17,7 @@ Partial Public Class FrmAnalysisReports
                 Me.Close()
             End If
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.Critical, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -30,7 +30,7 @@ Partial Public Class FrmAnalysisReports
             ' Pairs with Tool_True_False(True) in btnClose_Click.
             ClsMn.Tool_True_False(False)
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.Critical, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -45,7 +45,7 @@ Partial Public Class FrmAnalysisReports
                 btnClose_Click(0, e)
             End If
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.Critical, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -73,21 +73,21 @@ Partial Public Class FrmAnalysisReports
             ' Report rights are limited only when reports need rights and the user is not an
             ' administrator.
             If bln_Is_Reports_Require And iUserType <> UserType.Administrator Then Call Set_Reports_Right()
-            FillCombo_New(cmbWB_Type, "tblWB", "WB_Name", "WB_Code", "", DB.PCS_SERVER, False, True, "")
+            FillCombo_New(cmbWB_Type, "tblWB", "WB_Name", "WB_Code", "", DB.Comp, False, True, "")
             cmbWB_Type.Text = "ALL"
             Get_Weight_Format()
             Visible_Is_Filter()
-            If iLanguage_Type <> Language.Out_Lang Then Call get_Literals(Me, True, "0")
+            If iLanguage_Type <> Language_Type.English Then Call get_Literals(Me, True, "0")
             ' Re-verifies the licence whenever the highest ticket number is a multiple of 50, such
             ' as 50 or 100. Val gives 0 for a non-numeric result, and 0 Mod 50 = 0, so that case
             ' also triggers the check.
-            If Val(GetMaxCode("Ticket_No", "View_Slip_ALL", "", DB.PCS_SERVER, "0")) Mod 50 = 0 Then
+            If Val(GetMaxCode("Ticket_No", "View_Slip_ALL", "", DB.Comp, "0")) Mod 50 = 0 Then
                 Dim objValidity As New clsVerify_Lic
                 objValidity.Verify_Lic_Main()
                 objValidity = Nothing
             End If
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.Critical, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.BtError, True)
         End Try
     End Sub
 

@@ -396,7 +396,7 @@ Partial Public Class FrmAnalysisReports
         Catch ex As Exception
             ' On any exception the method stops where it is and logs the method and form name.
             ' Controls already switched on stay visible, and later blocks are skipped.
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Information, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtMessage, True)
         End Try
     End Sub
 

@@ -16,59 +16,59 @@ Partial Public Class FrmAnalysisReports
             ' When this flag is set, the filters list only names that actually appear on past
             ' slips. Otherwise they list every master record, including ones never weighed.
             If blnActive_Report_Filter_Fill_From_Slip_Entry = True Then
-                FillCombo_Distinct(cmbItem_Name, "View_Slip_ALL", "Item_Name", " Item_Name Is Not NULL ", DB.Default, False, True, "Item_Name")
+                FillCombo_Distinct(cmbItem_Name, "View_Slip_ALL", "Item_Name", " Item_Name Is Not NULL ", DB.Comp, False, True, "Item_Name")
             Else
-                FillCombo_New(cmbItem_Name, "tblItem_Master", "Item_Name", "Item_Code", " Item_Name Is Not NULL ", DB.Default, False, True, "Item_Name")
+                FillCombo_New(cmbItem_Name, "tblItem_Master", "Item_Name", "Item_Code", " Item_Name Is Not NULL ", DB.Comp, False, True, "Item_Name")
             End If
             ' Each name combo starts on "ALL" once it is filled.
             cmbItem_Name.Text = "ALL"
 
             If blnActive_Report_Filter_Fill_From_Slip_Entry = True Then
-                FillCombo_Distinct(cmbVehicleName, "View_Slip_ALL", "Vehicle_No", " Vehicle_No Is Not NULL ", DB.Default, False, True, "Vehicle_No")
+                FillCombo_Distinct(cmbVehicleName, "View_Slip_ALL", "Vehicle_No", " Vehicle_No Is Not NULL ", DB.Comp, False, True, "Vehicle_No")
             Else
-                FillCombo_New(cmbVehicleName, "tblVehicle_Master", "Vehicle_No", "Vehicle_Code", " Vehicle_No Is Not NULL ", DB.Default, False, True, "Vehicle_No")
+                FillCombo_New(cmbVehicleName, "tblVehicle_Master", "Vehicle_No", "Vehicle_Code", " Vehicle_No Is Not NULL ", DB.Comp, False, True, "Vehicle_No")
             End If
             cmbVehicleName.Text = "ALL"
 
             If blnActive_Report_Filter_Fill_From_Slip_Entry = True Then
-                FillCombo_Distinct(cmbParty_Name, "View_Slip_ALL", "Party_Name", " Party_Name Is Not NULL ", DB.Default, False, True, "Party_Name")
+                FillCombo_Distinct(cmbParty_Name, "View_Slip_ALL", "Party_Name", " Party_Name Is Not NULL ", DB.Comp, False, True, "Party_Name")
             Else
-                FillCombo_New(cmbParty_Name, "tblParty_Master", "Party_Name", "Party_Code", " Party_Name Is Not NULL ", DB.Default, False, True, "Party_Name")
+                FillCombo_New(cmbParty_Name, "tblParty_Master", "Party_Name", "Party_Code", " Party_Name Is Not NULL ", DB.Comp, False, True, "Party_Name")
             End If
             cmbParty_Name.Text = "ALL"
 
 
             If blnActive_Report_Filter_Fill_From_Slip_Entry = True Then
-                FillCombo_Distinct(cmbSupplier, "View_Slip_ALL", "Supplier_Name", " Supplier_Name Is Not NULL ", DB.Default, False, True, "Supplier_Name")
+                FillCombo_Distinct(cmbSupplier, "View_Slip_ALL", "Supplier_Name", " Supplier_Name Is Not NULL ", DB.Comp, False, True, "Supplier_Name")
             Else
-                FillCombo_New(cmbSupplier, "tblSupplier_Master", "Supplier_Name", "Supplier_Code", " Supplier_Name Is Not NULL ", DB.Default, False, True, "Supplier_Name")
+                FillCombo_New(cmbSupplier, "tblSupplier_Master", "Supplier_Name", "Supplier_Code", " Supplier_Name Is Not NULL ", DB.Comp, False, True, "Supplier_Name")
             End If
             cmbSupplier.Text = "ALL"
 
             If blnActive_Report_Filter_Fill_From_Slip_Entry = True Then
-                FillCombo_Distinct(cmb_Field01_Name, "View_Slip_ALL", "Field01_Name", " Field01_Name Is Not NULL ", DB.Default, False, True, "Field01_Name")
+                FillCombo_Distinct(cmb_Field01_Name, "View_Slip_ALL", "Field01_Name", " Field01_Name Is Not NULL ", DB.Comp, False, True, "Field01_Name")
             Else
-                FillCombo_New(cmb_Field01_Name, "tblField01", "Field01_Name", "Field01_Code", " Field01_Name Is Not NULL ", DB.Default, False, True, "Field01_Name")
+                FillCombo_New(cmb_Field01_Name, "tblField01", "Field01_Name", "Field01_Code", " Field01_Name Is Not NULL ", DB.Comp, False, True, "Field01_Name")
             End If
             cmb_Field01_Name.Text = "ALL"
 
             If blnActive_Report_Filter_Fill_From_Slip_Entry = True Then
-                FillCombo_Distinct(cmb_Field02_Name, "View_Slip_ALL", "Field02_Name", " Field02_Name Is Not NULL ", DB.Default, False, True, "Field02_Name")
+                FillCombo_Distinct(cmb_Field02_Name, "View_Slip_ALL", "Field02_Name", " Field02_Name Is Not NULL ", DB.Comp, False, True, "Field02_Name")
             Else
-                FillCombo_New(cmb_Field02_Name, "tblField02", "Field02_Name", "Field02_Code", " Field02_Name Is Not NULL ", DB.Default, False, True, "Field02_Name")
+                FillCombo_New(cmb_Field02_Name, "tblField02", "Field02_Name", "Field02_Code", " Field02_Name Is Not NULL ", DB.Comp, False, True, "Field02_Name")
             End If
             cmb_Field02_Name.Text = "ALL"
 
             If blnActive_Report_Filter_Fill_From_Slip_Entry = True Then
-                FillCombo_Distinct(cmb_Field03_Name, "View_Slip_ALL", "Field03_Name", " Field03_Name Is Not NULL ", DB.Default, False, True, "Field03_Name")
+                FillCombo_Distinct(cmb_Field03_Name, "View_Slip_ALL", "Field03_Name", " Field03_Name Is Not NULL ", DB.Comp, False, True, "Field03_Name")
             Else
-                FillCombo_New(cmb_Field03_Name, "tblField03", "Field03_Name", "Field03_Code", " Field03_Name Is Not NULL ", DB.Default, False, True, "Field03_Name")
+                FillCombo_New(cmb_Field03_Name, "tblField03", "Field03_Name", "Field03_Code", " Field03_Name Is Not NULL ", DB.Comp, False, True, "Field03_Name")
             End If
             cmb_Field03_Name.Text = "ALL"
 
             ' Users always come from the master table, whatever the slip-entry flag says, and no
             ' row is excluded.
-            FillCombo_New(cmbUserName, "tblUser_Master", "UsrName", "UsrCode", "", DB.Default, False, True, "UsrName")
+            FillCombo_New(cmbUserName, "tblUser_Master", "UsrName", "UsrCode", "", DB.Comp, False, True, "UsrName")
             cmbUserName.Text = "ALL"
 
             ' When the in/out facility is off, this combo is left as the designer built it.
@@ -238,7 +238,7 @@ Partial Public Class FrmAnalysisReports
 
         Catch ex As Exception
             ' One failure ends the whole fill, so every list after the failing step stays empty.
-            ErrorLogWrite(GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Critical, True)
+            ErrorLogWrite(GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
@@ -256,12 +256,12 @@ Partial Public Class FrmAnalysisReports
             ' left with no list rather than a previous one.
             cmb_Field03_Name.DataSource = Nothing
             If sReportName = Rep_Field03_Master Then
-                FillComboManualy(cmb_Field03_Name, "tblField03", "Field03_Name", "Field03_Code", "", strDefaultComboValues, DB.Default)
+                FillComboManualy(cmb_Field03_Name, "tblField03", "Field03_Name", "Field03_Code", "", strDefaultComboValues, DB.Comp)
                 cmb_Field03_Name.SelectedValue = 0
             End If
 
         Catch ex As Exception
-            ErrorLogWrite(GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Critical, True)
+            ErrorLogWrite(GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 

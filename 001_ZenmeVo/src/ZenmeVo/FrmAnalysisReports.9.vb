@@ -165,14 +165,15 @@ Partial Public Class FrmAnalysisReports
             Finally
 
                 ' Quit runs even after an error. Every COM reference is then released and
-                ' GC.Collect runs, so no Excel process is left holding the file.
+                ' GC.Collect runs, so no Excel process is left holding the file. An Excel without
+                ' COM (the stand-in under Mono) hands out plain objects, with nothing to release.
                 oExcel.Quit()
-                If cell IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(cell)
-                If oSheet IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheet)
-                If oSheets IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheets)
-                If oBook IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBook)
-                If oBooks IsNot Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
+                If cell IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(cell) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(cell)
+                If oSheet IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheet)
+                If oSheets IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oSheets) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheets)
+                If oBook IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBook)
+                If oBooks IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
+                If System.Runtime.InteropServices.Marshal.IsComObject(oExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
                 oExcel = Nothing
                 oBooks = Nothing
                 oBook = Nothing

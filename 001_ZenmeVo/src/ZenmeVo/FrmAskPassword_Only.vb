@@ -22,7 +22,7 @@ Public Class FrmAskPassword_Only
                 btnOK_Click(0, EventArgs.Empty)
             End If
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
     End Sub
 
@@ -35,7 +35,7 @@ Public Class FrmAskPassword_Only
                 SendKeys.Send(vbTab)
             End If
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
     End Sub
 
@@ -81,7 +81,7 @@ Public Class FrmAskPassword_Only
             Me.Close()
             Me.Dispose()
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
     End Sub
 
@@ -91,7 +91,7 @@ Public Class FrmAskPassword_Only
             txtPassword.Clear()
             Me.Close()
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
     End Sub
 

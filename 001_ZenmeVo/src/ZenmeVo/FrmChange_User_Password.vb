@@ -25,7 +25,7 @@ Public Class FrmChange_User_Password
                 SendKeys.Send(vbTab)
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
     End Sub
 
@@ -49,7 +49,7 @@ Public Class FrmChange_User_Password
                 MsgBox("Please Enter True Password.")
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
     End Sub
 
@@ -57,7 +57,7 @@ Public Class FrmChange_User_Password
         Try
             Me.Close()
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
     End Sub
 
@@ -69,7 +69,7 @@ Public Class FrmChange_User_Password
                 SendKeys.Send(vbTab)
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
     End Sub
 

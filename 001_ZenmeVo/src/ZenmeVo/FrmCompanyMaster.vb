@@ -31,7 +31,7 @@ Public Class FrmCompanyMaster
             Navigatore("TLFirst")
             If iLanguage_Type Then get_Literals(Me, True, "0")   ' Language based Literals setting
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
     End Sub
 
@@ -85,7 +85,7 @@ Public Class FrmCompanyMaster
                 End If
             End If
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
     End Function
 
@@ -153,7 +153,7 @@ Public Class FrmCompanyMaster
                 MDI.StatusBar.Items("RecordMode").Text = "Edit Record"
             End If
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
     End Sub
 
@@ -164,7 +164,7 @@ Public Class FrmCompanyMaster
             Ds = FillDataTable(sQry, "tbl", Ds, 2, True)
             Dw = New DataView(Ds.Tables("tbl"))
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
     End Sub
 
@@ -186,7 +186,7 @@ Public Class FrmCompanyMaster
                 Me.txtRegKey.Text = Dw.Item(0).Item("RegKey").ToString
             End If
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
 
     End Sub
@@ -205,7 +205,7 @@ Public Class FrmCompanyMaster
             Me.txtPlantID.Text = Replace(Me.txtPlantID.Text, "'", " ")
             Me.txtNo_Of_WB.Text = Replace(Me.txtNo_Of_WB.Text, "'", " ")
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
 
     End Sub
@@ -228,7 +228,7 @@ Public Class FrmCompanyMaster
             txtCoCode.Text = GetMaxCode("CoCode", "tblCompany", "", 2, "0")
             Me.txtCompanyShortName.Select()
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
     End Sub
 
@@ -246,7 +246,7 @@ Public Class FrmCompanyMaster
                 DeleteRecord = True : Exit Function
             End If
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
     End Function
 
@@ -291,7 +291,7 @@ Public Class FrmCompanyMaster
 
             End Try
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
     End Sub
 
@@ -310,7 +310,7 @@ Public Class FrmCompanyMaster
                 Case Keys.Escape, e.control = True And Keys.X : Navigatore("TLExit")
             End Select
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, "", BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, "", BtMsgType.Err, True)
         End Try
     End Sub
 
@@ -365,7 +365,7 @@ Public Class FrmCompanyMaster
             End If
             Process.Start("explorer.exe", Application.StartupPath)
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, False)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Err, False)
         End Try
     End Sub
 

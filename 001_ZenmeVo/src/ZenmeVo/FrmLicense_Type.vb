@@ -15,14 +15,14 @@ Public Class FrmLicense_Type
             iType = IIf(opsSerial_Key_Licnese.Checked = True, License_Type.Serial_Key_Licnese, License_Type.Dongle_Key_Licnese)
             btnCancel_Click(0, EventArgs.Empty)
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.OkOnly, True)
         End Try
     End Sub
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
         Try
             Me.Close()
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.OkOnly, True)
         End Try
     End Sub
     Private Sub FrmLicense_Type_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -35,7 +35,7 @@ Public Class FrmLicense_Type
                 SendKeys.Send(Chr(Keys.Tab))
             End If
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.OkOnly, True)
         End Try
     End Sub
     Private Sub FrmLicense_Type_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

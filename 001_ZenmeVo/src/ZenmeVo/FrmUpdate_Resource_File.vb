@@ -32,7 +32,7 @@ Public Class FrmUpdate_Resource_File
                 Exit Sub
             End If
         Catch ex As Exception
-            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Errr, True)
         End Try
     End Sub
 
@@ -126,7 +126,7 @@ Public Class FrmUpdate_Resource_File
             End If
 
         Catch ex As Exception
-            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Errr, True)
         End Try
     End Sub
 
@@ -161,7 +161,7 @@ Public Class FrmUpdate_Resource_File
             End If
 
         Catch ex As Exception
-            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Errr, True)
         End Try
     End Sub
 
@@ -171,7 +171,7 @@ Public Class FrmUpdate_Resource_File
                 Me.Close()
             End If
         Catch ex As Exception
-            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Errr, True)
         End Try
     End Sub
 
@@ -186,7 +186,7 @@ Public Class FrmUpdate_Resource_File
             End If
 
         Catch ex As Exception
-            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
+            Call UsrRegister.ModErrorHand.ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Errr, True)
         End Try
     End Sub
 
@@ -231,7 +231,7 @@ Public Class FrmUpdate_Resource_File
             dv.RowFilter = sSearchData
             GrdFld.DataSource = dv
         Catch ex As Exception
-            Call ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, "", BtMsgType.BtError, True)
+            Call ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, "", BtMsgType.Errr, True)
         End Try
 
     End Sub

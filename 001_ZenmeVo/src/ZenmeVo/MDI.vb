@@ -40,7 +40,12 @@ Public Class MDI
 
     Private Sub MDI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            ' The settings this PC keeps in Application_Info.ini (System Setting saves them there).
+            Dim objAppSetting As New clsApplicationSetting
+            iLanguage_Type = Val(objAppSetting.INIRead("", sSection_Name, "Language_Type", "0"))
+            blnActive_Event_Log_Facility_For_This_PC = Val(objAppSetting.INIRead("", sSection_Name, "Active_Event_Log_Facility_For_This_PC", "0")) <> 0
             iMDI_ToolStrip = TL
+            iMDI_Statusbar = StatusBar
             StartMainFillForm(1)
             clsMn.CreateMn(MN)
             clsMn.CreateToolBar(TL)
@@ -48,7 +53,6 @@ Public Class MDI
             clsMn.Menu_Enable()
             Set_MDI_Title()
             StatusBar.Items("UserName_St").Text = "User : " & UserName
-            Dim objAppSetting As New clsApplicationSetting
             Load_MDI_BG_Image(objAppSetting.INIRead("", sSection_Name, "Main_Background_Image_Path", ""))
             objAppSetting = Nothing
         Catch ex As Exception

@@ -2626,7 +2626,7 @@ Partial Module ModDataBase
             _ApplicationSetting = Nothing
             ' The method and type names come from reflection, so the log entry names this method
             ' even if it is renamed.
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, "", BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, "", BtMsgType.None, True)
         End Try
     End Sub
 

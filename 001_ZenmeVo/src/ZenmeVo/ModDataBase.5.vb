@@ -56,7 +56,7 @@ Partial Module ModDataBase
                 End If
             End If
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Error, True)
         End Try
     End Function
 
@@ -92,7 +92,7 @@ Partial Module ModDataBase
                 End Try
             End If
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Error, True)
         End Try
     End Function
 
@@ -110,7 +110,7 @@ Partial Module ModDataBase
                 End If
             End If
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Error, True)
         End Try
     End Function
 
@@ -141,7 +141,7 @@ Partial Module ModDataBase
 
 
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Error, True)
         End Try
     End Function
 
@@ -197,7 +197,7 @@ Partial Module ModDataBase
             CheckDatabaseExist = True
 
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Error, True)
         End Try
     End Function
 
@@ -232,7 +232,7 @@ Partial Module ModDataBase
             Check_Access_DataBase = True
 
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Error, True)
         End Try
     End Function
 
@@ -267,7 +267,7 @@ Partial Module ModDataBase
             clsConnection.ExicuteNoneQuery(sQry, 3, True)
 
         Catch ex As Exception
-            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Error, True)
         End Try
     End Function
 

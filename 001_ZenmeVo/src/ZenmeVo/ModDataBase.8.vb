@@ -44,5 +44,19 @@ Partial Module ModDataBase
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The party types the Party Master's type list is filled from (Type_Name shown,
+    ''' Party_Type_Code stored in tblParty_Master.Party_Type); created empty when missing.
+    ''' </summary>
+    Public Sub Create_Party_Type_Table()
+        Try
+            If CheckTableName("tblParty_Type_Master", 3) Then Exit Sub
+            clsConnection.ExicuteNoneQuery(" Create Table tblParty_Type_Master (Party_Type_Code int Not Null Default(0), Type_Name nVarchar(50) Default(''), " &
+                                           " CoCode int Not Null Default(0), YearID int Not Null Default(0), UserID int, EntryDate DateTime, UpdateDate DateTime, Primary Key (Party_Type_Code)) ", 3, True)
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+        End Try
+    End Sub
+
 End Module
 End Namespace

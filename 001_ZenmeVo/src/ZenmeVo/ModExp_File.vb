@@ -230,7 +230,7 @@ Module ModExp_File
         Catch ex As Exception
             ' Failures are logged without a message box, so a weighing is not interrupted by
             ' export errors.
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.Tag, False)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, False)
         End Try
     End Sub
 
@@ -342,7 +342,7 @@ Module ModExp_File
             End If
             Exports_In_CSV = True
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.Tag, False)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, False)
         End Try
     End Function
 
@@ -404,14 +404,15 @@ Module ModExp_File
             MsgBox(ex.Message)
         Finally
             ' Excel is quit and every COM reference released so the hidden Excel process can end.
-            ' GC.Collect then finalises any remaining wrappers.
+            ' GC.Collect then finalises any remaining wrappers. An Excel without COM (the stand-in
+            ' under Mono) hands out plain objects, which have nothing to release.
             oExcel.Quit()
-            Marshal.ReleaseComObject(oRange)
-            Marshal.ReleaseComObject(oSheet)
-            Marshal.ReleaseComObject(oSheets)
-            Marshal.ReleaseComObject(oBook)
-            Marshal.ReleaseComObject(oBooks)
-            Marshal.ReleaseComObject(oExcel)
+            If Marshal.IsComObject(oRange) Then Marshal.ReleaseComObject(oRange)
+            If Marshal.IsComObject(oSheet) Then Marshal.ReleaseComObject(oSheet)
+            If Marshal.IsComObject(oSheets) Then Marshal.ReleaseComObject(oSheets)
+            If Marshal.IsComObject(oBook) Then Marshal.ReleaseComObject(oBook)
+            If Marshal.IsComObject(oBooks) Then Marshal.ReleaseComObject(oBooks)
+            If Marshal.IsComObject(oExcel) Then Marshal.ReleaseComObject(oExcel)
             oExcel = Nothing
             oBooks = Nothing
             oBook = Nothing

@@ -186,7 +186,7 @@ Module ModField_Label
         Catch ex As Exception
             ' Errors are logged, not rethrown, so callers continue with whatever values were
             ' loaded before the failure.
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.Error, True)
         End Try
     End Sub
 

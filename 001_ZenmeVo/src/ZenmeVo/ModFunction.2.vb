@@ -76,6 +76,10 @@ Partial Module ModFunction
             Else
                 clsMn.Fill_User_Right_Data_Set()
                 clsMn.Menu_Enable()
+                ' Menu_Disable renamed the top Log Out menu; Menu_Enable only renames drop-down items.
+                For Each itm As ToolStripItem In MDI.MN.Items
+                    If itm.Text = "&Log In" Then itm.Text = "&Log Out"
+                Next
                 clsMn.Tool_True_False(True)
                 LoginStatus = LoginStatusType.LogIn
             End If

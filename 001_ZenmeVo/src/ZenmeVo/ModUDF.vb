@@ -119,7 +119,7 @@ Module ModUDF
             tDsFill.Tables.Clear()
             tDsFill = Nothing
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.Show, True)
         End Try
     End Function
 
@@ -168,7 +168,7 @@ Module ModUDF
             tDsFill.Tables.Clear()
             tDsFill = Nothing
         Catch ex As Exception
-            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, True)
+            ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.Show, True)
         End Try
     End Function
 
