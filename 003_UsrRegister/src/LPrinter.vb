@@ -124,7 +124,13 @@ Public Class LPrinter
         Dim Result As Boolean
         Dim pcWritten As Integer = 0
         If HandlePrinter = IntPtr.Zero Then Return False
-        Result = WritePrinter(HandlePrinter, outputstring, outputstring.Length, pcWritten)
+        ' One byte a character (code page 1252) as the ANSI call gives on Windows; Mono's ANSI
+        ' marshalling is UTF-8 and stops at the first Chr(0), which breaks the printer codes.
+        Dim bytes() As Byte = System.Text.Encoding.GetEncoding(1252).GetBytes(outputstring)
+        Dim pBytes As IntPtr = Marshal.AllocCoTaskMem(bytes.Length)
+        Marshal.Copy(bytes, 0, pBytes, bytes.Length)
+        Result = WritePrinter(HandlePrinter, pBytes, bytes.Length, pcWritten)
+        Marshal.FreeCoTaskMem(pBytes)
         If Result = 0 Then Return False Else Return True
     End Function
     ''' <summary>

@@ -75,7 +75,7 @@ Public Module ModVariable
     Public sComp_PlantID As String
     Public sLicense_Validity As String
     Public sLicense_End_Date As String
-    Public sLicense_Activation_Date As String
+    Public sLicense_Activation_Date As Date
     Public sNo_Of_Lic As String
     ''' <summary>
     ''' True only once a constructor's Check_Developer_License has let the caller through (the

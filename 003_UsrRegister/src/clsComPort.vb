@@ -201,7 +201,7 @@ Public Class clsComPort
                 ' maps each byte to one character.
                 Dim ReadBuffer(obj_tcp.Available) As Byte
                 Dim intNumberBytes As Integer = stream.Read(ReadBuffer, 0, ReadBuffer.Length)
-                For intCounter As Integer = 1 To intNumberBytes - 1
+                For intCounter As Integer = 0 To intNumberBytes - 1
                     ReturnStr = ReturnStr & Chr(ReadBuffer(intCounter))
                 Next
                 stream = Nothing

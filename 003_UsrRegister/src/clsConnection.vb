@@ -14,6 +14,9 @@ Public Class clsConnection
         Mater = 1
         Sys = 2
         Comp = 3
+        ' The names the forms use for the company data base, where the tables they name are made.
+        Data = 3
+        Access_DB = 3
     End Enum
     Public Enum Encript_Decript_Type
         Enctrypt = 1

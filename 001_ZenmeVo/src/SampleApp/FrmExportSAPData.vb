@@ -264,14 +264,14 @@ Public Class FrmExportSAPData
             'quit application
             xlApp1.Quit()
             'Release COM object
-            If xlRange1 IsNot Nothing Then Marshal.ReleaseComObject(xlRange1)
+            If xlRange1 IsNot Nothing AndAlso Marshal.IsComObject(xlRange1) Then Marshal.ReleaseComObject(xlRange1)
             ' Each COM object obtained above is released separately after Quit, because a
             ' reference left unreleased can keep the hidden Excel process running.
-            If xlSheet1 IsNot Nothing Then Marshal.ReleaseComObject(xlSheet1)
-            If xlSheets1 IsNot Nothing Then Marshal.ReleaseComObject(xlSheets1)
-            If xlBook1 IsNot Nothing Then Marshal.ReleaseComObject(xlBook1)
-            If xlBooks1 IsNot Nothing Then Marshal.ReleaseComObject(xlBooks1)
-            Marshal.ReleaseComObject(xlApp1)
+            If xlSheet1 IsNot Nothing AndAlso Marshal.IsComObject(xlSheet1) Then Marshal.ReleaseComObject(xlSheet1)
+            If xlSheets1 IsNot Nothing AndAlso Marshal.IsComObject(xlSheets1) Then Marshal.ReleaseComObject(xlSheets1)
+            If xlBook1 IsNot Nothing AndAlso Marshal.IsComObject(xlBook1) Then Marshal.ReleaseComObject(xlBook1)
+            If xlBooks1 IsNot Nothing AndAlso Marshal.IsComObject(xlBooks1) Then Marshal.ReleaseComObject(xlBooks1)
+            If Marshal.IsComObject(xlApp1) Then Marshal.ReleaseComObject(xlApp1)
             'Release object references.
             xlApp1 = Nothing
             xlBooks1 = Nothing
@@ -639,12 +639,12 @@ Public Class FrmExportSAPData
             'quit application
             xlApp1.Quit()
             'Release COM object
-            Marshal.ReleaseComObject(xlRange1)
-            Marshal.ReleaseComObject(xlSheet1)
-            Marshal.ReleaseComObject(xlSheets1)
-            Marshal.ReleaseComObject(xlBook1)
-            Marshal.ReleaseComObject(xlBooks1)
-            Marshal.ReleaseComObject(xlApp1)
+            If Marshal.IsComObject(xlRange1) Then Marshal.ReleaseComObject(xlRange1)
+            If Marshal.IsComObject(xlSheet1) Then Marshal.ReleaseComObject(xlSheet1)
+            If Marshal.IsComObject(xlSheets1) Then Marshal.ReleaseComObject(xlSheets1)
+            If Marshal.IsComObject(xlBook1) Then Marshal.ReleaseComObject(xlBook1)
+            If Marshal.IsComObject(xlBooks1) Then Marshal.ReleaseComObject(xlBooks1)
+            If Marshal.IsComObject(xlApp1) Then Marshal.ReleaseComObject(xlApp1)
             'Release object references.
             xlApp1 = Nothing
             xlBooks1 = Nothing

@@ -12,6 +12,7 @@ Public Class FrmFormHelp
     Dim Arr(0) As String
     Public iFormKey As Integer
     Public iConType As Integer
+    Public blnIs_Ticket_Complete As Boolean
     Dim sHelpQry As String
     Dim sTblNm As String
     Dim sPkNm As String

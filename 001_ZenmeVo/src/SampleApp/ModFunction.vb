@@ -95,6 +95,7 @@ Namespace ZenmeVo
                 ' previous value.
                 bln_Is_Audit_Require = IIf(GetSettingValues("IsAuditRequire", "0") = 1, True, False)
                 bln_Is_Reports_Require = IIf(GetSettingValues("IsReportsRightRequire", "0") = 1, True, False)
+                Get_Setting_Variables()
 
             Catch ex As Exception
                 ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, "", BtMsgType.BtError, True)

@@ -1,14 +1,7 @@
-' BUILD SCAFFOLD, not program code: empty stand-ins for forms whose files are still in the
-' Compile Remove list of App.vbproj (other helpers' work in progress), so that the start, the MDI
-' window and ModMain build meanwhile. Delete each class here when its real files join the build.
+' An empty form for a class that the program calls and that no file holds.
 Namespace ZenmeVo
-Partial Public Class FrmSlipEntry
-    Inherits Form
-End Class
-Partial Public Class FrmComport_Setup
-    Inherits Form
-End Class
-Partial Public Class FrmAnalysisReports
+' The product holds no import form: the system setting's Import Data button opens this empty one.
+Public Class FrmImport_Data
     Inherits Form
 End Class
 End Namespace

@@ -15,7 +15,7 @@ Partial Public Class FrmComport_Setup
         Try
             ' Only admin users may import, because the import overwrites the stored settings of
             ' matching indicators.
-            If iUserType <> UserTypes.Admin Then
+            If iUserType <> UserType.Administrator Then
                 MsgBox("You Don't Have Permission for Import Indicator Setting, " & vbCrLf & _
                         "  Please Login With Admin User, then it try to Impport!.", MsgBoxStyle.Information)
                 Exit Sub
@@ -156,7 +156,7 @@ Partial Public Class FrmComport_Setup
     Private Sub btnExport_Indicator_Setting_Click(sender As Object, e As EventArgs) Handles btnExport_Indicator_Setting.Click
         Try
             ' Only admin users may export.
-            If iUserType <> UserTypes.Admin Then
+            If iUserType <> UserType.Administrator Then
                 MsgBox("You Don't Have Permission for Export Indicator Setting, " & vbCrLf & _
                        "  Please Login With Admin User, then it try to Export!.", MsgBoxStyle.Information)
                 Exit Sub

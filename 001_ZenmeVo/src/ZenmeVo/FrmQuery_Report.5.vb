@@ -203,12 +203,12 @@ Partial Public Class FrmQuery_Report
         Finally
             objApp.Quit()
             'Releases the com objects in the exact reverse order they were defined
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objCells)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objSheet)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objSheets)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objBooks)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objBook)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objApp)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objCells) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objCells)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objSheet)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objSheets) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objSheets)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objBooks)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objBook)
+            If System.Runtime.InteropServices.Marshal.IsComObject(objApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objApp)
 
             objApp = Nothing
             objBook = Nothing
@@ -282,7 +282,7 @@ Partial Public Class FrmQuery_Report
             Dim sTotal_Tare_Wt As String = ""
             Dim sTotal_Net_Wt As String = ""
             Dim sOf_Type As String = ""
-            If iLanguage_Type <> LanguageType.English Then sOf_Type = Chr(9) Else sOf_Type = ", "
+            If iLanguage_Type <> Language_Type.English Then sOf_Type = Chr(9) Else sOf_Type = ", "
             Pr.Maximum = 100
             Pr.Visible = True
             Dim oFile_Stream As FileStream = Nothing
@@ -293,7 +293,7 @@ Partial Public Class FrmQuery_Report
             End If
             oFile_Stream = Nothing
 
-            If iLanguage_Type <> LanguageType.English Then
+            If iLanguage_Type <> Language_Type.English Then
                 For i As Integer = 0 To oDs.Tables(0).Columns.Count - 1
                     Dim sColumn_Name As String = get_ResourceString(oDs.Tables(0).Columns(i).ColumnName.ToString, False)
                     If sColumn_Name <> "" Then
@@ -301,7 +301,7 @@ Partial Public Class FrmQuery_Report
                     End If
                 Next
             End If
-            Using oWrite As New StreamWriter(sFile_Path, False, IIf(iLanguage_Type <> LanguageType.English, System.Text.Encoding.Unicode, System.Text.Encoding.Default))
+            Using oWrite As New StreamWriter(sFile_Path, False, IIf(iLanguage_Type <> Language_Type.English, System.Text.Encoding.Unicode, System.Text.Encoding.Default))
                 If chkIsExport_Header.Checked = True Then
                     oWrite.Write(clsComp.pCompNm & vbNewLine)
                     oWrite.Write(sFilter & vbNewLine)

@@ -73,7 +73,7 @@ Partial Public Class FrmSlipEntry
             btnSave_Psocess_Status = False
             cmbNavigate.Enabled = True
 
-            If iLanguage_Type <> ModLanguage.Language.English Then Call ModLanguage.get_Literals(Me, True, "0")
+            If iLanguage_Type <> ModLanguage.Language_Type.English Then Call ModLanguage.get_Literals(Me, True, "0")
 
 
             ' Applied after any language literals, so the weight display keeps its digital font.

@@ -164,7 +164,7 @@ Partial Public Class FrmSlipEntry
             iTop = pnl_Date.Bottom + 4
             pnl_First_Second.Top = iTop
 
-            If ModVariable.Is_CCTV_Enable = True Then
+            If UsrRegister.ModVariable.Is_CCTV_Enable = True Then
                 Me.Width = 857
 
                 ' Width is capped at 1340 or the screen width minus 20. For example, a 1280 px
@@ -191,7 +191,7 @@ Partial Public Class FrmSlipEntry
                 btnCapture.Visible = False
             End If
 
-            If ModLanguage.iLanguage_Type <> ModLanguage.Language.English Then ModLanguage.get_Literals(Me, True, "0")
+            If ModLanguage.iLanguage_Type <> ModLanguage.Language_Type.English Then ModLanguage.get_Literals(Me, True, "0")
 
             ' If the DS-Digital font is not installed, GDI+ substitutes a default family instead
             ' of throwing.

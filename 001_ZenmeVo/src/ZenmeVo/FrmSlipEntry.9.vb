@@ -163,7 +163,7 @@ Partial Public Class FrmSlipEntry
             lblHeading.Text = "First - Weighment Entry"
 
             If iLanguage_Type <> 0 Then
-                Call Literals(Me, True, "0")
+                Call get_Literals(Me, True, "0")
             End If
             lblMainWeigh.Font = New Font("DS-Digital", 60, FontStyle.Bold)
 

@@ -13,6 +13,7 @@ Public Class MDI
     Friend WithEvents MN As New MenuStrip
     Friend WithEvents TL As New ToolStrip
     Friend WithEvents StatusBar As New StatusStrip
+    Private oSMS_Email_Worker As clsSMS_Email_Background_Worker
 
     Public Sub New()
         Me.Name = "MDI"
@@ -40,10 +41,11 @@ Public Class MDI
 
     Private Sub MDI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            ' The settings this PC keeps in Application_Info.ini (System Setting saves them there).
             Dim objAppSetting As New clsApplicationSetting
-            iLanguage_Type = Val(objAppSetting.INIRead("", sSection_Name, "Language_Type", "0"))
-            blnActive_Event_Log_Facility_For_This_PC = Val(objAppSetting.INIRead("", sSection_Name, "Active_Event_Log_Facility_For_This_PC", "0")) <> 0
+            ' The company's settings (read again now the company is known) and this PC's INI keys
+            ' set the program's variables (Get_Setting_Variables); then the keyboard language.
+            FillDsGlobalMaster()
+            Get_Language()
             iMDI_ToolStrip = TL
             iMDI_Statusbar = StatusBar
             StartMainFillForm(1)
@@ -55,6 +57,9 @@ Public Class MDI
             StatusBar.Items("UserName_St").Text = "User : " & UserName
             Load_MDI_BG_Image(objAppSetting.INIRead("", sSection_Name, "Main_Background_Image_Path", ""))
             objAppSetting = Nothing
+            ' This PC sends the queued SMS and e-mails in the background when its setting says so.
+            Get_SMS_Email_Setting()
+            If blnSend_Email_In_This_PC Then oSMS_Email_Worker = New clsSMS_Email_Background_Worker(AddressOf Show_SMS_Email_Status, 60000UI, False)
         Catch ex As Exception
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
@@ -67,9 +72,21 @@ Public Class MDI
     End Sub
 
     Private Sub MDI_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        If oSMS_Email_Worker IsNot Nothing Then oSMS_Email_Worker.Stop_Worker()
         ' The login form that started the program is only hidden, so closing the main window has
         ' to end the program itself.
         Application.Exit()
+    End Sub
+
+    ''' <summary>
+    ''' The background sender's messages go to the status bar's MSG item (on the window's thread).
+    ''' </summary>
+    Private Sub Show_SMS_Email_Status(ByVal sRec_Msg As String, ByVal pIP As String)
+        If InvokeRequired Then
+            BeginInvoke(New FrmSMS_Email_Setting._cUpdate(AddressOf Show_SMS_Email_Status), sRec_Msg, pIP)
+        Else
+            StatusBar.Items("MSG").Text = sRec_Msg
+        End If
     End Sub
 
     ''' <summary>

@@ -58,5 +58,24 @@ Partial Module ModDataBase
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Brings the Transaction menu in step with the entry facilities of the system setting: the rows of
+    ''' the entry screens (302 to 308) are removed and those whose facility is on are inserted again.
+    ''' </summary>
+    Public Sub Update_Other_Facility_Menu()
+        Try
+            clsConnection.ExicuteNoneQuery("Delete From tblMenu Where MnCode Between 302 And 308", 2)
+            If blnActive_Multi_WB_Facility Then InsertMenuData(302, "Transaction", "Slip Entry Multi WB", 302, "Slip Entry &Multi WB", 0, "Slip Entry.ico", "", 0, 2, 1)
+            If blnActive_InOut_Entry_Facility Then InsertMenuData(303, "Transaction", "In Out Entry", 303, "&In Out Entry", 0, "Slip Entry.ico", "", 0, 3, 1)
+            If blnActive_Axle_WB_Faiclity Then InsertMenuData(304, "Transaction", "Axle Entry", 304, "&Axle Entry", 0, "Slip Entry.ico", "", 0, 4, 1)
+            If blnActive_Batch_Entry_Facility Then InsertMenuData(305, "Transaction", "Batch Weighment", 305, "&Batch Weighment", 0, "Slip Entry.ico", "", 0, 5, 1)
+            If blnActive_Multi_Product_Wt_Entry_Facility Then InsertMenuData(306, "Transaction", "Multi Product Entry", 306, "Multi &Product Entry", 0, "Slip Entry.ico", "", 0, 6, 1)
+            If blnActive_VPS_Facility Then InsertMenuData(307, "Transaction", "VPS Entry", 307, "&VPS Entry", 0, "Slip Entry.ico", "", 0, 7, 1)
+            If blnActive_Metal_Entry_Facility Then InsertMenuData(308, "Transaction", "Metal Entry", 308, "M&etal Entry", 0, "Slip Entry.ico", "", 0, 8, 1)
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+        End Try
+    End Sub
+
 End Module
 End Namespace

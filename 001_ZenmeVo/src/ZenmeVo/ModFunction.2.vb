@@ -148,5 +148,187 @@ Partial Module ModFunction
         Return sLable
     End Function
 
+    ''' <summary>
+    ''' Sets this session's weight format and decimal point from the local indicator's tblComPort_Setup
+    ''' row (INI Local_Indicator_Name), as the com port setup's Select button does.
+    ''' </summary>
+    Public Sub Get_Weight_Format()
+        Try
+            Dim sName As String = New clsApplicationSetting().INIRead("", sSection_Name, "Local_Indicator_Name", "")
+            Dim dt As DataTable = ModSlip_Sql.Get_Table(" Select sChar_Format, Decimal_Point_In_String From tblComPort_Setup Where Comp_Description = @Name ", "@Name", sName)
+            If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
+            If dt.Rows(0)("sChar_Format").ToString <> "" Then sFormat = dt.Rows(0)("sChar_Format").ToString
+            iDecimal_Point = Val(dt.Rows(0)("Decimal_Point_In_String") & "")
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes one changed setting to the audit trail: the first change of a save opens a tblAudit_Main
+    ''' row ('Edited', the form's name) whose code is kept in iAudit_Pk_Main, and each change adds a
+    ''' tblAudit_Detail row numbered by iAudit_Sr_No. An unchanged value writes nothing.
+    ''' </summary>
+    Public Sub Audit_Trail_Save_Setting(ByVal sForm_Name As String, ByVal sSetting_Name As String, ByVal sOld_Value As String, ByVal sNew_Value As String)
+        Try
+            If Trim(sOld_Value & "") = Trim(sNew_Value & "") Then Exit Sub
+            If iAudit_Pk_Main = 0 Then
+                iAudit_Pk_Main = clsConnection.GetKey("GetKey", 3, True)
+                ModSlip_Sql.Execute_Sql(" Insert Into tblAudit_Main( Audit_Type, Form_Name, Audit_Date, Audit_Time, Key_Code, Audit_Code, CoCode, YearID, UserId, EntryDate ) " &
+                                        " Values ( 'Edited', @Form_Name, @Audit_Date, @Audit_Time, 0, @Audit_Code, @CoCode, @YearID, @UserId, @Audit_Date ) ",
+                                        "@Form_Name", sForm_Name, "@Audit_Date", Now.Date, "@Audit_Time", Now, "@Audit_Code", iAudit_Pk_Main, "@CoCode", CoCode, "@YearID", YearID, "@UserId", UserID)
+            End If
+            ModSlip_Sql.Execute_Sql(" Insert Into tblAudit_Detail(Sr_No, Audit_Code, Field_Name, Old_Value, New_Value, Deleted_Data_String ) Values ( @Sr_No, @Audit_Code, @Field_Name, @Old_Value, @New_Value, '' ) ",
+                                    "@Sr_No", iAudit_Sr_No, "@Audit_Code", iAudit_Pk_Main, "@Field_Name", sSetting_Name, "@Old_Value", sOld_Value & "", "@New_Value", sNew_Value & "")
+            iAudit_Sr_No = iAudit_Sr_No + 1
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The tare weighed is checked against the average of the vehicle's earlier tares: more than
+    ''' iTare_Tolerance_Diff_Check_WT away from it gives False and the reason in sMsg. A vehicle with no
+    ''' earlier tare passes.
+    ''' </summary>
+    Public Function Check_Avg_Tare_Tolerance(ByVal lTare_Wt As Long, ByVal sVehicle_No As String, ByRef sMsg As String) As Boolean
+        Try
+            Dim Dt As DataTable = ModSlip_Sql.Get_Table(" Select Avg(TareWt) As Avg_Tare From tblSlip Where Vehicle_No = @Vehicle_No And TareWt > 0 And IsNull(Is_Deleted, 0) = 0 ", "@Vehicle_No", sVehicle_No)
+            If Dt.Rows.Count = 0 OrElse IsDBNull(Dt.Rows(0)(0)) Then Return True
+            Dim dAvg_Tare As Double = Math.Round(CDbl(Dt.Rows(0)(0)), 0)
+            If Math.Abs(lTare_Wt - dAvg_Tare) <= iTare_Tolerance_Diff_Check_WT Then Return True
+            sMsg = "Tare Weight " & lTare_Wt & " Is Out Of Tolerance (" & iTare_Tolerance_Diff_Check_WT & ") Of Average Tare Weight " & dAvg_Tare & " For Vehicle " & sVehicle_No & "."
+            Return False
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+            Return True
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The text box suggests the values the query's first column gives (company data base).
+    ''' </summary>
+    Public Sub Fill_Text_Auto_Complete(ByVal txt As TextBox, ByVal sQry As String)
+        Try
+            Dim Ds As New DataSet
+            Ds = clsConnection.FillDataTable(sQry, "tbl", Ds, 3, False)
+            Dim oList As New AutoCompleteStringCollection
+            For Each oRow As DataRow In Ds.Tables("tbl").Rows
+                If Not IsDBNull(oRow(0)) Then oList.Add(oRow(0).ToString)
+            Next
+            txt.AutoCompleteCustomSource = oList
+            txt.AutoCompleteMode = AutoCompleteMode.SuggestAppend
+            txt.AutoCompleteSource = AutoCompleteSource.CustomSource
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills an in/out type list from tblInOut_Type (InOut_Type shown, InOut_Code stored).
+    ''' </summary>
+    Public Sub Fill_In_Out_Type(ByRef cmb As ComboBox, ByVal blnAdd_ALL As Boolean, ByVal blnAdd_None As Boolean)
+        clsConnection.FillCombo_New(cmb, "tblInOut_Type", "InOut_Type", "InOut_Code", "", clsConnection.DB.Comp, blnAdd_None, blnAdd_ALL, "InOut_Type")
+    End Sub
+
+    ''' <summary>
+    ''' Sets the program's variables from the saved settings: tblCompany_Setting (cached by
+    ''' FillDsGlobalMaster, read with GetSettingValues) under the keys the System Setting saves them
+    ''' with, and this PC's Application_Info.ini keys.
+    ''' </summary>
+    Public Sub Get_Setting_Variables()
+        Try
+            sGross_Label = GetSettingValues("Gross_Label", "Gross")
+            sTare_Label = GetSettingValues("Tare_Label", "Tare")
+            blnActive_UDF_Field = Val(GetSettingValues("Active_UDF_Field", "0")) <> 0
+            blnActive_Essay_Indicator = Val(GetSettingValues("Active_Essay_Indicator", "0")) <> 0
+            blnActive_Check_Avg_Tare_Tolerance = Val(GetSettingValues("Active_Check_Avg_Tare_Tolerance", "0")) <> 0
+            iTare_Tolerance_Diff_Check_WT = Val(GetSettingValues("Tare_Tolerance_Diff_Check_WT", "500"))
+            blnActive_Supplier_Wt_Facility = Val(GetSettingValues("Active_Supp_Wt_Deduction_Facility", "0")) <> 0
+            iSupplier_Wt_Deduction_From = Val(GetSettingValues("Supp_Wt_Deduction_From", "0"))
+            blnActive_Second_Weight_Print_in_Same_Paper_Dordarel = Val(GetSettingValues("Active_Second_Weight_Print_in_Same_Paper_Dordarel", "0")) <> 0
+            sExport_Report_Name = GetSettingValues("Export_Report_Name", "Company_Customize_Slip_CCTV.rpt")
+            blnActive_Disable_to_Save_MAC_ID = Val(GetSettingValues("Active_Disable_to_Save_MAC_ID", "0")) <> 0
+            bln_Print_Duplicate_Lable_On_Re_Printing = Val(GetSettingValues("Print_Duplicate_Lable_On_Re_Printing", "0")) <> 0
+            blnAsk_To_User_For_Print_Another_Copy = Val(GetSettingValues("Ask_To_User_For_Print_Another_Copy", "0")) <> 0
+            blnAsk_To_User_For_Print_1st_2nd_Wt_Copy = Val(GetSettingValues("Ask_To_User_For_Print_1st_2nd_Wt_Copy", "0")) <> 0
+            blnAsk_To_User_For_Enter_No_Of_Print_Copy = Val(GetSettingValues("Ask_To_User_For_Enter_No_Of_Print_Copy", "0")) <> 0
+            iFirst_Wt_Print_No_Of_Copy = Val(GetSettingValues("First_Wt_Print_No_Of_Copy", "1"))
+            iSecond_Wt_Print_No_Of_Copy = Val(GetSettingValues("Second_Wt_Print_No_Of_Copy", "1"))
+            bln_Ticket_Print_Not_Require = Val(GetSettingValues("Ticket_Print_Not_Require", "0")) <> 0
+            bln_Ticket_First_Print_Not_Require = Val(GetSettingValues("Ticket_First_Print_Not_Require", "0")) <> 0
+            sPrint_Report_Name = GetSettingValues("Print_Report_Name", "Company_Customize_Slip.rpt")
+            bln_Print_User_Name = Val(GetSettingValues("Print_User_Name", "0")) <> 0
+            bln_Disable_Password_Protection = Val(GetSettingValues("Disable_Password_Protection", "0")) <> 0
+            blnActive_Add_Dummy_Zero = Val(GetSettingValues("Active_Add_Dummy_Zero", "0")) <> 0
+            iAdd_Dummy_Zero = Val(GetSettingValues("Add_Dummy_Zero", ""))
+            blnActive_Anti_Theft_Facility = Val(GetSettingValues("Active_Anti_Theft_Facility", "0")) <> 0
+            iAnti_Theft_Weight_Limit = Val(GetSettingValues("Anti_Theft_Weight_Limit", "2000"))
+            blnDisplay_Stable_Reading = Val(GetSettingValues("Display_Stable_Reading", "0")) <> 0
+            iDisplay_Stable_Reading_Cycle = Val(GetSettingValues("Display_Stable_Reading_Cycle", "10"))
+            bln_Disable_Print_Slip_Massage = Val(GetSettingValues("Disable_Print_Slip_Massage", "0")) <> 0
+            bln_Disable_Save_Slip_Massage = Val(GetSettingValues("Disable_Save_Slip_Massage", "0")) <> 0
+            iPrinting_Type = Val(GetSettingValues("Printing_Type", "3"))
+            iFeedBlank_Line = Val(GetSettingValues("Feed_Blank_Line", "5"))
+            sPrinter_Name_FirstWt = GetSettingValues("Printer_Name_FirstWt", "Default")
+            sPrinter_Name_SecondWt = GetSettingValues("Printer_Name_SecondWt", "Default")
+            bln_Use_Single_Entry_System = Val(GetSettingValues("Use_Single_Entry", "0")) <> 0
+            blnActive_Ticket_Navigation_In_Slip_Entry = Val(GetSettingValues("Active_Ticket_Navigation_In_Slip_Entry", "0")) <> 0
+            bln_Active_Disable_Geoss_Tare_Selection_Option = Val(GetSettingValues("Active_Disable_Geoss_Tare_Selection_Option", "0")) <> 0
+            blnActive_Disable_Gross_Tare_Selection_Option_Second_Wt = Val(GetSettingValues("Active_Disable_Gross_Tare_Selection_Option_Second_Wt", "0")) <> 0
+            bln_Active_Auto_Weight_Capture_In_Ticket_Saving_Time = Val(GetSettingValues("Active_Auto_Weight_Capture_In_Ticket_Saving_Time", "0")) <> 0
+            blnActive_Auto_Delete_Ticket_on_First_Weight = Val(GetSettingValues("Active_Auto_Delete_Ticket_on_First_Weight", "0")) <> 0
+            blnIs_Ticket_Complete = Val(GetSettingValues("Is_Ticket_Complete", "0")) <> 0
+            blnActive_Calculate_Pieces_From_Weight = Val(GetSettingValues("Active_Calculate_Pieces_From_Weight", "0")) <> 0
+            blnActive_Transfer_Slip_Record_From_PC_To_Server = Val(GetSettingValues("Active_Transfer_Slip_Record_From_PC_To_Server", "0")) <> 0
+            blnActive_Make_Net_Weight_Always_Positive = Val(GetSettingValues("Active_Make_Net_Weight_Always_Positive", "0")) <> 0
+            blnActive_Auto_Save_Current_Date_And_Time_In_Slip_Entry = Val(GetSettingValues("Active_Auto_Save_Current_Date_And_Time_In_Slip_Entry", "1")) <> 0
+            blnActive_New_Weighment_Start_After_Weight_Zero = Val(GetSettingValues("Active_New_Weighment_Start_After_Weight_Zero", "0")) <> 0
+            blnActive_Allow_New_Ticket_Current_Time = Val(GetSettingValues("Active_Allow_New_Ticket_Current_Time", "0")) <> 0
+            blnActive_Allow_Only_Vehicle_Number_Format_XX00XX000 = Val(GetSettingValues("Active_Allow_Only_Vehicle_Number_Format_XX00XX000", "0")) <> 0
+            blnActive_Ristrict_Vehicle_More_Then_RTO_Weight = Val(GetSettingValues("Active_Ristrict_Vehicle_More_Then_RTO_Weight", "0")) <> 0
+            blnSet_New_Password_For_Manual_Weight_Entry = Val(GetSettingValues("Set_New_Password_For_Manual_Weight_Entry", "0")) <> 0
+            sNew_Password_For_Manual_Weight_Entry = GetSettingValues("New_Password_For_Manual_Weight_Entry", "")
+            bln_Enable_Manual_Tare_Entry = Val(GetSettingValues("Enable_Manual_Tare_Entry", "0")) <> 0
+            bln_Default_Gross_Weight_Select_Firat_Time = Val(GetSettingValues("Default_Gross_Weight_Select_Firat_Time", "0")) <> 0
+            bln_Allow_Save_Zero_Weight = Val(GetSettingValues("Allow_Save_Zero_Weight", "0")) <> 0
+            bln_Select_Tare_Weight_Automatic = Val(GetSettingValues("Select_Tare_Weight_Automatic", "0")) <> 0
+            bln_Select_Tare_Weight_From_Product_Master = Val(GetSettingValues("Select_Tare_Weight_From_Product_Master", "0")) <> 0
+            bln_Select_Tare_Date_Automatic_From_Vehicle_Master = Val(GetSettingValues("Select_Tare_Date_Automatic_From_Vehicle_Master", "0")) <> 0
+            blnActive_Check_Vehicle_Tare_Tolerance = Val(GetSettingValues("Active_Check_Vehicle_Tare_Tolerance", "0")) <> 0
+            blnActive_Check_Vehicle_Previous_Weighment_Completed = Val(GetSettingValues("Active_Check_Vehicle_Previous_Weighment_Completed", "0")) <> 0
+            bln_Enable_Manual_Gross_Entry = Val(GetSettingValues("Enable_Manual_Gross_Entry", "0")) <> 0
+            bln_Set_New_Pass_For_Edit_Delete_Option = Val(GetSettingValues("Set_New_Pass_For_Edit_Delete_Option", "0")) <> 0
+            blnAskForSlipPrint = Val(GetSettingValues("chkAskForSlipPrinting", "1")) <> 0
+            If bln_Set_New_Pass_For_Edit_Delete_Option Then
+                sPassword_For_Edit_Delete(0) = GetSettingValues("Password_For_Print", "") : sPassword_For_Edit_Delete(1) = GetSettingValues("Password_For_Edit", "") : sPassword_For_Edit_Delete(2) = GetSettingValues("Password_For_Delete", "")
+            End If
+            sLanguage_Font_Name = GetSettingValues("Font_Name", "")
+            sLanguage_Font_Size = Val(GetSettingValues("Font_Size", "12"))
+            blnActive_InOut_Entry_Facility = Val(GetSettingValues("Active_InOut_Entry_Facility", "0")) <> 0
+            blnActive_Axle_WB_Faiclity = Val(GetSettingValues("Active_Axle_WB_Faiclity", "0")) <> 0
+            blnActive_Batch_Entry_Facility = Val(GetSettingValues("Active_Batch_Entry_Facility", "0")) <> 0
+            blnActive_Multi_Product_Wt_Entry_Facility = Val(GetSettingValues("Active_Multi_Product_Wt_Entry_Facility", "0")) <> 0
+            blnActive_Multi_WB_Facility = Val(GetSettingValues("Active_Multi_WB_Facility", "0")) <> 0
+            blnActive_Web_Reporting_Facility = Val(GetSettingValues("Active_Web_Reporting_Facility", "0")) <> 0
+            blnActive_VPS_Facility = Val(GetSettingValues("Active_VPS_Facility", "0")) <> 0
+            blnActive_Metal_Entry_Facility = Val(GetSettingValues("Active_Metal_Entry_Facility", "0")) <> 0
+            ' The settings this PC keeps in Application_Info.ini.
+            Dim objAppSetting As New clsApplicationSetting
+            With objAppSetting
+                iLanguage_Type = Val(.INIRead("", sSection_Name, "Language_Type", "0"))
+                blnActive_Event_Log_Facility_For_This_PC = Val(.INIRead("", sSection_Name, "Active_Event_Log_Facility_For_This_PC", "0")) <> 0
+                sWb_ID = .INIRead("", sSection_Name, "Weighbridge_Name", "WB1")
+                sProvide_By = IIf(.INIRead("", sSection_Name, "Provide_By", "") = "", "ZenmeVo", .INIRead("", sSection_Name, "Provide_By", ""))
+                blnActive_Time_Interval = Val(.INIRead("", sSection_Name, "Active_Time_Interval", "0")) <> 0
+                Dim sTime_Interval As String = .INIRead("", sSection_Name, "DtpTimeInterval", "")
+                If IsDate(sTime_Interval) Then iTimeInterval = Val(Format(CDate(sTime_Interval), "yyyyMMdd"))
+            End With
+            objAppSetting = Nothing
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
+        End Try
+    End Sub
+
 End Module
 End Namespace

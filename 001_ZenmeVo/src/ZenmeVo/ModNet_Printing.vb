@@ -633,6 +633,10 @@ Module ModNet_Printing
         Try
             Dim blnActive_2nd_Print_Half As Boolean = False
             Dim g As Graphics = e.Graphics
+            ' Mono's libgdiplus places text on a printer page in points, not in the 1/100 inch the
+            ' layout (and its lines, boxes and logo) are in, and clips it to a wrongly sized box: there
+            ' the text is scaled to 1/100 inch and drawn unclipped (Windows and the preview need neither).
+            Dim blnMono_Printer As Boolean = Environment.OSVersion.Platform = PlatformID.Unix AndAlso Not CType(sender, System.Drawing.Printing.PrintDocument).PrintController.IsPreview
             Dim Dash_Pen As New Pen(Color.Black) With {.DashStyle = Drawing2D.DashStyle.DashDot, _
                                                        .DashCap = Drawing2D.DashCap.Round}
             Dim Font1 As Font = New Font(sFont_Name, 10)
@@ -669,6 +673,7 @@ Module ModNet_Printing
                 b = New RectangleF(Slip_Left, 4, iWidth - Slip_Left, iHeight - Slip_Top)
                 pen = New Pen(Color.Black)
                 format = New StringFormat
+                If blnMono_Printer Then format.FormatFlags = StringFormatFlags.NoClip
                 format.Alignment = StringAlignment.Center
 
                 ' The box and logo for the first copy are drawn here; those for later copies are
@@ -937,7 +942,9 @@ Module ModNet_Printing
                             b = New RectangleF(iTmpLeft, iTmpTop + Slip_Top, iTmp_Field_Width, iTmp_FIeld_Height)
                         End If
 
+                        If blnMono_Printer Then g.ScaleTransform(0.72F, 0.72F)
                         g.DrawString(sText, New Font(sFont_Name, iFont_Size, fonstStyle), New SolidBrush(Color.Black), b, format)
+                        If blnMono_Printer Then g.ResetTransform()
                     End If
 
                     iHeading_Size = 0

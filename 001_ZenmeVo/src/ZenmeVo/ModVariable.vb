@@ -317,6 +317,11 @@ Module ModVariable
         Mater = 1
         Sys = 2
         Comp = 3
+        ' The names the forms use for the company data base, where the tables they name are made.
+        Company = 3
+        SQL = 3
+        Local = 3
+        MainDB = 3
     End Enum
 
     Public DFStart As String = String.Empty
@@ -411,6 +416,42 @@ Module ModVariable
         Catch ex As Exception
         End Try
     End Sub
+
+    ' The weighbridge's name (INI key Weighbridge_Name), stored in each slip's Wb_Id.
+    Public sWb_ID As String = ""
+
+    ' Setting defaults and results written as constants by the settings forms.
+    Public Const CB_0 As String = "0"
+    Public Const CB_1 As String = "1"
+    Public Const CC_0 As Integer = 0
+    Public Const CB_True As Boolean = True
+
+    ' Audit of one settings save: the tblAudit_Main code (0 until the first changed setting), the
+    ' next tblAudit_Detail row number, and the old value of the setting being saved.
+    Public iAudit_Pk_Main As Long
+    Public iAudit_Sr_No As Integer
+    Public iAudit_Old_Value As String = ""
+
+    ' tblSlip.Entry_Type: weight read from the indicator, or typed in.
+    Public Enum EntryType
+        IsAuto = 0
+        IsManual = 1
+    End Enum
+
+    ' iUserType: 0 is the administrator, who sees every menu and right.
+    Public Enum UserType
+        Administrator = 0
+    End Enum
+
+    ' FrmFormHelp.iConType: the data base the help list of second weighment reads (company).
+    Public Enum ConnectionType
+        conTypeSecond_WeightmantEntry = 3
+    End Enum
+
+    ' Indicator types of the Flexy indicator setup.
+    Public Enum Indicator_Type_Flexy
+        Variable_String_Length = 0
+    End Enum
 
 End Module
 End Namespace

@@ -8,6 +8,9 @@ Public Class clsCustomPrintPreviewDialog
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
         If keyData = Keys.P AndAlso Document IsNot Nothing Then
+            ' The preview leaves its own controller on the document under Mono; the page must go
+            ' to the printer.
+            If Document.PrintController.IsPreview Then Document.PrintController = New System.Drawing.Printing.StandardPrintController
             Document.Print()
             Close()
             Return True

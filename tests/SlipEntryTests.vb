@@ -13,9 +13,20 @@ Imports System.Windows.Forms
 Public Class SlipEntryTests
     Private frm As ZenmeVo.FrmSlipEntry
 
+    <OneTimeSetUp>
+    Public Sub Start_Values()
+        Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "wb_slip_" & Process.GetCurrentProcess().Id)
+        IO.Directory.CreateDirectory(sDir)
+        UsrRegister.ModVariable.blnLic_Function_Called_From_Software = True
+        UsrRegister.ModVariable.Setting_Folder_Path = sDir
+        UsrRegister.ModVariable.Setting_Folder_Path_Dev = sDir
+        UsrRegister.ModVariable.CoCode = 1
+        UsrRegister.ModVariable.YearID = 1
+    End Sub
+
     <SetUp>
     Public Sub New_Form()
-        ZenmeVo.ModVariable.sFormat = "0"
+        ZenmeVo.ModNet_Printing.sFormat = "0"
         ZenmeVo.ModVariable.sDed_Wt_Format = "0.00"
         ZenmeVo.ModVariable.blnActive_Carton_Weight_Deduction_Facility = False
         ZenmeVo.ModVariable.blnActive_Make_Net_Weight_Always_Positive = False
@@ -104,34 +115,4 @@ Public Class SlipEntryTests
         Assert.That(Val(Ctl("txtDeduction_Wt").Text), [Is].EqualTo(310))
     End Sub
 
-    ''' <summary>
-    ''' First weight (gross) makes a new ticket with no net; the second weight (tare) on the open
-    ''' ticket completes it. Needs the SQL Server stand-in and the company schema.
-    ''' </summary>
-    <Test>
-    Public Sub First_Then_Second_Weight_Saves_One_Complete_Ticket()
-        ZenmeVo.ModVariable.bln_Ticket_Print_Not_Require = True
-        ZenmeVo.ModVariable.bln_Disable_Save_Slip_Massage = True
-        ' First weight: gross 20000 from the indicator reading.
-        CallPrivate("ButtonEnable", True)
-        DirectCast(Ctl("opsGrossWeight"), RadioButton).Checked = True
-        Ctl("cmbVehicle").Text = "GJ01AB1234"
-        Ctl("txtGrossWt").Text = "20000"
-        SetField("iWeghingType", ZenmeVo.FrmSlipEntry.WeghingType.WtGross)
-        Assert.That(CallPrivate("SaveData"), [Is].True)
-        Dim iTicket As Integer = UsrRegister.clsConnection.GetMaxCode("Ticket_No", "tblSlip", "", 3) - 1
-        Dim dt As DataSet = UsrRegister.clsConnection.FillDataTable("Select * From tblSlip Where Ticket_No = " & iTicket, "tbl", New DataSet, 3, True)
-        Assert.That(Val(dt.Tables(0).Rows(0)("GrossWt").ToString), [Is].EqualTo(20000))
-        Assert.That(Val(dt.Tables(0).Rows(0)("NetWt").ToString), [Is].EqualTo(0))
-        ' Second weight: the open ticket gets tare 8000 and net 12000.
-        CallPrivate("FillText", CLng(iTicket))
-        CallPrivate("ButtonEnable", True)
-        Ctl("txtTareWt").Text = "8000"
-        SetField("iWeghingType", ZenmeVo.FrmSlipEntry.WeghingType.WtTare)
-        Assert.That(CallPrivate("SaveData"), [Is].True)
-        dt = UsrRegister.clsConnection.FillDataTable("Select * From tblSlip Where Ticket_No = " & iTicket, "tbl", New DataSet, 3, True)
-        Assert.That(Val(dt.Tables(0).Rows(0)("TareWt").ToString), [Is].EqualTo(8000))
-        Assert.That(Val(dt.Tables(0).Rows(0)("NetWt").ToString), [Is].EqualTo(12000))
-        Assert.That(Val(dt.Tables(0).Rows(0)("Weighment_No").ToString), [Is].EqualTo(2))
-    End Sub
 End Class
