@@ -4,9 +4,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' J4: weighment entry (ZenmeVo.FrmSlipEntry) through the form's own routines, run from the point
 ''' after the licence checks (Load / btnSave_Click are not called; SaveData and the calculation
-''' handlers are). DRAFT: needs tests/Tests.vbproj to reference 001_ZenmeVo/src/App.vbproj, and,
-''' for the save tests, the SQL Server stand-in (stubs/SqlServer) on 127.0.0.1 with the company
-''' schema made by the program's own ModDataBase.CreateCompanyDataBaseTable / Create_View.
+''' handlers are).
 ''' Message boxes are counted and closed by a timer, as in MeldeRioTests.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -8,7 +8,6 @@ Imports ZenmeVo
 ''' alike (spaces around it do not count); then the new one logs in and the old one is refused.
 ''' Like AppStartTests, the fixture works on a copy of the program with a database of its own on the
 ''' SQL Server stand-in (127.0.0.1:14330), made by the program's first-run code at the first login.
-''' DRAFT: needs tests/Tests.vbproj to reference 001_ZenmeVo/src/App.vbproj (as AppStartTests).
 ''' Message boxes are recorded and closed by a timer.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

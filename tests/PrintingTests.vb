@@ -6,8 +6,8 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' J10 net print layout (ZenmeVo.FrmNetPrintSetting) and J11 ticket printing (ModNet_Printing,
-''' ModDraft_Printing, ModFrx_Printing) through the program's own routines. DRAFT: needs
-''' tests/Tests.vbproj to reference 001_ZenmeVo/src/App.vbproj; the SQL Server stand-in
+''' ModDraft_Printing, ModFrx_Printing) through the program's own routines. Needs the
+''' SQL Server stand-in
 ''' (stubs/SqlServer) on 127.0.0.1 with the program's own start (ProgramDb); CUPS running with
 ''' the cups-pdf queue as default printer writing to $WB_PDF_DIR (/tmp/wb_pdf); the winspool
 ''' stand-in writing raw jobs to $WB_SPOOL_DIR (/tmp/wb_spool); pdftotext (poppler-utils);

@@ -2,11 +2,10 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' DRAFT (needs the program's connection strings and company schema set up first, e.g. through ModLoad.Load_Starter): J4 save path of the weighment entry (ZenmeVo.FrmSlipEntry) through the form's own routines, run from the point
+''' J4 save path of the weighment entry (ZenmeVo.FrmSlipEntry) through the form's own routines, run from the point
 ''' after the licence checks (Load / btnSave_Click are not called; SaveData and the calculation
-''' handlers are). DRAFT: needs tests/Tests.vbproj to reference 001_ZenmeVo/src/App.vbproj, and,
-''' for the save tests, the SQL Server stand-in (stubs/SqlServer) on 127.0.0.1 with the company
-''' schema made by the program's own ModDataBase.CreateCompanyDataBaseTable / Create_View.
+''' handlers are), on the company database the program's own start makes (ProgramDb) on the SQL
+''' Server stand-in (stubs/SqlServer) on 127.0.0.1.
 ''' Message boxes are counted and closed by a timer, as in MeldeRioTests.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
@@ -15,13 +14,7 @@ Public Class SlipEntrySaveTests
 
     <OneTimeSetUp>
     Public Sub Start_Values()
-        Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "wb_slip_" & Process.GetCurrentProcess().Id)
-        IO.Directory.CreateDirectory(sDir)
-        UsrRegister.ModVariable.blnLic_Function_Called_From_Software = True
-        UsrRegister.ModVariable.Setting_Folder_Path = sDir
-        UsrRegister.ModVariable.Setting_Folder_Path_Dev = sDir
-        UsrRegister.ModVariable.CoCode = 1
-        UsrRegister.ModVariable.YearID = 1
+        ProgramDb.Start_Program_Database()
     End Sub
 
     <SetUp>

@@ -6,9 +6,8 @@ Imports System.Data.SqlClient
 ''' J8: SMS / e-mail. Message building through FrmSMS_Email_Setting's own sample routine, and the
 ''' sending path of the queue rows the weighment entry writes (tblSlip_SMS) to the SMTP and web SMS
 ''' stand-ins. The tries begin behind the SMS licence: the module settings Get_SMS_Email_Setting
-''' loads after the licence check are set here. DRAFT: needs tests/Tests.vbproj to reference
-''' 001_ZenmeVo/src/App.vbproj, the SQL Server stand-in with the company schema (ModDataBase), and
-''' stubs/Smtp and stubs/SmsGateway started on WB_SMTP_PORT / WB_SMS_PORT (2525 / 8089) storing in
+''' loads after the licence check are set here. Needs the SQL Server stand-in with the company
+''' database the program's own start makes (ProgramDb), and stubs/Smtp and stubs/SmsGateway started on WB_SMTP_PORT / WB_SMS_PORT (2525 / 8089) storing in
 ''' $WB_RUN/mail and $WB_RUN/sms.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
@@ -16,6 +15,21 @@ Public Class SmsEmailTests
     Private ReadOnly sRun As String = If(Environment.GetEnvironmentVariable("WB_RUN"), "/tmp/wb_run")
     Private ReadOnly sSmtpPort As String = If(Environment.GetEnvironmentVariable("WB_SMTP_PORT"), "2525")
     Private ReadOnly sSmsPort As String = If(Environment.GetEnvironmentVariable("WB_SMS_PORT"), "8089")
+
+    ''' <summary>
+    ''' One completed ticket of today on the program's database, for the queue and the summary.
+    ''' </summary>
+    <OneTimeSetUp>
+    Public Sub One_Completed_Ticket()
+        ProgramDb.Start_Program_Database()
+        Dim Cmd As New SqlCommand(" Insert Into tblSlip (SlipCode, WeighType, Vehicle_No, GrossWt, TareWt, NetWt, GrossDate, GrossTime, TareDate, TareTime, " &
+            " Net_Date, Net_Time, Weighment_No, Is_Ticket_Complate, Is_Deleted, CoCode, YearID) " &
+            " Values (1, 1, 'GJ01AB1234', 20000, 8000, 12000, @Date, '10:00:00', @Date, '11:00:00', @Date, '11:00:00', 2, 1, 0, @CoCode, @YearID) ")
+        Cmd.Parameters.AddWithValue("@Date", Now.Date)
+        Cmd.Parameters.AddWithValue("@CoCode", UsrRegister.ModVariable.CoCode)
+        Cmd.Parameters.AddWithValue("@YearID", UsrRegister.ModVariable.YearID)
+        UsrRegister.clsConnection.Excute_SP(Cmd, 3, True)
+    End Sub
 
     <SetUp>
     Public Sub Settings_Behind_The_Licence()

@@ -5,16 +5,16 @@ Imports System.Windows.Forms
 ''' J7 system settings (ZenmeVo.FrmSystemSetting) and J9 CCTV settings (ZenmeVo.FrmCCTV_Setting,
 ''' ModCCTV, clsCCTV) through the forms' own routines: a control the user changed is marked by its
 ''' handler, Save_Setting / Setting_Save write it, and a new form shows it again through
-''' Refresh_Setting / Setting_Refresh. DRAFT: needs tests/Tests.vbproj to reference
-''' 001_ZenmeVo/src/App.vbproj, the SQL Server stand-in (stubs/SqlServer) on 127.0.0.1 with the
+''' Refresh_Setting / Setting_Refresh. Needs the company database the program's own start makes
+''' (ProgramDb) on the SQL Server stand-in (stubs/SqlServer) on 127.0.0.1, with the
 ''' company schema made by ModDataBase (tblCompany_Setting, tblCCTV_Setting), the kernel32 INI
 ''' stand-in, MONO_IOMAP=all, and for the snapshot test stubs/Camera started on WB_CAMERA_PORT
-''' (18000) with the HCNetSDK stand-in mapped by the App's dllmap.
+''' (8000, as .ci/standins starts it) with the HCNetSDK stand-in mapped by the App's dllmap.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class SystemSettingTests
     Private sRoot As String
-    Private ReadOnly iCamera_Port As Integer = CInt(If(Environment.GetEnvironmentVariable("WB_CAMERA_PORT"), "18000"))
+    Private ReadOnly iCamera_Port As Integer = CInt(If(Environment.GetEnvironmentVariable("WB_CAMERA_PORT"), "8000"))
 
     <SetUp>
     Public Sub Clean_Settings()

@@ -4,6 +4,7 @@ Imports System.IO
 ''' Fixture code shared by the test classes whose jobs read and write the company database: the
 ''' program's own start (ModLoad.Load_Starter) on a copy of the program files with a database of
 ''' its own on the SQL Server stand-in, which gives the connection strings, schema and default data.
+''' Set up as My.Application's Startup does (company 1, year 1) with the paths on the program copy.
 ''' </summary>
 Public Module ProgramDb
     Private sDir As String = ""
@@ -26,8 +27,18 @@ Public Module ProgramDb
         UsrRegister.ModVariable.Setting_Folder_Path_Dev = sDir
         UsrRegister.ModVariable.sSection_Name = "WB_2_11"
         UsrRegister.ModVariable.sSection_Name_DEV = "WB_2_11"
+        UsrRegister.ModVariable.CoCode = 1
+        UsrRegister.ModVariable.YearID = 1
         ZenmeVo.ModVariable.sIniPath = sIni
+        ' The first-run code reads Script\*.sql beside the running program (Application.StartupPath),
+        ' which in the test process is NUnit's agent folder, not the program copy: they are put there.
+        Dim sScript As String = Path.Combine(Windows.Forms.Application.StartupPath, "Script")
+        Directory.CreateDirectory(sScript)
+        For Each f As String In Directory.GetFiles(Path.Combine(sDir, "Script"))
+            File.Copy(f, Path.Combine(sScript, Path.GetFileName(f)), True)
+        Next
         ZenmeVo.ModLoad.Load_Starter()
+        ZenmeVo.ModVariable.ReportPath = Path.Combine(sDir, "Reports") & Path.DirectorySeparatorChar
         Return sDir
     End Function
 End Module
