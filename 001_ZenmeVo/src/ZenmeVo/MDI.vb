@@ -42,9 +42,8 @@ Public Class MDI
     Private Sub MDI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim objAppSetting As New clsApplicationSetting
-            ' The company's settings (read again now the company is known) and this PC's INI keys
-            ' set the program's variables (Get_Setting_Variables); then the keyboard language.
-            FillDsGlobalMaster()
+            ' The settings were read by the start (ModLoad.Load_Starter: FillDsGlobalMaster, with
+            ' CoCode set at the application's Startup); here the keyboard language.
             Get_Language()
             iMDI_ToolStrip = TL
             iMDI_Statusbar = StatusBar
