@@ -141,6 +141,50 @@ Public Class SystemSettingTests
             Assert.That(Ctl(frm2, "txtLable_On_Duplicate_Print").Text, [Is].EqualTo("Driver's Copy"))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The per-PC settings Save_Local_Setting writes to this PC's INI section come back through
+    ''' Refresh_Local_Setting.
+    ''' </summary>
+    <Test>
+    Public Sub Local_Setting_Is_Saved_In_The_Ini_And_Shown_Again()
+        Dim sBackup As String = Path.Combine(sRoot, "backup")
+        Dim frm As New ZenmeVo.FrmSystemSetting
+        Click_Check(frm, "chk_Auto_Backup_Database_Facility", True)
+        Type_Text(frm, "txt_Auto_Backup_Destination_Path", sBackup)
+        CallPrivate(frm, "Save_Local_Setting")
+        frm.Dispose()
+        Using frm2 As New ZenmeVo.FrmSystemSetting
+            CallPrivate(frm2, "Refresh_Local_Setting")
+            Assert.That(CType(Ctl(frm2, "chk_Auto_Backup_Database_Facility"), CheckBox).Checked, [Is].True)
+            Assert.That(Ctl(frm2, "txt_Auto_Backup_Destination_Path").Text, [Is].EqualTo(sBackup))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The LED display test frame: the line text is cut to 25 characters and framed with the board's
+    ''' address (stubs/LedDisplay on the PTY .ci/standins opens); an empty address sends nothing.
+    ''' </summary>
+    <Test>
+    Public Sub Led_Frame_Reaches_The_Display_Cut_To_25_Characters()
+        Dim sRun As String = If(Environment.GetEnvironmentVariable("WB_RUN"), "/tmp/wb_run")
+        Dim sState As String = Path.Combine(sRun, "led_display.txt.state")
+        Dim objLED As New ZenmeVo.clsLED_Dislay
+        Assert.That(objLED.OpenComPort(Path.Combine(sRun, "led_app"), False), [Is].True)
+        Try
+            objLED.sL2 = "WT:12340 KG  GROSS  VEHICLE MH12"
+            Assert.That(objLED.Send_Line_2(""), [Is].False)
+            Assert.That(objLED.Send_Line_2("T8"), [Is].True)
+        Finally
+            objLED.ClosePort(False)
+        End Try
+        Dim sExpected As String = "T8 L2 |WT:12340 KG  GROSS  VEHIC|"
+        For i As Integer = 1 To 30
+            If File.Exists(sState) AndAlso File.ReadAllText(sState).Contains(sExpected) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.That(File.ReadAllText(sState), Does.Contain(sExpected))
+    End Sub
 #End Region
 
 #Region "CCTV setting (J9)"

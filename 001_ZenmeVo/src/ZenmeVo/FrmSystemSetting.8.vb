@@ -254,6 +254,15 @@ Partial Public Class FrmSystemSetting
         Verify_Today_Password = objPwD.blPassAuthorise
         objPwD = Nothing
     End Function
+
+    ''' <summary>
+    ''' The gate of a screen that asks for today's password once per opening of this form: True when
+    ''' blnVerified is already set, else asks and keeps the answer in blnVerified.
+    ''' </summary>
+    Private Function Today_Password_Given(ByRef blnVerified As Boolean) As Boolean
+        If blnVerified = False Then blnVerified = Verify_Today_Password()
+        Return blnVerified
+    End Function
 #End Region
 
 #Region "Changed Setting Flags"
@@ -426,10 +435,7 @@ Partial Public Class FrmSystemSetting
     Private Sub btnDesign_Print_Click(sender As Object, e As EventArgs) Handles btnDesign_Print.Click
         Try
             If cmbPrinting_Type.SelectedIndex = 4 Then
-                If blnFrx_is_verifyed_with_today_password = False Then
-                    blnFrx_is_verifyed_with_today_password = Verify_Today_Password()
-                    If blnFrx_is_verifyed_with_today_password = False Then Exit Sub
-                End If
+                If Today_Password_Given(blnFrx_is_verifyed_with_today_password) = False Then Exit Sub
                 Dim lTicket_No As Long = Val(InputBox(" Please Enter Ticket_No : - ", " Design Ticket_No....", 0))
                 If lTicket_No = 0 Then Exit Sub
                 sPrint_Report_Name = cmbPrint_Report_Name.Text
@@ -448,10 +454,7 @@ Partial Public Class FrmSystemSetting
 
     Private Sub btnUDF_Setting_Click(sender As Object, e As EventArgs) Handles btnUDF_Setting.Click
         Try
-            If blnUDF_Field_Form_Verify_With_today_password = False Then
-                blnUDF_Field_Form_Verify_With_today_password = Verify_Today_Password()
-                If blnUDF_Field_Form_Verify_With_today_password = False Then Exit Sub
-            End If
+            If Today_Password_Given(blnUDF_Field_Form_Verify_With_today_password) = False Then Exit Sub
             Dim ofrm As New FrmUDF_Setting
             ofrm.ShowDialog()
             ofrm = Nothing
@@ -462,10 +465,7 @@ Partial Public Class FrmSystemSetting
 
     Private Sub btnUpdate_Resource_File_Click(sender As Object, e As EventArgs) Handles btnUpdate_Resource_File.Click
         Try
-            If blnUpdate_Resource_File_Verify_With_today_password = False Then
-                blnUpdate_Resource_File_Verify_With_today_password = Verify_Today_Password()
-                If blnUpdate_Resource_File_Verify_With_today_password = False Then Exit Sub
-            End If
+            If Today_Password_Given(blnUpdate_Resource_File_Verify_With_today_password) = False Then Exit Sub
             Dim ofrm As New FrmUpdate_Resource_File
             ofrm.ShowDialog()
             ofrm = Nothing
@@ -476,10 +476,7 @@ Partial Public Class FrmSystemSetting
 
     Private Sub btnAPI_Interface_Click(sender As Object, e As EventArgs) Handles btnAPI_Interface.Click
         Try
-            If blnAPI_Interface_Form_Verify_With_today_password = False Then
-                blnAPI_Interface_Form_Verify_With_today_password = Verify_Today_Password()
-                If blnAPI_Interface_Form_Verify_With_today_password = False Then Exit Sub
-            End If
+            If Today_Password_Given(blnAPI_Interface_Form_Verify_With_today_password) = False Then Exit Sub
             Dim ofrm As New FrmInsert_Query
             ofrm.iWeight_Transfer_In = Val(GetSettingValues("Weight_Transfer_In", 0))
             ofrm.ShowDialog()
