@@ -126,7 +126,9 @@ Module ModMain
                 clsMain_Obj.Interface_Clear()
             End If
 
-            objFormCol.Remove(iFormKey)
+            ' Toolbar Exit calls this and then closes the form, whose FormClosing calls it again:
+            ' the entry is removed only while it is there.
+            If objFormCol(iFormKey) IsNot Nothing Then objFormCol.Remove(iFormKey)
             objDataMani.ToolButtonEnableDisable("TLTrue", 0, 0, clsMain_Obj)
             ' Setting PkVal back to 0 makes Delete and record positioning treat no record as
             ' selected.
@@ -353,6 +355,8 @@ Module ModMain
                         ' If the insert fails, the form keeps its entered data and the mode is not
                         ' changed.
                         If objDataMani.InsertDataSave(objClsMnObj, CFrm) = False Then
+                            ' A refused insert (empty or duplicate field) has set the cancel flag.
+                            HandelCancelEvent = False
                             GoTo Handel_Exit
                         End If
                         If HandelCancelEvent = True Then
@@ -376,6 +380,7 @@ Module ModMain
                         objClsMnObj.On_Begin_Edit()
 
                         If HandelCancelEvent = True Then
+                            HandelCancelEvent = False
                             GoTo Handel_Exit
                         End If
 

@@ -1389,7 +1389,7 @@ EndVal:
                         End If
 
                         If Me.Item(i).pCheckEmpty = True Then
-                            If StrFldVal = "" Then
+                            If StrFldVal = "" Or StrFldVal = "''" Then
                                 MsgBox(StrFldName & " Field Not Allowed")
                                 Return ""
                             End If
