@@ -130,7 +130,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub Weighbridge_Name_Is_Saved_Once()
+    Public Sub Weighbridge_Name_Is_Saved_Once_And_Exit_Gives_Back_The_Main_Toolbar()
         Dim frm As FrmWB = Open(New FrmWB, 213)
         For i As Integer = 1 To 2
             frm.txtWB_Name.Text = "WB-East"
@@ -138,6 +138,11 @@ Public Class MasterDataTests
         Next
         Assert.That(lMsg, [Is].EqualTo(New String() {"Data Saved", "WB_Name Duplicate Value Not Allowed"}))
         Assert.That(Count("tblWB", "WB_Name = 'WB-East'"), [Is].EqualTo(1))
+        ' The form has its own toolbar: the main one is off while it is open and on again after.
+        Assert.That(frmMDI.TL.Items("TLSave").Enabled, [Is].False)
+        ModMain.ToolClickHandel("TLExit")
+        Assert.That(frm.IsDisposed, [Is].True)
+        Assert.That(frmMDI.TL.Items("TLSave").Enabled, [Is].True)
     End Sub
 
     <Test>
@@ -151,6 +156,35 @@ Public Class MasterDataTests
             UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblField_Setting Set Field_Text = 'Party_Name' Where Field_Name = 'Party_Name' ", 3, True)
         End Try
     End Sub
+
+    <Test>
+    Public Sub Company_Details_Are_Saved_And_Written_To_The_Detail_File()
+        ' The form's Load ends the program at the licence check (no key here): the job begins
+        ' behind it, with the routines Load runs after the check.
+        Using frm As New FrmCompanyMaster
+            CallPrivate(frm, "FillDs")
+            CallPrivate(frm, "Navigatore", "TLFirst")
+            Assert.That(frm.txtCoCode.Text, [Is].EqualTo("1"))
+            frm.txtCompanyName.Text = "Patil Sugar Works"
+            frm.txtPlantID.Text = "PL-7"
+            frm.txtCity.Text = "Satara"
+            CallPrivate(frm, "Navigatore", "TLSave")
+            Assert.That(lMsg.Last(), [Is].EqualTo("Data Save"))
+            Assert.That(UsrRegister.clsConnection.RecordExist(" Select Count(*) From tblCompany Where CoCode = 1 And CompName = 'Patil Sugar Works' And PlantID = 'PL-7' ", 2, True), [Is].EqualTo(1))
+
+            Dim sFile As String = Path.Combine(Application.StartupPath, Now.Date.ToString("yyyyMMdd") & "-Patil Sugar Works.txt")
+            CallPrivate(frm, "btnGenerate_File_Click", frm.btnGenerate_File, EventArgs.Empty)
+            Try
+                Assert.That(File.ReadAllText(sFile), Does.Contain("Company Name = Patil Sugar Works").And.Contain("PlantID = PL-7").And.Contain("City = Satara"))
+            Finally
+                File.Delete(sFile)
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function CallPrivate(ByVal frm As Object, ByVal sName As String, ParamArray args() As Object) As Object
+        Return frm.GetType().GetMethod(sName, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, args)
+    End Function
 
     ''' <summary>What FormShow does with the form GetForm makes: an MDI child, FormKey set, shown.</summary>
     Private Function Open(Of T As Form)(ByVal frm As T, ByVal iKey As Integer) As T

@@ -14,6 +14,11 @@ Public Class FrmWB
         clsMn.Tool_True_False(False)
     End Sub
 
+    Private Sub FrmWB_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The main toolbar, switched off while this form is active, is switched on again.
+        clsMn.Tool_True_False(True)
+    End Sub
+
     Private Sub FrmWB_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode >= System.Windows.Forms.Keys.Divide And e.KeyCode <= System.Windows.Forms.Keys.F12) Or e.KeyCode = Keys.Escape Then
             getFunctionKey(e)
