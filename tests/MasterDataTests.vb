@@ -98,7 +98,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub Vehicle_Steps_Refuses_An_Empty_Number_On_Update_Deletes_And_Exits()
+    Public Sub Vehicle_Steps_Is_Updated_With_Audit_Refuses_An_Empty_Number_Deletes_And_Exits()
         Dim frm As FrmVehicleMaster = Open(New FrmVehicleMaster, 205)
         For Each s As String In {"MH12AB1234", "MH14CD5678"}
             frm.txtVehicle_No.Text = s
@@ -110,6 +110,15 @@ Public Class MasterDataTests
         ModMain.ToolClickHandel("TLNext")
         Assert.That(frm.txtVehicle_No.Text, [Is].EqualTo("MH14CD5678"))
         Dim iKey As Integer = CInt(Val(frmMDI.StatusBar.Items("PkVal").Text))
+
+        ' With the audit setting on, an update writes what changed.
+        ModVariable.bln_Is_Audit_Require = True
+        frm.txtTareWt.Text = "9000"
+        ModMain.ToolClickHandel("TLSave")
+        ModVariable.bln_Is_Audit_Require = False
+        Assert.That(lMsg.Last(), [Is].EqualTo("Data Updated"))
+        Assert.That(Count("tblVehicle_Master", "Vehicle_Code = " & iKey & " And TareWeight = 9000"), [Is].EqualTo(1))
+        Assert.That(Count("tblAudit_Main A Inner Join tblAudit_Detail D On A.Audit_Code = D.Audit_Code", "A.Audit_Type = 'Edited' And A.Key_Code = " & iKey & " And D.Old_Value = '8500' And D.New_Value = '9000'"), [Is].EqualTo(1))
 
         frm.txtVehicle_No.Text = ""
         ModMain.ToolClickHandel("TLSave")
@@ -154,6 +163,36 @@ Public Class MasterDataTests
             Assert.That(frm.Text, [Is].EqualTo("Customer(Party Name)"))
         Finally
             UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblField_Setting Set Field_Text = 'Party_Name' Where Field_Name = 'Party_Name' ", 3, True)
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub With_Rights_Applied_Each_Master_Form_Checks_The_Users_Own_Rights_On_It()
+        ' A user (type 1, code 7) who may add items but not parties, and the setting that applies
+        ' the rights.
+        For Each s As String In {"(1, 7, 'FrmItemMaster', 201, 1)", "(2, 7, 'FrmPartyMaster', 202, 0)"}
+            UsrRegister.clsConnection.ExicuteNoneQuery(" Insert Into tblUser_Right (UsrRightCode, UsrRightUsrCode, UsrRightFormName, FormKey, RightAdd) Values " & s, 3, True)
+        Next
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Insert Into tblCompany_Setting (SettingName, SettingValue, CoCode) Values ('ChkApplyUserRightAddEditDelete', '1', 1) ", 3, True)
+        ModFunction.FillDsGlobalMaster()
+        UsrRegister.ModVariable.iUserType = 1
+        UsrRegister.ModVariable.UserID = 7
+        ModMain.clsMn.Fill_User_Right_Data_Set()
+        ModMain.clsMn.GetUserRight(0)
+        Try
+            Save_Item(Open(New FrmItemMaster, 201), "IT09", "Jaggery")
+            Assert.That(Count("tblItem_Master", "Item_Code_No = 'IT09'"), [Is].EqualTo(1))
+            Dim frm As FrmPartyMaster = Open(New FrmPartyMaster, 202)
+            frm.txtParty_Code_No.Text = "PA09"
+            frm.txtParty_Name.Text = "Kale Transport"
+            ModMain.ToolClickHandel("TLSave")
+            Assert.That(lMsg.Last(), [Is].EqualTo("You Have No Right to Add "))
+            Assert.That(Count("tblParty_Master", "Party_Code_No = 'PA09'"), [Is].EqualTo(0))
+        Finally
+            UsrRegister.ModVariable.iUserType = 0
+            UsrRegister.ModVariable.UserID = 1
+            UsrRegister.clsConnection.ExicuteNoneQuery(" Delete From tblCompany_Setting Where SettingName = 'ChkApplyUserRightAddEditDelete' ", 3, True)
+            ModFunction.FillDsGlobalMaster()
         End Try
     End Sub
 

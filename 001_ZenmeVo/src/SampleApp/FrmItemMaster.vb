@@ -14,6 +14,8 @@ Public Class FrmItemMaster
         ' Runs on every activation, not only on load, so FormKey is set back to this form's key
         ' each time it regains focus.
         FormKey = iFormKey
+        ' The user's rights on this form are what the toolbar commands check.
+        clsMn.GetUserRight(CInt(iFormKey))
     End Sub
 
     Private Sub FrmItemMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -13,6 +13,8 @@ Public Class FrmPartyMaster
 
     Private Sub FrmPartyMaster_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         FormKey = CInt(iFormKey)
+        ' The user's rights on this form are what the toolbar commands check.
+        clsMn.GetUserRight(CInt(iFormKey))
     End Sub
 
     Private Sub FrmPartyMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -20,6 +20,8 @@ Public Class FrmVehicleMaster
     Private Sub FrmVehicleMaster_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Resets the shared FormKey each time this form gains focus, so shared handlers act on it.
         FormKey = iFormKey
+        ' The user's rights on this form are what the toolbar commands check.
+        clsMn.GetUserRight(CInt(iFormKey))
     End Sub
 
     Private Sub FrmVehicleMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
