@@ -8,7 +8,8 @@ Imports ZenmeVo
 ''' ModMain.ToolClickHandel runs the toolbar command (TLSave, TLSearch, TLFirst, TLNext, TLDelete,
 ''' TLExit) through clsMain on the company database the program's own start makes (ProgramDb) on
 ''' the SQL Server stand-in. Message boxes are recorded and answered (Yes) by a timer; the search
-''' dialog (FrmFormHelp) is filtered and picked the way Enter on its grid picks.
+''' dialog (FrmFormHelp) is filtered and picked the way Enter on its grid picks. The company master,
+''' whose Load stops at the licence check (no key here), is tried behind it with its own routines.
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class MasterDataTests
