@@ -246,6 +246,11 @@ Partial Module ModFunction
             iTare_Tolerance_Diff_Check_WT = Val(GetSettingValues("Tare_Tolerance_Diff_Check_WT", "500"))
             blnActive_Supplier_Wt_Facility = Val(GetSettingValues("Active_Supp_Wt_Deduction_Facility", "0")) <> 0
             iSupplier_Wt_Deduction_From = Val(GetSettingValues("Supp_Wt_Deduction_From", "0"))
+            blnActive_Bardan_Weight_Deduction_Facility = Val(GetSettingValues("Active_Bardan_Weight_Deduction_Facility", "0")) <> 0
+            blnActive_Bardan_Qty_Per_Bardan_Wt = Val(GetSettingValues("Active_Bardan_Qty_Per_Bardan_Wt", "0")) <> 0
+            sDed_Wt_Format = GetSettingValues("Ded_Wt_Format", "####.00")
+            blnActive_Price_And_Amount_Facility = Val(GetSettingValues("Active_Price_And_Amount_Facility", "0")) <> 0
+            blnActive_No_Of_Bag_And_Average_Weight_Facility = Val(GetSettingValues("Active_No_Of_Bag_And_Average_Weight_Facility", "0")) <> 0
             blnActive_Second_Weight_Print_in_Same_Paper_Dordarel = Val(GetSettingValues("Active_Second_Weight_Print_in_Same_Paper_Dordarel", "0")) <> 0
             sExport_Report_Name = GetSettingValues("Export_Report_Name", "Company_Customize_Slip_CCTV.rpt")
             blnActive_Disable_to_Save_MAC_ID = Val(GetSettingValues("Active_Disable_to_Save_MAC_ID", "0")) <> 0
@@ -325,6 +330,8 @@ Partial Module ModFunction
                 If IsDate(sTime_Interval) Then iTimeInterval = Val(Format(CDate(sTime_Interval), "yyyyMMdd"))
             End With
             objAppSetting = Nothing
+            ' The weight file / ERP export settings (ModExp_File).
+            Load_Exp_File_Setting()
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source)
         End Try
