@@ -97,10 +97,11 @@ Public Class FrmSplashScreen
             UserName = DwLogin.Item(0)("UsrName")
             iUserType = DwLogin.Item(0)("UsrType")
             UserID = DwLogin.Item(0)("UsrCode")
-            ' The ticket actions this user may take in the weighment entry (tblUser_Master).
+            ' The ticket actions and manual weight this user may take in the weighment entry (tblUser_Master).
             Active_Edit_Tk = CBool(If(IsDBNull(DwLogin.Item(0)("Active_Edit")), False, DwLogin.Item(0)("Active_Edit")))
             Active_Delete_TK = CBool(If(IsDBNull(DwLogin.Item(0)("Active_Delete")), False, DwLogin.Item(0)("Active_Delete")))
             Active_Print_TK = CBool(If(IsDBNull(DwLogin.Item(0)("Active_Print")), False, DwLogin.Item(0)("Active_Print")))
+            blnUser_Active_Manual_Weight_Entry = CBool(If(IsDBNull(DwLogin.Item(0)("Active_Manual_Weight_Entry")), False, DwLogin.Item(0)("Active_Manual_Weight_Entry")))
 
             iLogn_Status = True
             Me.Hide()
