@@ -441,35 +441,19 @@ Namespace ZenmeVo
         Public Function Get_Image_Path(ByVal sFile_Name As String) As Boolean
             Dim Result As Boolean = False, Image_File As String = ""
             Try
-                Dim strpath As String, FName As String, FFname As String, FDest As String
-                ' The first file found in the temp folder is taken as the new snapshot and renamed
-                ' to sFile_Name. Every file still in the temp folder is then moved to
-                ' sCCTV_Folder_Path.
-                If Directory.Exists(sCCTV_Folder_Path_Temp) = True Then
-                    For Each TmpFile As String In Directory.GetFiles(sCCTV_Folder_Path_Temp)
-                        strpath = TmpFile
-                        If System.IO.File.Exists(strpath) Then
-                            Image_File = strpath.Substring(InStrRev(strpath, "\", , CompareMethod.Text), Len(strpath) - InStrRev(strpath, "\", , CompareMethod.Text))
-                            Exit For
-                        End If
-                    Next
-                End If
-                ' Folder paths are joined by plain concatenation, so both CCTV folder settings
-                ' must end with a backslash.
-                Image_File = sCCTV_Folder_Path_Temp & Image_File
-                FFname = sCCTV_Folder_Path_Temp & sFile_Name
-                Rename(Image_File, FFname)
+                Dim FFname As String
+                ' Each camera's finished snapshot tmp<n>.jpg in the temp folder goes to
+                ' sCCTV_Folder_Path under the ticket's file name with [Cam1] made [Cam<n>], the
+                ' names the weighment entry records with the ticket. Folder paths are joined by
+                ' plain concatenation, so both CCTV folder settings must end with a backslash.
                 If Directory.Exists(sCCTV_Folder_Path) = True Then
-                    For Each FFile As String In Directory.GetFiles(sCCTV_Folder_Path_Temp)
-                        FName = FFile
-                        If System.IO.File.Exists(FName) = True Then
-                            FDest = String.Empty
-                            FDest = System.IO.Path.GetFileName(FName)
-                            FFname = String.Empty
-                            FFname = sCCTV_Folder_Path & FDest
+                    For iCam As Integer = 1 To 4
+                        Image_File = sCCTV_Folder_Path_Temp & "tmp" & iCam & ".jpg"
+                        If System.IO.File.Exists(Image_File) = True Then
+                            FFname = sCCTV_Folder_Path & sFile_Name.Replace("[Cam1]", "[Cam" & iCam & "]")
                             ' File.Move throws if the destination already exists. The function
                             ' then returns False, and any files already moved stay moved.
-                            System.IO.File.Move(FName, FFname)
+                            System.IO.File.Move(Image_File, FFname)
                         End If
                     Next
                 End If

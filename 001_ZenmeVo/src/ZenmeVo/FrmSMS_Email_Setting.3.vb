@@ -204,8 +204,8 @@ L1:
     End Sub
     Private Sub cmbWeb_SMS_Provider_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbWeb_SMS_Provider.SelectedIndexChanged
         grp_sub_Web_SMS_General.Visible = False
-        ' The general web SMS panel applies only to provider 0.
-        If cmbWeb_SMS_Provider.SelectedIndex = 0 Then
+        ' The general web SMS panel applies only to provider 0 of the web path.
+        If cmbWeb_SMS_Provider.SelectedIndex = 0 And cmbSend_SMS_By_Dongle_Or_Web.SelectedIndex <> 0 Then
             grp_sub_Web_SMS_General.Visible = True
         End If
     End Sub

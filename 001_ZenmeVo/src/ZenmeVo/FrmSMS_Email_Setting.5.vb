@@ -329,15 +329,17 @@ Partial Public Class FrmSMS_Email_Setting
     Private Sub btnSend_Test_Mail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend_Test_Mail.Click
         Try
             Setting_Save()
-            Get_SMS_Email_Setting()
 
             If txtFrom_Email_ID.Text = "" Then MsgBox("Enter From Email ID.") : Exit Sub
             If txtEmail_User_Name.Text = "" Then MsgBox("Enter User Name.") : Exit Sub
             If txtEmail_Password.Text = "" Then MsgBox("Enter Password.") : Exit Sub
             If txtEmail_SMTP.Text = "" Then MsgBox("Enter SMTP.") : Exit Sub
             If txtEmail_Port.Text = "" Then MsgBox("Enter Port No.") : Exit Sub
+            ' The test takes the server typed on the form, as the test SMS takes its port.
+            sFrom_Email = txtFrom_Email_ID.Text : sUser_Name = txtEmail_User_Name.Text : sPass = txtEmail_Password.Text
+            sSMTP = txtEmail_SMTP.Text : sPort = txtEmail_Port.Text : sEnableSsl = chkEmail_EnableSsl.Checked
 
-            Dim sTo As String = clsEmail_Sender.Get_EmailID(Email_ID_Type.Both)
+            Dim sTo As String = clsEmail_Sender.Get_EmailID(Email_ID_Type.Ticket)
             If sTo = "" Then MsgBox("Enter To Email ID.") : Exit Sub
 
             Dim sError As String = ""

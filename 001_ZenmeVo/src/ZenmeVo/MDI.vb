@@ -59,6 +59,8 @@ Public Class MDI
             ' This PC sends the queued SMS and e-mails in the background when its setting says so.
             Get_SMS_Email_Setting()
             If blnSend_Email_In_This_PC Then oSMS_Email_Worker = New clsSMS_Email_Background_Worker(AddressOf Show_SMS_Email_Status, 60000UI, False)
+            ' The camera settings (and the camera login), as the CCTV setting's Save loads them.
+            Get_CCTV_Loading_Setting()
         Catch ex As Exception
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try

@@ -39,7 +39,7 @@ Module ModCCTV
     ''' The path is built from the startup folder when the module is first used, so it always sits
     ''' beside the executable.
     ''' </summary>
-    Public sCCTV_Folder_Path_Temp_anti_theft As String = Application.StartupPath & "\CCTV_Temp_Anti\"
+    Public sCCTV_Folder_Path_Temp_anti_theft As String = IO.Path.Combine(Application.StartupPath, "CCTV_Temp_Anti") & IO.Path.DirectorySeparatorChar
 
     Public iCCTV_Connectivity_Type As CCTV_Connectivity_Type = CCTV_Connectivity_Type.DVR
     Public Enum CCTV_Connectivity_Type

@@ -134,7 +134,9 @@ Module ModVariable
     ''' optional parts on.
     ''' </summary>
     Public sIni_xFacility As String = Application.StartupPath + "\XFacility.xml"
-    Public sCCTV_Folder_Path_Temp As String = Application.StartupPath + "\CCTV Temp Image\"
+    ' Joined with the system's separator: the snapshots are written by Bitmap.Save, whose file name
+    ' goes to the native image library as it is (no backslash mapping under Mono).
+    Public sCCTV_Folder_Path_Temp As String = IO.Path.Combine(Application.StartupPath, "CCTV Temp Image") & IO.Path.DirectorySeparatorChar
     Public DsDraftField As DataSet
     Public DsDraftTmp As DataSet
     Public DwDraftTmp As DataView

@@ -63,12 +63,30 @@ Public Class clsSMS_Email_Background_Worker
             End If
             If blnActive_Email_Sending_Facility Then Send_Pending_Email()
             If blnActive_SMS_Sending_Facility Then Send_Pending_SMS()
+            Delete_Sent_Rows()
             Send_Daily_Summary_If_Due()
         Catch ex As Exception
             Mail_SMS_Log_Write(ex.Message)
         Finally
             blnBusy = False
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sent rows leave the queue by the rule the settings load uses (Get_SMS_Email_Setting): with
+    ''' both services active a row goes when both of its statuses are set.
+    ''' </summary>
+    Private Sub Delete_Sent_Rows()
+        If blnSend_Email_In_This_PC = False Then Exit Sub
+        Dim Sql As String = ""
+        If blnActive_Email_Sending_Facility And blnActive_SMS_Sending_Facility Then
+            Sql = " Delete From tblSlip_SMS Where Sending_Status = " & TrueValue & " And Sending_Status_SMS = " & TrueValue & " "
+        ElseIf blnActive_Email_Sending_Facility Then
+            Sql = " Delete From tblSlip_SMS Where Sending_Status = " & TrueValue & " "
+        ElseIf blnActive_SMS_Sending_Facility Then
+            Sql = " Delete From tblSlip_SMS Where Sending_Status_SMS = " & TrueValue & " "
+        End If
+        If Sql <> "" Then clsConnection.ExicuteNoneQuery_SMS(Sql, 3, False)
     End Sub
 
     ''' <summary>
