@@ -148,4 +148,60 @@ Public Class SmsEmailTests
         ZenmeVo.ModSMS_Email.Get_SMS_Email_Setting()
         Assert.That(ZenmeVo.ModSMS_Email.sSMTP, [Is].EqualTo(""))
     End Sub
+
+    ''' <summary>
+    ''' A receiver address the mail cannot carry is reported back and no mail leaves.
+    ''' </summary>
+    <Test>
+    Public Sub A_Bad_Receiver_Address_Is_Reported()
+        Dim dStart As Date = Now.AddSeconds(-1)
+        Dim sError As String = ""
+        Assert.That(ZenmeVo.clsEmail_Sender.Send_Email("office@example.com;bad address@@example", "Test Mail", "Test", "", sError), [Is].False)
+        Assert.That(sError, [Is].Not.Empty)
+        Threading.Thread.Sleep(500)
+        Assert.That(Directory.GetFiles(Path.Combine(sRun, "mail")).Where(Function(f) File.GetLastWriteTime(f) >= dStart), [Is].Empty)
+    End Sub
+
+    ''' <summary>
+    ''' On the PC that sends, a row whose mail and SMS are both sent leaves the queue (the pending
+    ''' list) in the same pass.
+    ''' </summary>
+    <Test>
+    Public Sub Sent_Rows_Leave_The_Queue_On_The_Sending_Pc()
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Delete From tblSlip_SMS ", 3, True)
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Insert Into tblSlip_SMS (Ticket_No, Vehicle_No, NetWt, Sending_Status, Sending_Status_SMS, CoCode) Select Top 1 Ticket_No, Vehicle_No, NetWt, 0, 0, CoCode From View_Slip_ALL ", 3, True)
+        ZenmeVo.ModSMS_Email.blnSend_Email_In_This_PC = True
+        Try
+            Dim oWorker As New ZenmeVo.clsSMS_Email_Background_Worker(Nothing, 60000UI, True)
+            oWorker.Send_Pending_SMS_Email()
+        Finally
+            ZenmeVo.ModSMS_Email.blnSend_Email_In_This_PC = False
+        End Try
+        Assert.That(Run(" Select * From tblSlip_SMS ").Rows.Count, [Is].EqualTo(0))
+    End Sub
+
+    ''' <summary>
+    ''' The dongle path: the SMS goes by AT commands to the GSM modem stand-in on COM9 (its PTY),
+    ''' which stores it with the receiver and the text.
+    ''' </summary>
+    <Test>
+    Public Sub Sms_Goes_Through_The_Gsm_Modem()
+        ' The port name is opened in the current folder, where COM9 leads to the modem's PTY.
+        Dim sFolder As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = sRun
+        Diagnostics.Process.Start("ln", "-sfn gsm_app COM9").WaitForExit()
+        ZenmeVo.ModSMS_Email.iComp = 9
+        ZenmeVo.ModSMS_Email.iBuadRate = 9600
+        Dim dStart As Date = Now.AddSeconds(-1)
+        Dim sError As String = ""
+        Dim oWorker As New ZenmeVo.clsSMS_Email_Background_Worker(Nothing, 60000UI, True)
+        Try
+            Assert.That(oWorker.SMS_Sending_By_Dongle("9811111111", "Ticket 5 Net 1200", sError), [Is].True, sError)
+        Finally
+            Environment.CurrentDirectory = sFolder
+        End Try
+        Dim sSent As String = Files_After(Path.Combine(sRun, "gsm", "sent"), dStart)
+        Assert.That(sSent, Does.Contain("To: 9811111111"))
+        Assert.That(sSent, Does.Contain("Ticket 5 Net 1200"))
+    End Sub
 End Class
