@@ -445,7 +445,7 @@ Namespace ZenmeVo
                 ' Each camera's finished snapshot tmp<n>.jpg in the temp folder goes to
                 ' sCCTV_Folder_Path under the ticket's file name with [Cam1] made [Cam<n>], the
                 ' names the weighment entry records with the ticket. Folder paths are joined by
-                ' plain concatenation, so both CCTV folder settings must end with a backslash.
+                ' plain concatenation, so both CCTV folders must end with a separator.
                 If Directory.Exists(sCCTV_Folder_Path) = True Then
                     For iCam As Integer = 1 To 4
                         Image_File = sCCTV_Folder_Path_Temp & "tmp" & iCam & ".jpg"
