@@ -113,4 +113,27 @@ Public Class SlipEntryTests
         Assert.That(Val(Ctl("txtDeduction_Wt").Text), [Is].EqualTo(310))
     End Sub
 
+    <Test>
+    Public Sub Save_Without_Vehicle_Is_Refused_When_Vehicle_Is_Mandatory()
+        ZenmeVo.ModField_Label.bln_Vehicle_Is_Mandetory = True
+        Dim iBoxes As Integer = 0
+        Try
+            Using tmr As New Timer With {.Interval = 300}
+                AddHandler tmr.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                             iBoxes += 1 : f.Close()
+                                         Next
+                                     End Sub
+                tmr.Start()
+                Ctl("cmbVehicle").Text = ""
+                Assert.That(CallPrivate("Check_Mendetory_Field"), [Is].False)
+                Ctl("cmbVehicle").Text = "GJ01AB1234"
+                Assert.That(CallPrivate("Check_Mendetory_Field"), [Is].True)
+            End Using
+        Finally
+            ZenmeVo.ModField_Label.bln_Vehicle_Is_Mandetory = False
+        End Try
+        Assert.That(iBoxes, [Is].EqualTo(1))
+    End Sub
+
 End Class

@@ -126,7 +126,7 @@ Partial Public Class FrmComport_Setup
             ' The format and decimal point take effect for this session at once, without waiting
             ' for a reload.
             sFormat = txtFormat.Text
-            iDecimal_Point = txtDecimal_Point_In_String.Text
+            iDecimal_Point = Val(txtDecimal_Point_In_String.Text)
             MsgBox(" Save Weight Indicator Successfully On Local PC : - " & cmbLocal_Indicator_Name.Text, MsgBoxStyle.Information)
 
         Catch ex As Exception

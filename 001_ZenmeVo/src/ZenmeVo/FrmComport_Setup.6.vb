@@ -17,13 +17,14 @@ Partial Public Class FrmComport_Setup
     End Sub
 
     ''' <summary>
-    ''' Closes the test connection so no tick reads after the form has gone.
+    ''' Closes the test connection so no tick reads after the form has gone. The toolbar's Exit has
+    ''' already called CloseForm; closing by the window's box has not.
     ''' </summary>
     Private Sub FrmComport_Setup_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             Timer1.Enabled = False
             If Com1.IsOpen Then Com1.ClosePort(False)
-            CloseForm(iFormKey)
+            If objFormCol(CStr(iFormKey)) IsNot Nothing Then CloseForm(iFormKey)
         Catch ex As Exception
         End Try
     End Sub
