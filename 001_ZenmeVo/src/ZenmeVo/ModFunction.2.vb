@@ -99,7 +99,8 @@ Partial Module ModFunction
             {"201", "Item Master", "tblItem_Master", "Item_Code", " Select Item_Code, Item_Name, Item_Code_No, Item_Unit From tblItem_Master "},
             {"202", "Party Master", "tblParty_Master", "Party_Code", " Select Party_Code, Party_Name, Party_Code_No, Party_City, Party_Mobile From tblParty_Master "},
             {"205", "Vehicle Master", "tblVehicle_Master", "Vehicle_Code", " Select Vehicle_Code, Vehicle_No, Driver_Name, Vehicle_Type From tblVehicle_Master "},
-            {"213", "WB Location", "tblWB", "WB_Code", " Select WB_Code, WB_Name, WB_Remark From tblWB "}}
+            {"213", "WB Location", "tblWB", "WB_Code", " Select WB_Code, WB_Name, WB_Remark From tblWB "},
+            {"301", "Weighment Entry", "tblSlip", "Ticket_No", " Select Ticket_No, Vehicle_No, Party_Name, Item_Name, GrossWt, TareWt, GrossDate From tblSlip Where Weighment_No = 1 And Is_Deleted = 0 "}}
         Try
             For i As Integer = 0 To Arr.GetUpperBound(0)
                 If clsConnection.RecordExist(" Select Count(*) as Cnt From tblHelp Where FormKey = " & Val(Arr(i, 0)), 3, True) = 0 Then
