@@ -18,6 +18,7 @@ Public Class AnalysisReportsTests
     Private iFirst_Ticket As Integer
     Private frm As FrmAnalysisReports
     Private tmr As Timer
+    Private blnAnswer_Yes As Boolean
 
     <OneTimeSetUp>
     Public Sub Database_With_Five_Tickets()
@@ -241,6 +242,39 @@ Public Class AnalysisReportsTests
         End Try
     End Sub
 
+    <Test>
+    Public Sub Query_Report_Is_Saved_Shown_With_Its_Date_Filter_And_Deleted()
+        Dim q As New FrmQuery_Report()
+        Try
+            q.Show()
+            Dim trv As TreeView = q.Controls.Find("TrvReports", True)(0)
+            Dim Find_Text = Function(sName As String) q.Controls.Find(sName, True)(0)
+            Find_Text("txtReport_Name").Text = "Net By Vehicle"
+            Find_Text("txtQuery_String").Text = "Select A.Ticket_No, A.Vehicle_No, A.NetWt From View_Slip_ALL A"
+            CType(Find_Text("chkIsDt"), CheckBox).Checked = True
+            Run_Private(q, "btnSave_Report_Click", q, EventArgs.Empty)
+            Dim node As TreeNode = trv.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Net By Vehicle")
+            ' Selecting the saved report shows its query and its date filter.
+            Find_Text("txtQuery_String").Text = ""
+            CType(Find_Text("chkIsDt"), CheckBox).Checked = False
+            trv.SelectedNode = node
+            Assert.That(Find_Text("txtQuery_String").Text, [Is].EqualTo("Select A.Ticket_No, A.Vehicle_No, A.NetWt From View_Slip_ALL A"))
+            Assert.That(Find_Text("DtpFrom").Visible, [Is].True)
+            CType(Find_Text("DtpFrom"), DateTimePicker).Value = New Date(2024, 1, 2)
+            CType(Find_Text("DtpToDate"), DateTimePicker).Value = New Date(2024, 1, 3)
+            Dim dt As DataTable = Query(Find_Text("txtQuery_String").Text & " Where " & CStr(Run_Private(q, "Get_Query_Fileter")))
+            Assert.That(dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("Ticket_No"))).ToArray(), [Is].EqualTo({iFirst_Ticket + 1, iFirst_Ticket + 2}))
+            ' Deleting it (answered Yes) takes it out of the table and the tree.
+            blnAnswer_Yes = True
+            Run_Private(q, "btnDelete_Report_Click", q, EventArgs.Empty)
+            Assert.That(CInt(Scalar("Select Count(*) From tblQuery_Report Where Report_Name = 'Net By Vehicle'")), [Is].EqualTo(0))
+            Assert.That(trv.Nodes(0).Nodes.Count, [Is].EqualTo(0))
+        Finally
+            blnAnswer_Yes = False
+            q.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>What selecting the report's node in the tree does (TrvReports_AfterSelect).</summary>
     Private Sub Select_Report(ByVal sName As String)
         SetField("sReportName", sName)
@@ -296,6 +330,8 @@ Public Class AnalysisReportsTests
     Private Sub Close_Message_Boxes()
         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().DeclaringType Is GetType(MessageBox)).ToList()
             iMsgBoxes += 1
+            Dim btnYes As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+            If blnAnswer_Yes AndAlso btnYes IsNot Nothing Then btnYes.PerformClick() : Continue For
             f.Close()
         Next
     End Sub

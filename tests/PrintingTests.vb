@@ -42,8 +42,7 @@ Public Class PrintingTests
             CmdSet.Parameters.AddWithValue("@CoCode", UsrRegister.ModVariable.CoCode)
             UsrRegister.clsConnection.Excute_SP(CmdSet, 3, True)
             ZenmeVo.ModFunction.FillDsGlobalMaster()
-            ' The field captions and visibility, as the slip entry form loads them before it prints.
-            ZenmeVo.ModField_Label.Get_Lable_Text()
+            ' The field captions and visibility the draft prints come from the program's start.
             blnDraft_Settings = True
         End If
         Dim Cmd As New SqlClient.SqlCommand(" Delete From tblSlip Where Ticket_No = @Ticket_No ; " &
@@ -175,7 +174,7 @@ Public Class PrintingTests
         ' Reset, draft quality and two reverse feeds come before the text.
         Assert.That(lstJobs(0), [Does].StartWith(Chr(27) & "@" & Chr(27) & "x" & Chr(0) & Chr(27) & "j" & Chr(216) & Chr(0)))
         Assert.That(lstJobs(0), [Does].Contain(":  " & iTicket))
-        Assert.That(lstJobs(0), [Does].Contain("MH12AB1234"))
+        Assert.That(lstJobs(0), [Does].Contain("Vehicle_No  : MH12AB1234"))
         ' The net weight is printed double-width, right-aligned in 10 columns.
         Assert.That(lstJobs(0), [Does].Contain(Chr(27) & "W" & Chr(1) & "     15440" & Chr(27) & "W" & Chr(0) & " Kg."))
     End Sub

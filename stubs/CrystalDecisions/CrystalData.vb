@@ -2,8 +2,10 @@
 ' binary file these stand-ins cannot read, so the page they make holds what the program hands
 ' the report: the report's name, its heading formulas and its records: the data the program
 ' set as the report's data source, or else the records its selection formula picks, read over
-' ODBC from the data source the program logs on to.
+' ODBC from the data source the program logs on to. A text template written for the stand-in
+' (first line CrystalStandIn) adds the report footer: totals and a record count.
 Imports System.Data.Odbc
+Imports System.Linq
 Imports System.Text.RegularExpressions
 
 Namespace ReportStandIn
@@ -36,7 +38,9 @@ Namespace ReportStandIn
             result.Add("")
             Dim table As DataTable = If(data, Fetch(selection, source))
             If table Is Nothing Then Return result
-            If table.Rows.Count = 1 Then
+            Dim sums As String() = TemplateList(reportFile, "Sum")
+            Dim counts As String() = TemplateList(reportFile, "Count")
+            If table.Rows.Count = 1 AndAlso sums.Length = 0 AndAlso counts.Length = 0 Then
                 For Each col As DataColumn In table.Columns
                     result.Add(col.ColumnName & " : " & Convert.ToString(table.Rows(0)(col)))
                 Next
@@ -54,7 +58,43 @@ Namespace ReportStandIn
                 Next
                 result.Add(String.Join(vbTab, cells))
             Next
+            If sums.Length > 0 Then
+                ' The report footer: each summed column's total under it, "Total" in the first.
+                result.Add("")
+                cells.Clear()
+                For Each col As DataColumn In table.Columns
+                    Dim total As Decimal = 0
+                    If Array.IndexOf(sums, col.ColumnName) >= 0 Then
+                        For Each row As DataRow In table.Rows
+                            If Not IsDBNull(row(col)) Then total += Convert.ToDecimal(row(col))
+                        Next
+                    End If
+                    cells.Add(If(Array.IndexOf(sums, col.ColumnName) >= 0, total.ToString(Globalization.CultureInfo.InvariantCulture), If(cells.Count = 0, "Total", "")))
+                Next
+                result.Add(String.Join(vbTab, cells))
+            End If
+            For Each name As String In counts
+                If table.Columns.Contains(name) Then result.Add("No Of Count : " & table.Select("[" & name & "] Is Not Null").Length)
+            Next
             Return result
+        End Function
+
+        ''' <summary>
+        ''' A template written for this stand-in (a text file whose first line is CrystalStandIn)
+        ''' names its report footer in lines such as "Sum=GrossWt,NetWt" (columns totalled) and
+        ''' "Count=Ticket_No" (records counted). A real, binary .rpt gives nothing.
+        ''' </summary>
+        Private Function TemplateList(reportFile As String, key As String) As String()
+            If Not File.Exists(reportFile) Then Return New String() {}
+            Dim text As String() = File.ReadAllLines(reportFile)
+            If text.Length = 0 OrElse text(0).Trim() <> "CrystalStandIn" Then Return New String() {}
+            For Each line As String In text
+                Dim kv As String() = line.Split({"="c}, 2)
+                If kv.Length = 2 AndAlso kv(0).Trim().Equals(key, StringComparison.OrdinalIgnoreCase) Then
+                    Return kv(1).Split(","c).Select(Function(x) x.Trim()).Where(Function(x) x <> "").ToArray()
+                End If
+            Next
+            Return New String() {}
         End Function
 
         ''' <summary>A formula's text is a Crystal literal such as 'ABC' or "ABC".</summary>

@@ -72,6 +72,8 @@ Module ModLoad
         'Change the Regional setting of the system
         SetRegionalSetting("dd/MM/yyyy")
         FillDsGlobalMaster()
+        ' The field captions and visibility (ModField_Label) the reports and the ticket prints read.
+        Get_Lable_Text()
 
         ' The form registry is built once by the main window (MDI) under key 1, where FormShow and
         ' GetForm read it; the login form runs this again at each Log In.

@@ -15,6 +15,8 @@ Public Class FrmReport_Viewer
         CrystalReportViewer1.Name = "CrystalReportViewer1"
         Me.Controls.Add(CrystalReportViewer1)
         Me.Name = "FrmReport_Viewer"
+        ' Where the form cannot be maximized (no window manager) it still shows a page width.
+        Me.Size = New Size(900, 700)
         Me.ShowInTaskbar = False
     End Sub
 
