@@ -140,9 +140,10 @@ Namespace ReportStandIn
         End Function
 
         ''' <summary>Draws one page at the given scale (1 = 96 dpi pixels).</summary>
-        Public Sub Draw(g As Graphics, page As RenderedPage, scale As Single, offsetX As Single, offsetY As Single)
+        Public Sub Draw(g As Graphics, page As RenderedPage, scale As Single, offsetX As Single, offsetY As Single, Optional fontScale As Single = -1)
+            If fontScale < 0 Then fontScale = scale
             For Each it As PageItem In page.Items
-                Using f As New Font(FontFamily.GenericSansSerif, it.SizePt * scale, If(it.Bold, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Point)
+                Using f As New Font(FontFamily.GenericSansSerif, it.SizePt * fontScale, If(it.Bold, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Point)
                     g.DrawString(it.Text, f, Brushes.Black, offsetX + it.X * scale, offsetY + it.Y * scale)
                 End Using
             Next
@@ -162,8 +163,10 @@ Namespace ReportStandIn
                 End If
                 Dim index As Integer = 0
                 AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
-                                              ' PrintDocument draws in hundredths of an inch.
-                                              Draw(e.Graphics, pages(index), 100.0F / 96.0F, 0, 0)
+                                              ' PrintDocument draws in hundredths of an inch; Mono's libgdiplus takes a
+                                              ' printer page's units as points, font sizes too (converted to hundredths).
+                                              Dim blnMono As Boolean = Environment.OSVersion.Platform = PlatformID.Unix
+                                              Draw(e.Graphics, pages(index), If(blnMono, 72.0F, 100.0F) / 96.0F, 0, 0, If(blnMono, 0.72F, 1.0F))
                                               index += 1
                                               e.HasMorePages = index < pages.Count
                                           End Sub
