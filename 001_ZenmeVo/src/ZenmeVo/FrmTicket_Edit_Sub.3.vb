@@ -23,7 +23,6 @@ Partial Public Class FrmTicket_Edit_Sub
     ''' </summary>
     Private Sub FrmTicket_Edit_Sub_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
-            ModField_Label.Get_Lable_Text()
             Fill_Combo()
             Arrange_Controll()
             pnl_Bardan_deduction.Visible = blnActive_Bardan_Weight_Deduction_Facility
