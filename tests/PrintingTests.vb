@@ -110,6 +110,28 @@ Public Class PrintingTests
             Assert.That(Ctl(frm, "Net_Weight").Location, [Is].EqualTo(New Point(203, 352)))
         End Using
     End Sub
+
+    ''' <summary>With no layout stored, the print setting opens (the user presses OK and closes it)
+    ''' and the default layout it writes is the one read.</summary>
+    <Test>
+    Public Sub First_Print_Without_A_Layout_Reads_The_Default_One()
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Delete From tblTicket_Net_Print_Setting ", 3, True)
+        Dim fWidth As FieldInfo = GetType(ZenmeVo.ModNet_Printing).GetField("iWidth", BindingFlags.Static Or BindingFlags.NonPublic)
+        fWidth.SetValue(Nothing, 0)
+        Dim tmrOk As New Timer With {.Interval = 300}
+        AddHandler tmrOk.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.OfType(Of ZenmeVo.FrmNetPrintSetting)().ToList()
+                                       tmrOk.Stop()
+                                       Click(f, "btnOK_Click")
+                                       f.Close()
+                                   Next
+                               End Sub
+        tmrOk.Start()
+        ZenmeVo.ModNet_Printing.Fill_Net_Print_Data()
+        tmrOk.Dispose()
+        Print_Without_Asking()
+        Assert.That(CInt(fWidth.GetValue(Nothing)), [Is].GreaterThan(0))
+    End Sub
 #End Region
 
 #Region "J11 net print"

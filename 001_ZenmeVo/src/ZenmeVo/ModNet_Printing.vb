@@ -379,6 +379,10 @@ Module ModNet_Printing
             If Pds.Tables(0).Rows.Count = 0 Then
                 ' The settings form opens when no visible row exists for this ticket type.
                 FrmNetPrintSetting.ShowDialog()
+                ' The layout the form has written is read again.
+                Pds.Tables.Clear()
+                Pds = clsConnection.FillDataTable(" Select * From tblTicket_Net_Print_Setting Where IsVisible = " & TrueValue & " And Ticket_Type =" & Val(itmp) & " " & _
+                                                  "Order By Sr_No ", "Prt", Pds, 3, True)
             End If
             ' Slip-wide settings come from row 0 only, the lowest Sr_No, so values on other rows
             ' are ignored here.
