@@ -254,6 +254,11 @@ Partial Module ModFunction
             blnActive_No_Of_Bag_And_Average_Weight_Facility = Val(GetSettingValues("Active_No_Of_Bag_And_Average_Weight_Facility", "0")) <> 0
             blnActive_Second_Weight_Print_in_Same_Paper_Dordarel = Val(GetSettingValues("Active_Second_Weight_Print_in_Same_Paper_Dordarel", "0")) <> 0
             sExport_Report_Name = GetSettingValues("Export_Report_Name", "Company_Customize_Slip_CCTV.rpt")
+            ' The export printing type is the name's text after its first dot, as the System Setting sets it on save.
+            If InStr(sExport_Report_Name, ".") > 0 Then sExport_Printing_Type = sExport_Report_Name.Split(New Char() {"."c})(1).ToString
+            blnActive_Ticket_Export_In_PDF = Val(GetSettingValues("Active_Ticket_Export_In_PDF", "0")) <> 0
+            sExport_PDF_File_Path = GetSettingValues("Export_PDF_File_Path", "")
+            blnActive_Auto_Store_PDF_File_in_Date_Wise_Folder = Val(GetSettingValues("Active_Auto_Store_PDF_File_in_Date_Wise_Folder", "0")) <> 0
             blnActive_Disable_to_Save_MAC_ID = Val(GetSettingValues("Active_Disable_to_Save_MAC_ID", "0")) <> 0
             bln_Print_Duplicate_Lable_On_Re_Printing = Val(GetSettingValues("Print_Duplicate_Lable_On_Re_Printing", "0")) <> 0
             blnAsk_To_User_For_Print_Another_Copy = Val(GetSettingValues("Ask_To_User_For_Print_Another_Copy", "0")) <> 0
