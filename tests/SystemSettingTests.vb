@@ -82,14 +82,21 @@ Public Class SystemSettingTests
     End Sub
 
     ''' <summary>
-    ''' The second-weight print option is saved under the name the form and the net printing read.
+    ''' The second-weight print and ticket PDF export options are saved under the names the form, the
+    ''' net printing and the weighment entry read.
     ''' </summary>
     <Test>
-    Public Sub Second_Weight_Print_Option_Reaches_Net_Printing()
+    Public Sub Print_Options_Reach_The_Printing()
         Dim frm As New ZenmeVo.FrmSystemSetting
         Click_Check(frm, "chkActive_Second_Weight_Print_in_Same_Paper_Dordarel", True)
+        Click_Check(frm, "chkActive_Ticket_Export_In_PDF", True)
+        Type_Text(frm, "txtExport_PDF_File_Path", "/tmp/tickets")
         Using frm2 As ZenmeVo.FrmSystemSetting = Saved_And_Reopened(frm)
             Assert.That(ZenmeVo.ModNet_Printing.blnActive_Second_Weight_Print_in_Same_Paper_Dordarel, [Is].True)
+            ' The export options are read by the start's loader.
+            ZenmeVo.ModFunction.FillDsGlobalMaster()
+            Assert.That(ZenmeVo.ModSMS_Email.blnActive_Ticket_Export_In_PDF, [Is].True)
+            Assert.That(ZenmeVo.ModSMS_Email.sExport_PDF_File_Path, [Is].EqualTo("/tmp/tickets"))
             Assert.That(CType(Ctl(frm2, "chkActive_Second_Weight_Print_in_Same_Paper_Dordarel"), CheckBox).Checked, [Is].True)
         End Using
     End Sub
