@@ -313,20 +313,6 @@ Public Class AnalysisReportsTests
         Return UsrRegister.clsConnection.FillDataTable(sQry, "tbl", ds, 3, True).Tables("tbl")
     End Function
 
-    Private Sub Execute(ByVal sQry As String)
-        Using Con As New SqlConnection(UsrRegister.clsConnection.ConStrComp), Cmd As New SqlCommand(sQry, Con)
-            Con.Open()
-            Cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function Scalar(ByVal sQry As String) As Object
-        Using Con As New SqlConnection(UsrRegister.clsConnection.ConStrComp), Cmd As New SqlCommand(sQry, Con)
-            Con.Open()
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
     Private Sub Close_Message_Boxes()
         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().DeclaringType Is GetType(MessageBox)).ToList()
             iMsgBoxes += 1

@@ -41,4 +41,20 @@ Public Module ProgramDb
         ZenmeVo.ModVariable.ReportPath = Path.Combine(sDir, "Reports") & Path.DirectorySeparatorChar
         Return sDir
     End Function
+
+    ''' <summary>Runs a statement on the company database.</summary>
+    Public Sub Execute(ByVal sQry As String)
+        Using Con As New SqlClient.SqlConnection(UsrRegister.clsConnection.ConStrComp), Cmd As New SqlClient.SqlCommand(sQry, Con)
+            Con.Open()
+            Cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>The first value of a query on the company database.</summary>
+    Public Function Scalar(ByVal sQry As String) As Object
+        Using Con As New SqlClient.SqlConnection(UsrRegister.clsConnection.ConStrComp), Cmd As New SqlClient.SqlCommand(sQry, Con)
+            Con.Open()
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
 End Module

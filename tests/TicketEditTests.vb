@@ -128,20 +128,6 @@ Public Class TicketEditTests
         Return oForm.GetType().GetMethod(sName, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oForm, args)
     End Function
 
-    Private Sub Execute(ByVal sQry As String)
-        Using Con As New SqlConnection(UsrRegister.clsConnection.ConStrComp), Cmd As New SqlCommand(sQry, Con)
-            Con.Open()
-            Cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function Scalar(ByVal sQry As String) As Object
-        Using Con As New SqlConnection(UsrRegister.clsConnection.ConStrComp), Cmd As New SqlCommand(sQry, Con)
-            Con.Open()
-            Return Cmd.ExecuteScalar()
-        End Using
-    End Function
-
     Private Function Table(ByVal sQry As String) As DataTable
         Dim dt As New DataTable
         Using Ad As New SqlDataAdapter(sQry, UsrRegister.clsConnection.ConStrComp)
