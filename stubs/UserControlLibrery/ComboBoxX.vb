@@ -6,10 +6,7 @@ Namespace UserControlLibrery
     Public Class ComboBoxX
         Inherits ComboBox
 
-        Private mGotFocusColor As Color = Color.Empty
-        Private mLostFocusColor As Color = Color.Empty
         Private mBackColorBeforeFocus As Color = Color.Empty
-        Private mIsFiler As Boolean
 
         Public Sub New()
             MyBase.New()
@@ -22,46 +19,18 @@ Namespace UserControlLibrery
 
         ''' <summary>Kept as set; every designer sets it False and no code reads it.</summary>
         Public Property iIsFiler As Boolean
-            Get
-                Return mIsFiler
-            End Get
-            Set(value As Boolean)
-                mIsFiler = value
-            End Set
-        End Property
 
         Public Property iGotFoucsColor As Color
-            Get
-                Return mGotFocusColor
-            End Get
-            Set(value As Color)
-                mGotFocusColor = value
-            End Set
-        End Property
 
         Public Property iLostFoucsColor As Color
-            Get
-                Return mLostFocusColor
-            End Get
-            Set(value As Color)
-                mLostFocusColor = value
-            End Set
-        End Property
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
-            If Not mGotFocusColor.IsEmpty Then
-                mBackColorBeforeFocus = BackColor
-                BackColor = mGotFocusColor
-            End If
+            FocusColor.Got_Focus(Me, iGotFoucsColor, mBackColorBeforeFocus)
             MyBase.OnGotFocus(e)
         End Sub
 
         Protected Overrides Sub OnLostFocus(e As EventArgs)
-            If Not mLostFocusColor.IsEmpty Then
-                BackColor = mLostFocusColor
-            ElseIf Not mGotFocusColor.IsEmpty AndAlso Not mBackColorBeforeFocus.IsEmpty Then
-                BackColor = mBackColorBeforeFocus
-            End If
+            FocusColor.Lost_Focus(Me, iGotFoucsColor, iLostFoucsColor, mBackColorBeforeFocus)
             MyBase.OnLostFocus(e)
         End Sub
     End Class

@@ -51,26 +51,11 @@ Namespace UserControlLibrery
             TextNumber = 1
         End Enum
 
-        Private mTextType As EnmTextType = EnmTextType.Text
         Private mFormat As String = ""
-        Private mMin As Long
-        Private mMax As Long
-        Private mAllowDecimal As Boolean
-        Private mAllowNegative As Boolean
-        Private mBorderStyle As BorderStyle = BorderStyle.Fixed3D
-        Private mGotFocusColor As Color = Color.Empty
-        Private mLostFocusColor As Color = Color.Empty
         Private mBackColorBeforeFocus As Color = Color.Empty
 
         <DefaultValue(GetType(EnmTextType), "Text")>
-        Public Property iTextType As EnmTextType
-            Get
-                Return mTextType
-            End Get
-            Set(value As EnmTextType)
-                mTextType = value
-            End Set
-        End Property
+        Public Property iTextType As EnmTextType = EnmTextType.Text
 
         ''' <summary>Format string applied to a number when the box is left.</summary>
         Public Property iFormat As String
@@ -84,95 +69,39 @@ Namespace UserControlLibrery
 
         ''' <summary>Lowest value of a number box; with iMax, a range only when iMax is above iMin.</summary>
         Public Property iMin As Long
-            Get
-                Return mMin
-            End Get
-            Set(value As Long)
-                mMin = value
-            End Set
-        End Property
 
         ''' <summary>Highest value of a number box; 0 (equal to iMin) means no range.</summary>
         Public Property iMax As Long
-            Get
-                Return mMax
-            End Get
-            Set(value As Long)
-                mMax = value
-            End Set
-        End Property
 
         Public Property iAllowDecimal As Boolean
-            Get
-                Return mAllowDecimal
-            End Get
-            Set(value As Boolean)
-                mAllowDecimal = value
-            End Set
-        End Property
 
         Public Property iAllowNegative As Boolean
-            Get
-                Return mAllowNegative
-            End Get
-            Set(value As Boolean)
-                mAllowNegative = value
-            End Set
-        End Property
 
         ''' <summary>
         ''' Kept as set. The designers set BorderStyle itself on every box, often to another
         ''' value, so this does not change the border.
         ''' </summary>
-        Public Property iBorderStyle As BorderStyle
-            Get
-                Return mBorderStyle
-            End Get
-            Set(value As BorderStyle)
-                mBorderStyle = value
-            End Set
-        End Property
+        Public Property iBorderStyle As BorderStyle = BorderStyle.Fixed3D
 
         ''' <summary>Back colour while the box has the focus; Empty keeps the colour.</summary>
         Public Property iGotFoucsColor As Color
-            Get
-                Return mGotFocusColor
-            End Get
-            Set(value As Color)
-                mGotFocusColor = value
-            End Set
-        End Property
 
         ''' <summary>Back colour after the box loses the focus; Empty restores the earlier colour.</summary>
         Public Property iLostFoucsColor As Color
-            Get
-                Return mLostFocusColor
-            End Get
-            Set(value As Color)
-                mLostFocusColor = value
-            End Set
-        End Property
 
         Private ReadOnly Property IsNumberBox As Boolean
             Get
-                Return mTextType = EnmTextType.iTypeNumeric
+                Return iTextType = EnmTextType.iTypeNumeric
             End Get
         End Property
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
-            If Not mGotFocusColor.IsEmpty Then
-                mBackColorBeforeFocus = BackColor
-                BackColor = mGotFocusColor
-            End If
+            FocusColor.Got_Focus(Me, iGotFoucsColor, mBackColorBeforeFocus)
             MyBase.OnGotFocus(e)
         End Sub
 
         Protected Overrides Sub OnLostFocus(e As EventArgs)
-            If Not mLostFocusColor.IsEmpty Then
-                BackColor = mLostFocusColor
-            ElseIf Not mGotFocusColor.IsEmpty AndAlso Not mBackColorBeforeFocus.IsEmpty Then
-                BackColor = mBackColorBeforeFocus
-            End If
+            FocusColor.Lost_Focus(Me, iGotFoucsColor, iLostFoucsColor, mBackColorBeforeFocus)
             MyBase.OnLostFocus(e)
         End Sub
 
@@ -191,8 +120,8 @@ Namespace UserControlLibrery
             If Char.IsDigit(ch) Then
                 Return Not (rest.StartsWith("-") AndAlso SelectionStart = 0 AndAlso rest.Length > 0)
             End If
-            If ch = "."c Then Return mAllowDecimal AndAlso rest.IndexOf("."c) < 0
-            If ch = "-"c Then Return mAllowNegative AndAlso SelectionStart = 0 AndAlso rest.IndexOf("-"c) < 0
+            If ch = "."c Then Return iAllowDecimal AndAlso rest.IndexOf("."c) < 0
+            If ch = "-"c Then Return iAllowNegative AndAlso SelectionStart = 0 AndAlso rest.IndexOf("-"c) < 0
             Return False
         End Function
 
@@ -204,9 +133,9 @@ Namespace UserControlLibrery
         Protected Overrides Sub OnLeave(e As EventArgs)
             If IsNumberBox AndAlso Not [ReadOnly] AndAlso Text.Trim() <> "" Then
                 Dim value As Double = Val(Text.Trim())
-                If Not mAllowNegative AndAlso value < 0 Then value = -value
-                If Not mAllowDecimal AndAlso mFormat.IndexOf("."c) < 0 Then value = Math.Truncate(value)
-                If mMax > mMin Then value = Math.Min(Math.Max(value, mMin), mMax)
+                If Not iAllowNegative AndAlso value < 0 Then value = -value
+                If Not iAllowDecimal AndAlso mFormat.IndexOf("."c) < 0 Then value = Math.Truncate(value)
+                If iMax > iMin Then value = Math.Min(Math.Max(value, iMin), iMax)
                 Text = FormatValue(value)
             End If
             MyBase.OnLeave(e)
