@@ -28,8 +28,6 @@ Partial Public Class FrmSlipEntry
             iniText()
             ButtonEnable(False)
             FillMasterDs()
-            ' The field captions (sVehicle_Text ...) that the messages and the print use.
-            Get_Lable_Text()
             ' Flags read with IIf(... = 1) are on only when the stored value is exactly 1.
             IsDisable_Payment_Mode = IIf(GetSettingValues("Disable_Payment_Mode", 0) = 1, True, False)
             blnActive_Single_Entry_Button_for_Direct_Capture_Tare_From_Master = IIf(GetSettingValues("Active_Single_Entry_Button_for_Direct_Capture_Tare_From_Master", 0) = 1, True, False)
