@@ -490,25 +490,22 @@ Handel_Exit:
     End Sub
 
     ''' <summary>
-    ''' Only the keys listed here produce a form; any other key returns Nothing. Forms this build
-    ''' does not hold (server setting, user master, Field01-03, supplier, delete slip data, photo
-    ''' viewer, ticket search, backup config) come from GetForm by their registered name, which
-    ''' gives Nothing while the class is missing.
+    ''' Only the keys listed here produce a form; any other key returns Nothing.
     ''' </summary>
     Private Function get_Form_Obj(ByVal iFormKey As Short) As Form
         Dim Frm As Form = Nothing
 
         If iFormKey = 101 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmServerSetting
 
         ElseIf iFormKey = 102 Then
             Frm = New FrmCompanyMaster
 
         ElseIf iFormKey = 101 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmServerSetting
 
         ElseIf iFormKey = 106 Then
-            Frm = GetForm(104)
+            Frm = New FrmUserMaster
 
         ElseIf iFormKey = 201 Then
             Frm = New FrmItemMaster
@@ -521,13 +518,13 @@ Handel_Exit:
         ElseIf iFormKey = 208 Then
             Frm = New FrmFiledSetting
         ElseIf iFormKey = 209 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmField01
         ElseIf iFormKey = 210 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmField02
         ElseIf iFormKey = 211 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmField03
         ElseIf iFormKey = 212 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmSupplier
         ElseIf iFormKey = 213 Then
             Frm = New FrmWB
 
@@ -541,15 +538,15 @@ Handel_Exit:
             Frm = New FrmExportSAPData
 
         ElseIf iFormKey = 607 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmDelete_Slip_Data
         ElseIf iFormKey = 608 Then
             Frm = New FrmChange_User_Password
         ElseIf iFormKey = 609 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmPhoto_Viewer
         ElseIf iFormKey = 610 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmTicket_Serach
         ElseIf iFormKey = 617 Then
-            Frm = GetForm(iFormKey)
+            Frm = New FrmDatabase_Bakup_Config
         ElseIf iFormKey = 620 Then
             Frm = FrmUpdate_Resource_File
 
