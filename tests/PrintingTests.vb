@@ -231,6 +231,24 @@ Public Class PrintingTests
     End Sub
 #End Region
 
+#Region "J11 Crystal print"
+    ''' <summary>The ticket printed through the Crystal report (Printing Type 2): its record is read by
+    ''' the report's selection formula from the data source the start names (sDSN_Name).</summary>
+    <Test>
+    Public Sub Crystal_Ticket_Print_Gives_The_Ticket_Values()
+        ZenmeVo.ModVariable.ReportPath = Path.Combine(TestContext.CurrentContext.TestDirectory, "Reports") & "/"
+        ZenmeVo.ModVariable.sPrint_Report_Name = "Company_Customize_Slip.rpt"
+        Using frm As New ZenmeVo.FrmSlipEntry()
+            Ctl(frm, "txtTicket_No").Text = iTicket.ToString
+            Dim dtStart As DateTime = Now.AddSeconds(-1)
+            GetType(ZenmeVo.FrmSlipEntry).GetMethod("Preview_Reports_2008", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, Nothing)
+            Dim sPdf As String = Next_Pdf(dtStart)
+            Word_Box(sPdf, "MH12AB1234")
+            Word_Box(sPdf, "15440.00")
+        End Using
+    End Sub
+#End Region
+
 #Region "J11 PDF export"
     <Test>
     Public Sub Ticket_Pdf_Export_Writes_The_File()

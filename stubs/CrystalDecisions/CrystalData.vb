@@ -3,7 +3,8 @@
 ' the report: the report's name, its heading formulas and its records: the data the program
 ' set as the report's data source, or else the records its selection formula picks, read over
 ' ODBC from the data source the program logs on to. A text template written for the stand-in
-' (first line CrystalStandIn) adds the report footer: totals and a record count.
+' (first line CrystalStandIn) names the columns shown and adds the report footer: totals and a
+' record count.
 Imports System.Data.Odbc
 Imports System.Linq
 Imports System.Text.RegularExpressions
@@ -38,6 +39,8 @@ Namespace ReportStandIn
             result.Add("")
             Dim table As DataTable = If(data, Fetch(selection, source))
             If table Is Nothing Then Return result
+            Dim fields As String() = TemplateList(reportFile, "Fields")
+            If fields.Length > 0 Then table = table.DefaultView.ToTable(False, fields.Where(Function(f) table.Columns.Contains(f)).ToArray())
             Dim sums As String() = TemplateList(reportFile, "Sum")
             Dim counts As String() = TemplateList(reportFile, "Count")
             If table.Rows.Count = 1 AndAlso sums.Length = 0 AndAlso counts.Length = 0 Then
@@ -81,7 +84,8 @@ Namespace ReportStandIn
 
         ''' <summary>
         ''' A template written for this stand-in (a text file whose first line is CrystalStandIn)
-        ''' names its report footer in lines such as "Sum=GrossWt,NetWt" (columns totalled) and
+        ''' names the columns shown, in order, in a line such as "Fields=Ticket_No,NetWt" (else all),
+        ''' and its report footer in lines such as "Sum=GrossWt,NetWt" (columns totalled) and
         ''' "Count=Ticket_No" (records counted). A real, binary .rpt gives nothing.
         ''' </summary>
         Private Function TemplateList(reportFile As String, key As String) As String()

@@ -25,6 +25,9 @@ Module ModLoad
         pDataBase_Type = clsIni.DataBase_Type
         clsComp.pAccess_DataBase_Path = clsIni.Access_Db_Path
         clsComp.pAccess_Main_DataBase_Path = clsIni.Access_Main_Db_Path
+        ' The ODBC data source the Crystal reports log on to for the program's database (created
+        ' below for Access; set up on the machine for SQL Server).
+        sDSN_Name = "CustomDSN"
         If clsComp.pDataBase_Type = DataBase_Type.Access Then
         DFStart = "CDate('"
         DFEnd = "')"
