@@ -275,6 +275,27 @@ Public Class AnalysisReportsTests
         End Try
     End Sub
 
+    <Test>
+    Public Sub Query_Report_Xls_Export_Without_Header_Writes_The_Rows()
+        Dim q As New FrmQuery_Report()
+        Try
+            CType(q.Controls.Find("chkIsExport_Header", True)(0), CheckBox).Checked = False
+            Dim sFile As String = Path.Combine(sDir, "query.xls")
+            Assert.That(Run_Private(q, "Export_In_Excel", "Select A.Ticket_No, A.NetWt From View_Slip_ALL A Order By A.Ticket_No", sFile), [Is].True)
+            Using fs As New FileStream(sFile, FileMode.Open)
+                Dim oSheet As NPOI.SS.UserModel.ISheet = New NPOI.HSSF.UserModel.HSSFWorkbook(fs).GetSheetAt(0)
+                ' Row 1 the column names, the five tickets from row 2, then the total line.
+                Assert.That(oSheet.GetRow(0).GetCell(0).ToString(), [Is].EqualTo("Ticket_No"))
+                For i As Integer = 0 To 4
+                    Assert.That(oSheet.GetRow(1 + i).GetCell(0).ToString(), [Is].EqualTo((iFirst_Ticket + i).ToString))
+                Next
+                Assert.That(oSheet.GetRow(6).GetCell(0).ToString(), [Does].StartWith("Total"))
+            End Using
+        Finally
+            q.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>What selecting the report's node in the tree does (TrvReports_AfterSelect).</summary>
     Private Sub Select_Report(ByVal sName As String)
         SetField("sReportName", sName)

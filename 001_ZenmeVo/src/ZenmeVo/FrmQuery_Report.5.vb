@@ -237,7 +237,6 @@ Partial Public Class FrmQuery_Report
             objCells(r, c) = dtTable.Columns(j).ColumnName
             c = c + 1
         Next
-        If chkIsExport_Header.Checked = True Then
             c = 1
             r = r + 1
             For i As Int16 = 0 To dtTable.Rows.Count - 1
@@ -258,7 +257,6 @@ Partial Public Class FrmQuery_Report
                 Next
                 r = r + 1
             Next
-        End If
         dtTable = Nothing
         Return ""
     End Function
