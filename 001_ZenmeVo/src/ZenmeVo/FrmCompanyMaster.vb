@@ -113,7 +113,7 @@ Public Class FrmCompanyMaster
                 Case "TLSearch"
                     Command = ArCommand.ArCommandEdit '---- Set after Fill Search Record 
                     If clsConnection.ConStrComp <> "" Then
-                        FrmFormHelp.iFormKey = FormKey
+                        FrmFormHelp.iFormKey = iFormKey
                         FrmFormHelp.iConType = 2
                         FrmFormHelp.ShowDialog()
                         If Val(MDI.StatusBar.Items.Item("PkVal").Text) <> 0 Then
