@@ -113,6 +113,11 @@ Public Class AppStartTests
             ' title, the vehicle master's caption.
             Assert.That(Wait_Window("^&OK$", 120), [Is].True, "login form")
             Keys_To_Program("Tab", "Tab", "space")
+            ' The start asks for the licence: a serial key licence, then no key (refused, it goes on).
+            Assert.That(Wait_Window("^License Type$", 60), [Is].True, "licence type")
+            Keys_To_Program("alt+o")
+            Assert.That(Wait_Window("^Activate Weighbridge Software License$", 30), [Is].True, "licence key")
+            Keys_To_Program("alt+o")
             Assert.That(Wait_Window("Provide By", 60), [Is].True, "main window")
             Keys_To_Program("alt+m", "Down", "Down", "Down", "Return")
             Assert.That(Wait_Window("^Vehicle", 30), [Is].True, "vehicle master")
@@ -170,6 +175,8 @@ Public Class AppStartTests
 
     Private Sub Close_Message_Boxes()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            ' The start's licence forms are closed unanswered (no licence), not counted.
+            If TypeOf f Is FrmLicense_Type OrElse TypeOf f Is FrmLicense_Imput_Box Then f.Close() : Continue For
             If f.GetType().Namespace = "ZenmeVo" Then Continue For
             iMsgBoxes += 1
             f.Close()

@@ -257,6 +257,9 @@ Public Class MasterDataTests
                 lMsg.Add(If(fi Is Nothing, f.Text, CStr(fi.GetValue(f))))
                 Dim btnYes As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
                 If btnYes IsNot Nothing Then btnYes.PerformClick() Else f.Close()
+            ElseIf TypeOf f Is FrmLicense_Type OrElse TypeOf f Is FrmLicense_Imput_Box Then
+                ' The start's licence forms, closed unanswered: no licence.
+                f.Close()
             ElseIf TypeOf f Is FrmFormHelp AndAlso f.Visible AndAlso sPick <> "" Then
                 Dim frmHelp As FrmFormHelp = CType(f, FrmFormHelp)
                 frmHelp.txtSearchValue.Text = sPick

@@ -170,6 +170,10 @@ Public Module ModGen_Fun
 
             ret_Str = MAC_Address
 
+        Catch ex As NotImplementedException
+            ' Mono has no WMI: the adapter of Get_IPv4_Adapter, its MAC written as WMI writes it.
+            Dim oAdapter As Net.NetworkInformation.NetworkInterface = Get_IPv4_Adapter()
+            If oAdapter IsNot Nothing Then ret_Str = String.Join(":", oAdapter.GetPhysicalAddress.GetAddressBytes.Select(Function(b) b.ToString("X2")))
         Catch ex As Exception
 
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod.Name, Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, False)
@@ -202,12 +206,26 @@ Public Module ModGen_Fun
 
             ret_Str = IP_Address
 
+        Catch ex As NotImplementedException
+            Dim oAdapter As Net.NetworkInformation.NetworkInterface = Get_IPv4_Adapter()
+            If oAdapter IsNot Nothing Then ret_Str = oAdapter.GetIPProperties.UnicastAddresses.First(Function(a) a.Address.AddressFamily = Net.Sockets.AddressFamily.InterNetwork).Address.ToString
         Catch ex As Exception
 
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod.Name, Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, False)
         End Try
 
         Return ret_Str
+    End Function
+
+    ''' <summary>
+    ''' Under Mono, System.Management has no WMI (NotImplementedException): the first adapter with
+    ''' an IPv4 address, loopback aside, stands for WMI's first IPEnabled adapter. Nothing when none.
+    ''' </summary>
+    Private Function Get_IPv4_Adapter() As Net.NetworkInformation.NetworkInterface
+        For Each oAdapter As Net.NetworkInformation.NetworkInterface In Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+            If oAdapter.NetworkInterfaceType <> Net.NetworkInformation.NetworkInterfaceType.Loopback AndAlso oAdapter.GetIPProperties.UnicastAddresses.Any(Function(a) a.Address.AddressFamily = Net.Sockets.AddressFamily.InterNetwork) Then Return oAdapter
+        Next
+        Return Nothing
     End Function
 
 End Module

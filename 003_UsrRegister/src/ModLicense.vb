@@ -33,6 +33,11 @@ Public Module ModLicense
     Public sDongle_Comp_Name As String
     Public sDongle_Location As String
     Public sDongle_Dealer As String
+    ''' <summary>
+    ''' How the program asks for the main licence key (its FrmLicense_Imput_Box, set by its start):
+    ''' gives the key typed, "" when none. While nothing is set, no key is asked for.
+    ''' </summary>
+    Public Ask_License_Key As Func(Of String)
 
     ''' <summary>
     ''' Result of the last check of the main licence; False until one passes.
@@ -193,7 +198,7 @@ Public Module ModLicense
         If Not blnAsk_Key Then Return False
 
         Do
-            sKey = InputBox(" License Expire, Please Contect To Vendor " & vbNewLine & " Serial No Is :-" & sHdNo, " License Expire")
+            sKey = If(Ask_License_Key Is Nothing, "", Ask_License_Key())
             If sKey = "" Then Return False
             If clsReg.CheckLicence_On_HDNo(sHdNo, sKey, Now.Date, sSection_Name, KEY_WB_LIC) Then
                 clsApp.INIWrite("", sSection_Name, KEY_WB_LIC, clsReg.Encrypt_License(sKey, "Key"))

@@ -27,6 +27,18 @@ Public Class FrmLicense_Imput_Box
         txtLicense_Key.Text = sLicense_Key
     End Sub
 
+    ''' <summary>
+    ''' The program's way of asking for the main licence key (ModLicense.Ask_License_Key): this PC's
+    ''' IDs as the program reads them (Main_Usr_Sett; under Mono, without WMI, the MAC address only)
+    ''' and the serial no. the key is made for. Gives the key typed, "" when closed without one.
+    ''' </summary>
+    Public Shared Function Ask_License_Key() As String
+        Using frm As New FrmLicense_Imput_Box With {.sSerial_No = Get_License_Serial_No(), .sMac_ID = PC_Mac_ID, .sCPU_ID = PC_ProcessorId, .sMother_ID = PC_MotherboardSerialNumber, .sHDD_No = New Register().GetHDDPhysicalID()}
+            frm.ShowDialog()
+            Return frm.sLicense_Key & ""
+        End Using
+    End Function
+
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' The caller reads the key typed here and checks it; the box itself accepts nothing.
         sLicense_Key = txtLicense_Key.Text.Trim

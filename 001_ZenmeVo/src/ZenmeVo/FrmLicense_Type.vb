@@ -55,6 +55,25 @@ Public Class FrmLicense_Type
             PnlInstall_Driver.Visible = False
         End If
     End Sub
+    ''' <summary>
+    ''' The start's licence step, after the login: this PC's details (Main_Usr_Sett), the licence type
+    ''' from this form when none is stored, then Check_License, which asks for a serial key with
+    ''' FrmLicense_Imput_Box while the stored one does not pass. Refused, the program goes on and the
+    ''' screens behind the licence refuse.
+    ''' </summary>
+    Public Shared Sub Check_Start_License()
+        Main_Usr_Sett()
+        Ask_License_Key = AddressOf FrmLicense_Imput_Box.Ask_License_Key
+        Dim clsApp As New clsApplicationSetting
+        iLicense_Type = CShort(Val(clsApp.INIRead("", sSection_Name, "License_Type", "0")))
+        If iLicense_Type = 0 Then
+            Using frm As New FrmLicense_Type
+                frm.ShowDialog()
+                iLicense_Type = frm.iType
+            End Using
+        End If
+        Check_License()
+    End Sub
     '-------------------INSTALL DRIVER------------------
     Public Declare Function InstDrv Lib "SoftDogSetup.dll" Alias "InstDriver" (ByVal a As Integer) As Integer
     Public Declare Function UninstDrv Lib "SoftDogSetup.dll" Alias "UninstallDriver" (ByVal a As Integer) As Integer

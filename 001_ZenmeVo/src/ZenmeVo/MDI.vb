@@ -41,6 +41,8 @@ Public Class MDI
 
     Private Sub MDI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            ' This PC's details and the licence (its type and key asked for while none passes).
+            FrmLicense_Type.Check_Start_License()
             Dim objAppSetting As New clsApplicationSetting
             ' The settings were read by the start (ModLoad.Load_Starter: FillDsGlobalMaster, with
             ' CoCode set at the application's Startup); here the keyboard language.
@@ -70,6 +72,10 @@ Public Class MDI
         If e.CloseReason = CloseReason.UserClosing Then
             If MsgBox("Are You Sure To close Application", vbYesNo) = vbNo Then e.Cancel = True
         End If
+        ' Application.Exit (a licence refusal): under Mono a dialog that the rest of the calling
+        ' handler opens takes the quit message, and the process would stay with no window; the
+        ' program ends when it is next idle (that handler done, or a dialog of it waiting).
+        If e.CloseReason = CloseReason.ApplicationExitCall Then AddHandler Application.Idle, Sub() End
     End Sub
 
     Private Sub MDI_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
