@@ -136,4 +136,20 @@ Public Class SlipEntryTests
         Assert.That(iBoxes, [Is].EqualTo(1))
     End Sub
 
+    <Test>
+    Public Sub Capture_After_Manual_Back_To_Auto_Takes_The_Indicator_Reading()
+        ZenmeVo.ModVariable.bln_Disable_Password_Protection = True
+        Try
+            CType(GetType(ZenmeVo.FrmSlipEntry).GetField("Com1", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), UsrRegister.clsComPort).iNewWeigh = "12500"
+            CallPrivate("Timer1_Tick", Nothing, EventArgs.Empty)
+            CType(Ctl("opsManual"), RadioButton).Checked = True
+            CType(Ctl("opsAuto"), RadioButton).Checked = True
+            SetField("iCommand", ZenmeVo.ArCommand.ArCommandAdd)
+            CallPrivate("btnStore_Click", Nothing, EventArgs.Empty)
+            Assert.That(Ctl("txtGrossWt").Text, [Is].EqualTo("12500"))
+        Finally
+            ZenmeVo.ModVariable.bln_Disable_Password_Protection = False
+        End Try
+    End Sub
+
 End Class

@@ -93,8 +93,8 @@ Partial Public Class FrmSlipEntry
 
     Private Sub opsAuto_CheckedChanged(sender As Object, e As EventArgs) Handles opsAuto.CheckedChanged
         Try
-            ' Switching between auto and manual drops the held reading.
-            iNewWeigh = 0
+            ' Switching between auto and manual drops a manual weight; the shown reading is held again.
+            iNewWeigh = Val(lblMainWeigh.Text)
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
