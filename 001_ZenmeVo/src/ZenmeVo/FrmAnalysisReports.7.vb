@@ -285,8 +285,8 @@ iReStartTrv:
             chkSlipRegisterIsPortrait.Checked = False
             ' The time pickers are reset to the current time and then unchecked, so the time
             ' filter is off until the user checks it again.
-            DtpFrom_Time.Text = Now.ToString("HH:mm")
-            DtpTo_time.Text = Now.ToString("HH:mm")
+            DtpFrom_Time.Text = Now.ToString("HH:mm:00")
+            DtpTo_time.Text = Now.ToString("HH:mm:00")
 
             DtpFrom_Time.Checked = False
             cmbDate_type.SelectedIndex = 0
