@@ -459,6 +459,7 @@ Partial Public Class FrmAnalysisReports
     Private Sub btnField_Setting_Click(sender As Object, e As EventArgs) Handles btnField_Setting.Click
         Dim frmFieldSetting As New FrmReport_Field_Setting
         frmFieldSetting.ShowDialog()
+        frmFieldSetting.Dispose()
         ' Reloads after the dialog closes so changes made in the settings form apply immediately.
         Get_Report_Field_Setting_Value()
     End Sub

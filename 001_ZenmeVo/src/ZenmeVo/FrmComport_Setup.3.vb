@@ -199,7 +199,7 @@ Partial Public Class FrmComport_Setup
                     Com1.txtDisplay_String = txtString_Data
                     Com1.bln_View_Data = True
                 End If
-                frm = Nothing
+                frm.Dispose()
             End If
         End If
     End Sub

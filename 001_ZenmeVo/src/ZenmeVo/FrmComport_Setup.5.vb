@@ -50,7 +50,7 @@ Partial Public Class FrmComport_Setup
                 Dim FRM As New FrmComport_Setup_Flexy
                 FRM.sComp_Description = txtDescription.Text
                 FRM.ShowDialog()
-                FRM = Nothing
+                FRM.Dispose()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -79,11 +79,11 @@ Partial Public Class FrmComport_Setup
         Try
             Dim Frm As New FrmList_Of_Indicator
             Frm.ShowDialog()
-            ' The results are read after the dialog closes and before the reference is dropped.
+            ' The results are read after the dialog closes and before it is disposed.
             Dim _Indictor_Name As String = Frm.sIndicator_Name
             Dim Ds_Ind_List As DataSet = Frm.Ds_Ind_List
 
-            Frm = Nothing
+            Frm.Dispose()
             ' Every row whose description matches is applied in turn, so the last match wins. With
             ' no match, the fields stay as they were.
             For Each ROW As DataRow In Ds_Ind_List.Tables(0).Rows
@@ -140,7 +140,7 @@ Partial Public Class FrmComport_Setup
                 Dim FRM As New FrmComport_Setup_Query
                 FRM.sComp_Description = txtDescription.Text
                 FRM.ShowDialog()
-                FRM = Nothing
+                FRM.Dispose()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

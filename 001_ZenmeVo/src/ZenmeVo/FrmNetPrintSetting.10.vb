@@ -24,8 +24,8 @@ Partial Public Class FrmNetPrintSetting
             ' before the file is read or the table is touched.
             Dim _FrmPass As New FrmAskPassword_Only : _FrmPass.sPassword = ModGen_Fun.Today_Pass() : _FrmPass.ShowDialog()
 
-            If _FrmPass.blPassAuthorise = False Then _FrmPass = Nothing : Exit Sub
-            _FrmPass = Nothing
+            If _FrmPass.blPassAuthorise = False Then _FrmPass.Dispose() : Exit Sub
+            _FrmPass.Dispose()
 
             ' List items hold the name without extension, and ".Xml" is appended when the file is
             ' read.

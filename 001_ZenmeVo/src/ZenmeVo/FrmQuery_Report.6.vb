@@ -258,7 +258,7 @@ Partial Public Class FrmQuery_Report
                 ofrm.sPassword = Today_Pass()
                 ofrm.ShowDialog()
                 blnFrx_is_verifyed_with_today_password = ofrm.blPassAuthorise
-                ofrm = Nothing
+                ofrm.Dispose()
                 If blnFrx_is_verifyed_with_today_password = False Then Exit Sub
             End If
 

@@ -165,7 +165,7 @@ Partial Public Class FrmSMS_Email_Setting
             End If
         End If
 L1:
-        ofrm = Nothing
+        ofrm.Dispose()
     End Sub
 
     ''' <summary>
@@ -323,7 +323,7 @@ L1:
     Private Sub btnDisplayPendingEntryList_Click(sender As System.Object, e As System.EventArgs) Handles btnDisplayPendingEntryList.Click
         Try
             Dim ofrmDisplayPendingSmsEmailEntry As New FrmDisplayPendingSmsEmailEntry
-            ofrmDisplayPendingSmsEmailEntry.ShowDialog() : ofrmDisplayPendingSmsEmailEntry = Nothing
+            ofrmDisplayPendingSmsEmailEntry.ShowDialog() : ofrmDisplayPendingSmsEmailEntry.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

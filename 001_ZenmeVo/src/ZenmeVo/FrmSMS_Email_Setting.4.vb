@@ -136,7 +136,7 @@ Partial Public Class FrmSMS_Email_Setting
                     Dim Obj As New FrmEmail_Format_Setup
                     Obj.HtmlData = sHtml_EMail
                     Obj.ShowDialog()
-                    Obj = Nothing
+                    Obj.Dispose()
                 End If
                 Send_Button = Nothing
 

@@ -154,7 +154,7 @@ Partial Public Class FrmSlipEntry
                         ' The approval result is read from the dialog after it closes. Only a True
                         ' from blPassAuthorise lets the save continue.
                         Check_Tare_Tolerance = frm.blPassAuthorise
-                        frm = Nothing
+                        frm.Dispose()
 
                         If Check_Tare_Tolerance = False Then
                             MsgBox("This User Not Authorise Person...", MsgBoxStyle.OkOnly)
@@ -454,7 +454,7 @@ L:
                     intManualWeight.sWeight_Format = sFormat
                     intManualWeight.ShowDialog()
                     iNewWeigh = intManualWeight.iManual_Weight
-                    intManualWeight = Nothing
+                    intManualWeight.Dispose()
                 End If
 
                 ' Only the first checked option among gross, tare and net receives the weight.

@@ -276,7 +276,7 @@ Partial Public Class FrmSlipEntry
 
             Next
 
-            FU_HE = Nothing
+            FU_HE.Dispose()
 
         Catch ex As Exception
 

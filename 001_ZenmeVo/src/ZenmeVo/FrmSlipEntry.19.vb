@@ -140,12 +140,12 @@ Partial Public Class FrmSlipEntry
             frm.sPassword = sOwn_Password
             frm.ShowDialog()
             Ask_Password = frm.blPassAuthorise
-            frm = Nothing
+            frm.Dispose()
         Else
             Dim frm As New FrmAskPassword
             frm.ShowDialog()
             Ask_Password = frm.blPassAuthorise
-            frm = Nothing
+            frm.Dispose()
         End If
     End Function
 
@@ -220,7 +220,7 @@ Partial Public Class FrmSlipEntry
             Dim frm As New FrmTicket_Edit_Sub
             frm.iTicket_Edit_Ticket_No = iTicket
             frm.ShowDialog()
-            frm = Nothing
+            frm.Dispose()
             iniText()
             ButtonEnable(False)
         Catch ex As Exception

@@ -120,7 +120,7 @@ Partial Public Class FrmSlipEntry
                     ' format. The flag records that the tare came from manual entry.
                     txtTareWt.Text = Format(ol.iManual_Weight, sFormat)
                     bln_Manual_Tare = True
-                    ol = Nothing
+                    ol.Dispose()
                 End If
             ElseIf e.KeyCode = Keys.F9 Then
                 If bln_Enable_Manual_Gross_Entry = True And pnl_Weight.Enabled = True Then
@@ -132,7 +132,7 @@ Partial Public Class FrmSlipEntry
                     ' flag.
                     txtGrossWt.Text = Format(ol.iManual_Weight, sFormat)
                     bln_Manual_Gross = True
-                    ol = Nothing
+                    ol.Dispose()
                 End If
             End If
         Catch ex As Exception

@@ -456,7 +456,7 @@ Get_Ticket_No_Again:
                 Dim frm As New FrmCustome_Msg
                 frm.sWt = lblMainWeigh.Text
                 frm.ShowDialog()
-                frm = Nothing
+                frm.Dispose()
             End If
 
             If clsComp.pDataBase_Type = DataBaseType.SQLServer Then

@@ -493,7 +493,7 @@ Close_Reader:
         Dim ObjFrmPrint As New FrmNetPrintSetting
         ObjFrmPrint.StartPosition = FormStartPosition.CenterScreen
         ObjFrmPrint.ShowDialog()
-        ObjFrmPrint = Nothing
+        ObjFrmPrint.Dispose()
     End Sub
 
     Private Sub btnData_Export_In_XML_Click(sender As Object, e As EventArgs)

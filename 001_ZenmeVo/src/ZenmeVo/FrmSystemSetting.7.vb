@@ -278,7 +278,7 @@ REM_Code:
                     Remove_Licence_Key()
                     Check_License()
                 End If
-                objPwD = Nothing
+                objPwD.Dispose()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -298,7 +298,7 @@ REM_Code:
                 PnlOther_Setting.Visible = True
                 PnlOther_Setting2.Visible = True
             End If
-            objPwD = Nothing
+            objPwD.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

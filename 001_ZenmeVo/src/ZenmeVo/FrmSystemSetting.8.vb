@@ -252,7 +252,7 @@ Partial Public Class FrmSystemSetting
         objPwD.sPassword = ModGen_Fun.Today_Pass
         objPwD.ShowDialog()
         Verify_Today_Password = objPwD.blPassAuthorise
-        objPwD = Nothing
+        objPwD.Dispose()
     End Function
 
     ''' <summary>
@@ -457,7 +457,7 @@ Partial Public Class FrmSystemSetting
             If Today_Password_Given(blnUDF_Field_Form_Verify_With_today_password) = False Then Exit Sub
             Dim ofrm As New FrmUDF_Setting
             ofrm.ShowDialog()
-            ofrm = Nothing
+            ofrm.Dispose()
         Catch ex As Exception
             ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source)
         End Try
@@ -468,7 +468,7 @@ Partial Public Class FrmSystemSetting
             If Today_Password_Given(blnUpdate_Resource_File_Verify_With_today_password) = False Then Exit Sub
             Dim ofrm As New FrmUpdate_Resource_File
             ofrm.ShowDialog()
-            ofrm = Nothing
+            ofrm.Dispose()
         Catch ex As Exception
             ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source)
         End Try
@@ -480,7 +480,7 @@ Partial Public Class FrmSystemSetting
             Dim ofrm As New FrmInsert_Query
             ofrm.iWeight_Transfer_In = Val(GetSettingValues("Weight_Transfer_In", 0))
             ofrm.ShowDialog()
-            ofrm = Nothing
+            ofrm.Dispose()
         Catch ex As Exception
             ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source)
         End Try
@@ -521,7 +521,7 @@ Partial Public Class FrmSystemSetting
         Try
             Dim obj As New FrmVerify_Lic
             obj.ShowDialog()
-            obj = Nothing
+            obj.Dispose()
             Display_License_Detail()
         Catch ex As Exception
             ErrorLogWrite(MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source)

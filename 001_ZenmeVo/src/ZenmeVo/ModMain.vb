@@ -185,6 +185,7 @@ Module ModMain
                         ' ShowDialog blocks until the dialog closes, so the event log line below
                         ' is written only after that.
                         frmN.ShowDialog()
+                        frmN.Dispose()
                     Else
                         frmN.Show()
                     End If

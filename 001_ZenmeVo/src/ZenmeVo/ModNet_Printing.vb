@@ -546,6 +546,7 @@ Module ModNet_Printing
                 If blnTicket_Print_Set_TopMost = True Then
                     ppd.TopMost = True
                     ppd.ShowDialog()
+                    ppd.Dispose()
                 Else
                     ppd.Show()
                 End If

@@ -188,7 +188,7 @@ Public Class clsMenu
                     ' only after it closes.
                     Dim fShow As New FrmSplashScreen
                     fShow.ShowDialog()
-                    fShow = Nothing
+                    fShow.Dispose()
                     If blnActive_Event_Log_Facility_For_This_PC = True Then Event_Log_Write("Re-login User : " & UserName & ".")
                ElseIf rawr.ToString = "&Operation Manual Help" Or Val(rawr.Tag) = 701 Then
                     Show_Help()
