@@ -93,8 +93,8 @@ Partial Public Class FrmSlipEntry
 
     Private Sub opsAuto_CheckedChanged(sender As Object, e As EventArgs) Handles opsAuto.CheckedChanged
         Try
-            ' Switching between auto and manual drops the held reading.
-            iNewWeigh = 0
+            ' Switching between auto and manual drops a manual weight; the shown reading is held again.
+            iNewWeigh = Val(lblMainWeigh.Text)
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
@@ -140,12 +140,12 @@ Partial Public Class FrmSlipEntry
             frm.sPassword = sOwn_Password
             frm.ShowDialog()
             Ask_Password = frm.blPassAuthorise
-            frm = Nothing
+            frm.Dispose()
         Else
             Dim frm As New FrmAskPassword
             frm.ShowDialog()
             Ask_Password = frm.blPassAuthorise
-            frm = Nothing
+            frm.Dispose()
         End If
     End Function
 
@@ -220,7 +220,7 @@ Partial Public Class FrmSlipEntry
             Dim frm As New FrmTicket_Edit_Sub
             frm.iTicket_Edit_Ticket_No = iTicket
             frm.ShowDialog()
-            frm = Nothing
+            frm.Dispose()
             iniText()
             ButtonEnable(False)
         Catch ex As Exception
