@@ -99,6 +99,10 @@ Partial Module ModFunction
             {"201", "Item Master", "tblItem_Master", "Item_Code", " Select Item_Code, Item_Name, Item_Code_No, Item_Unit From tblItem_Master "},
             {"202", "Party Master", "tblParty_Master", "Party_Code", " Select Party_Code, Party_Name, Party_Code_No, Party_City, Party_Mobile From tblParty_Master "},
             {"205", "Vehicle Master", "tblVehicle_Master", "Vehicle_Code", " Select Vehicle_Code, Vehicle_No, Driver_Name, Vehicle_Type From tblVehicle_Master "},
+            {"209", "Field01", "tblField01", "Field01_Code", " Select Field01_Code, Field01_Name, Code_No, Remarks From tblField01 "},
+            {"210", "Field02", "tblField02", "Field02_Code", " Select Field02_Code, Field02_Name, Code_No, Remarks From tblField02 "},
+            {"211", "Field03", "tblField03", "Field03_Code", " Select Field03_Code, Field03_Name, Code_No, Remarks From tblField03 "},
+            {"212", "Supplier Master", "tblSupplier_Master", "Supplier_Code", " Select Supplier_Code, Supplier_Name, Supplier_Code_No, Supplier_City, Supplier_Mobile From tblSupplier_Master "},
             {"213", "WB Location", "tblWB", "WB_Code", " Select WB_Code, WB_Name, WB_Remark From tblWB "},
             {"301", "Weighment Entry", "tblSlip", "Ticket_No", " Select Ticket_No, Vehicle_No, Party_Name, Item_Name, GrossWt, TareWt, GrossDate From tblSlip Where Weighment_No = 1 And Is_Deleted = 0 "}}
         Try

@@ -185,6 +185,9 @@ Module ModMain
                         ' ShowDialog blocks until the dialog closes, so the event log line below
                         ' is written only after that.
                         frmN.ShowDialog()
+                        ' A dialog is not disposed by closing it: left to the finalizer, Mono lets go
+                        ' of the message boxes it owned off the UI thread and the program ends.
+                        frmN.Dispose()
                     Else
                         frmN.Show()
                     End If
