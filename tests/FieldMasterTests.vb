@@ -12,11 +12,14 @@ Imports ZenmeVo
 Public Class FieldMasterTests
     Private ReadOnly lMsg As New List(Of String)
     Private frmMDI As MDI
+    Private ReadOnly tmr As New Timer With {.Interval = 200}
 
     ''' <summary>The start and login come first: the program's modules read what they set up.</summary>
     <OneTimeSetUp>
     Public Sub Login()
         ProgramDb.Start_Program_Database()
+        AddHandler tmr.Tick, AddressOf Answer_Message_Boxes
+        tmr.Start()
         Dim frm As New FrmSplashScreen
         frm.Show()
         Application.DoEvents()
@@ -27,9 +30,7 @@ Public Class FieldMasterTests
 
     <Test>
     Public Sub Field02_Is_Saved_In_Its_Table_And_A_Duplicate_Name_Is_Refused()
-        Dim tmr As New Timer With {.Interval = 200}
-        AddHandler tmr.Tick, AddressOf Answer_Message_Boxes
-        tmr.Start()
+        lMsg.Clear()
         Try
             Dim frm As New FrmField02 With {.MdiParent = frmMDI}
             ModMain.FormKey = 210
@@ -55,6 +56,9 @@ Public Class FieldMasterTests
             If f.GetType().DeclaringType Is GetType(MessageBox) Then
                 Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                 lMsg.Add(If(fi Is Nothing, f.Text, CStr(fi.GetValue(f))))
+                f.Close()
+            ElseIf TypeOf f Is FrmLicense_Type OrElse TypeOf f Is FrmLicense_Imput_Box Then
+                ' The start's licence forms, closed unanswered: no licence.
                 f.Close()
             End If
         Next
