@@ -269,7 +269,7 @@ Partial Public Class FrmAnalysisReports
     ''' match if this renaming runs first. Each call replaces text within the current value, so a
     ''' second call works on names that were already renamed.
     ''' </summary>
-    Private Sub Create_TreeView()
+    Friend Sub Create_TreeView()
         Try
             Rep_Party_Wise_Summary = Replace(Rep_Party_Wise_Summary, "Party", sParty_Text)
             Rep_Supplier_Wise_Summary = Replace(Rep_Supplier_Wise_Summary, "Supplier", sSupplier_Text)

@@ -3,7 +3,7 @@ Namespace ZenmeVo
 Partial Public Class FrmAnalysisReports
     Inherits System.Windows.Forms.Form
 
-    Private Sub Set_Lable_Text()
+    Friend Sub Set_Lable_Text()
         Try
             ' Each setting counts as on only when its value is exactly 1. Any other value,
             ' including the default 0, leaves the flag False.

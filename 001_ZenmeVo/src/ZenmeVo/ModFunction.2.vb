@@ -96,6 +96,7 @@ Partial Module ModFunction
     Public Sub ImportHelpEntry()
         Dim Arr(,) As String = {
             {"102", "Company Master", "tblCompany", "CoCode", " Select CoCode, CompName, CompShortName, CompCity, PlantID From tblCompany "},
+            {"104", "User Master", "tblUser_Master", "UsrCode", " Select UsrCode, UsrName, User_Desription, UsrType From tblUser_Master "},
             {"201", "Item Master", "tblItem_Master", "Item_Code", " Select Item_Code, Item_Name, Item_Code_No, Item_Unit From tblItem_Master "},
             {"202", "Party Master", "tblParty_Master", "Party_Code", " Select Party_Code, Party_Name, Party_Code_No, Party_City, Party_Mobile From tblParty_Master "},
             {"205", "Vehicle Master", "tblVehicle_Master", "Vehicle_Code", " Select Vehicle_Code, Vehicle_No, Driver_Name, Vehicle_Type From tblVehicle_Master "},

@@ -353,7 +353,9 @@ Public Class clsMenu
                     If Itm.Text = "&Log In" Then Itm.Text = "&Log Out"
                Else
                     If iRightView = True Then
+                         ' Shown again after a login of a user without this right had hidden it.
                          Itm.Enabled = True
+                         Itm.Visible = True
                     Else
                          ' Items without view rights are both hidden and disabled.
                          Itm.Visible = False
