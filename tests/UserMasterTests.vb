@@ -75,8 +75,12 @@ Public Class UserMasterTests
         Return blnIn
     End Function
 
-    ''' <summary>Records the text of each message box (Mono's MessageBox form) and closes it.</summary>
+    ''' <summary>Records the text of each message box (Mono's MessageBox form) and closes it; the start's
+    ''' licence forms are closed unanswered (no licence).</summary>
     Private Sub Close_Message_Boxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) TypeOf x Is FrmLicense_Type OrElse TypeOf x Is FrmLicense_Imput_Box).ToList()
+            f.Close()
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().DeclaringType Is GetType(MessageBox)).ToList()
             Dim fi As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             lMsg.Add(If(fi Is Nothing, f.Text, CStr(fi.GetValue(f))))

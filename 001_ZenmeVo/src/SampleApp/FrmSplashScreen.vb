@@ -104,6 +104,8 @@ Public Class FrmSplashScreen
             blnUser_Active_Manual_Weight_Entry = CBool(If(IsDBNull(DwLogin.Item(0)("Active_Manual_Weight_Entry")), False, DwLogin.Item(0)("Active_Manual_Weight_Entry")))
 
             iLogn_Status = True
+            ' A password older than the auto-expire period is replaced by a temporary one.
+            Get_General_Setting()
             Me.Hide()
             ' A login after Log Out opens the menu again by the new user's rights.
             If LoginStatus = LoginStatusType.LogOut Then LogInOut()
