@@ -95,6 +95,9 @@ Partial Module ModDataBase
             ' The default set below inserts exactly 37 rows (7 top-level, 6 File, 10 Master, 1
             ' Transaction, 2 Reports, 10 Utility, 1 Help), so this number must stay in step with
             ' it. Only the count is compared, so a table holding 37 different rows is left alone.
+            ' The facility menus (105, 106, 302-308) are not of the default set: counted, they made
+            ' each start rebuild the table and drop what screens store in it (photo viewer's flag).
+            Dw.RowFilter = " MnKey Not In (105, 106) And (MnKey < 302 Or MnKey > 308) "
             If Not Dw.Count = 37 Then
                 Dim menusettingpath As String = Application.StartupPath & "\Form Icon\"
                 ' Every row is removed, including captions renamed earlier.
