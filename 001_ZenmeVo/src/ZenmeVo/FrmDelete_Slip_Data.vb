@@ -22,30 +22,14 @@ Public Class FrmDelete_Slip_Data
         grp_Ticket_wise.Enabled = Not ops_Date_Wise.Checked
     End Sub
 
-    ''' <summary>
-    ''' The weighment entry's password for a delete: its own delete password when one is set,
-    ''' otherwise a user name and password from the user table.
-    ''' </summary>
-    Private Function Ask_Password() As Boolean
-        If bln_Disable_Password_Protection = True Then Return True
-        If bln_Set_New_Pass_For_Edit_Delete_Option = True Then
-            Dim frmOwn As New FrmAskPassword_Only
-            frmOwn.sPassword = sPassword_For_Edit_Delete(2)
-            frmOwn.ShowDialog()
-            Return frmOwn.blPassAuthorise
-        End If
-        Dim frm As New FrmAskPassword
-        frm.ShowDialog()
-        Return frm.blPassAuthorise
-    End Function
-
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             If RightDelete = False Then
                 MsgBox("You Have Not Sufficient Rights to Proceed ")
                 Exit Sub
             End If
-            If Ask_Password() = False Then Exit Sub
+            ' The weighment entry's password for a delete.
+            If FrmSlipEntry.Ask_Password(bln_Set_New_Pass_For_Edit_Delete_Option, sPassword_For_Edit_Delete(2)) = False Then Exit Sub
             ' Tickets not deleted yet in the range; both bounds are inclusive.
             Dim sCond As String, oParam() As Object
             If ops_Date_Wise.Checked Then

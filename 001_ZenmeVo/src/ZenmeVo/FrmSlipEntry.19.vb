@@ -132,7 +132,7 @@ Partial Public Class FrmSlipEntry
     ''' True when the password is accepted: the given password when bln_Use_Own is set, otherwise a
     ''' user name and password from the user table.
     ''' </summary>
-    Private Function Ask_Password(ByVal bln_Use_Own As Boolean, ByVal sOwn_Password As String) As Boolean
+    Friend Shared Function Ask_Password(ByVal bln_Use_Own As Boolean, ByVal sOwn_Password As String) As Boolean
         Ask_Password = False
         If bln_Disable_Password_Protection = True Then Return True
         If bln_Use_Own = True Then
