@@ -95,9 +95,7 @@ Public Class FrmUserMaster
     ''' </summary>
     Private Sub Show_Rights(ByVal iUsrCode As Integer)
         Try
-            Dim Ds As New DataSet
-            Ds = clsConnection.FillDataTable(" Select * From tblUser_Right Where UsrRightUsrCode = " & iUsrCode & " And CoCode = " & CoCode, "tbl", Ds, 3, True)
-            Dim Dv As New DataView(Ds.Tables(0))
+            Dim Dv As New DataView(ModSlip_Sql.Get_Table(" Select * From tblUser_Right Where UsrRightUsrCode = @User_Code And CoCode = @CoCode ", "@User_Code", iUsrCode, "@CoCode", CoCode))
             For Each Row As DataGridViewRow In dgvRights.Rows
                 Dv.RowFilter = "FormKey = " & Val(Row.Cells("FormKey").Value)
                 For Each sRight As String In {"RightAdd", "RightEdit", "RightDelete", "RightView"}
@@ -105,9 +103,7 @@ Public Class FrmUserMaster
                 Next
             Next
 
-            Ds = New DataSet
-            Ds = clsConnection.FillDataTable(" Select * From tblUser_Report_Right Where User_Code = " & iUsrCode & " And CoCode = " & CoCode, "tbl", Ds, 3, True)
-            Dv = New DataView(Ds.Tables(0))
+            Dv = New DataView(ModSlip_Sql.Get_Table(" Select * From tblUser_Report_Right Where User_Code = @User_Code And CoCode = @CoCode ", "@User_Code", iUsrCode, "@CoCode", CoCode))
             For Each oParent As TreeNode In trvReport_Right.Nodes
                 Dv.RowFilter = "Parent_Reports = '" & oParent.Text.Replace("'", "''") & "'"
                 oParent.Checked = Dv.Count > 0
@@ -127,29 +123,26 @@ Public Class FrmUserMaster
     Private Sub MainTool_End_Save() Handles MainTool.End_Save
         Try
             Dim iUsrCode As Integer = MainTool.PkVal
-            If clsConnection.RecordExist(" Select Count(*) From tblUser_Master Where UsrCode = " & iUsrCode, 3, True) = 0 Then Exit Sub
+            If User_Exists(iUsrCode) = False Then Exit Sub
             dgvRights.EndEdit()
-            Using Con As New SqlClient.SqlConnection(clsConnection.ConStrComp)
-                Con.Open()
-                Delete_Rights(Con, iUsrCode)
-                For Each Row As DataGridViewRow In dgvRights.Rows
-                    Dim blnRight() As Boolean = {CBool(Row.Cells("RightAdd").Value), CBool(Row.Cells("RightEdit").Value), CBool(Row.Cells("RightDelete").Value), CBool(Row.Cells("RightView").Value)}
-                    If Array.IndexOf(blnRight, True) < 0 Then Continue For
-                    Run(Con, " Insert Into tblUser_Right (UsrRightCode, UsrRightUsrCode, UsrRightFormName, FormKey, RightAdd, RightEdit, RightDelete, RightView, CoCode, YearID, UserID, EntryDate) " &
-                             " Values (@Code, @User_Code, @Name, @FormKey, @RightAdd, @RightEdit, @RightDelete, @RightView, @CoCode, @YearID, @UserID, @EntryDate) ",
-                        iUsrCode, "@Name", Row.Cells("Form_Name").Value.ToString, "@FormKey", CInt(Row.Cells("FormKey").Value),
-                        "@RightAdd", blnRight(0), "@RightEdit", blnRight(1), "@RightDelete", blnRight(2), "@RightView", blnRight(3))
+            Delete_Rights(iUsrCode)
+            For Each Row As DataGridViewRow In dgvRights.Rows
+                Dim blnRight() As Boolean = {CBool(Row.Cells("RightAdd").Value), CBool(Row.Cells("RightEdit").Value), CBool(Row.Cells("RightDelete").Value), CBool(Row.Cells("RightView").Value)}
+                If Array.IndexOf(blnRight, True) < 0 Then Continue For
+                Run(" Insert Into tblUser_Right (UsrRightCode, UsrRightUsrCode, UsrRightFormName, FormKey, RightAdd, RightEdit, RightDelete, RightView, CoCode, YearID, UserID, EntryDate) " &
+                         " Values (@Code, @User_Code, @Name, @FormKey, @RightAdd, @RightEdit, @RightDelete, @RightView, @CoCode, @YearID, @UserID, @EntryDate) ",
+                    iUsrCode, "@Name", Row.Cells("Form_Name").Value.ToString, "@FormKey", CInt(Row.Cells("FormKey").Value),
+                    "@RightAdd", blnRight(0), "@RightEdit", blnRight(1), "@RightDelete", blnRight(2), "@RightView", blnRight(3))
+            Next
+            For Each oParent As TreeNode In trvReport_Right.Nodes
+                For Each oNode As TreeNode In {oParent}.Concat(oParent.Nodes.Cast(Of TreeNode))
+                    If oNode.Checked Then
+                        Run(" Insert Into tblUser_Report_Right (User_Report_Right_Code, User_Code, Reports_Name, Parent_Reports, CoCode, YearID, UserID, EntryDate) " &
+                                 " Values (@Code, @User_Code, @Name, @Parent, @CoCode, @YearID, @UserID, @EntryDate) ",
+                            iUsrCode, "@Name", oNode.Text, "@Parent", oParent.Text)
+                    End If
                 Next
-                For Each oParent As TreeNode In trvReport_Right.Nodes
-                    For Each oNode As TreeNode In {oParent}.Concat(oParent.Nodes.Cast(Of TreeNode))
-                        If oNode.Checked Then
-                            Run(Con, " Insert Into tblUser_Report_Right (User_Report_Right_Code, User_Code, Reports_Name, Parent_Reports, CoCode, YearID, UserID, EntryDate) " &
-                                     " Values (@Code, @User_Code, @Name, @Parent, @CoCode, @YearID, @UserID, @EntryDate) ",
-                                iUsrCode, "@Name", oNode.Text, "@Parent", oParent.Text)
-                        End If
-                    Next
-                Next
-            End Using
+            Next
         Catch ex As Exception
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
@@ -158,11 +151,8 @@ Public Class FrmUserMaster
     Private Sub MainTool_End_Delete() Handles MainTool.End_Delete
         Try
             Dim iUsrCode As Integer = MainTool.PkVal
-            If clsConnection.RecordExist(" Select Count(*) From tblUser_Master Where UsrCode = " & iUsrCode, 3, True) > 0 Then Exit Sub
-            Using Con As New SqlClient.SqlConnection(clsConnection.ConStrComp)
-                Con.Open()
-                Delete_Rights(Con, iUsrCode)
-            End Using
+            If User_Exists(iUsrCode) Then Exit Sub
+            Delete_Rights(iUsrCode)
             ' The toolbar goes back to Add after a delete.
             Show_Rights(0)
         Catch ex As Exception
@@ -170,28 +160,22 @@ Public Class FrmUserMaster
         End Try
     End Sub
 
-    Private Sub Delete_Rights(ByVal Con As SqlClient.SqlConnection, ByVal iUsrCode As Integer)
-        Run(Con, " Delete From tblUser_Right Where UsrRightUsrCode = @User_Code And CoCode = @CoCode ", iUsrCode)
-        Run(Con, " Delete From tblUser_Report_Right Where User_Code = @User_Code And CoCode = @CoCode ", iUsrCode)
+    Private Function User_Exists(ByVal iUsrCode As Integer) As Boolean
+        Return ModSlip_Sql.Get_Table(" Select UsrCode From tblUser_Master Where UsrCode = @User_Code ", "@User_Code", iUsrCode).Rows.Count > 0
+    End Function
+
+    Private Sub Delete_Rights(ByVal iUsrCode As Integer)
+        Run(" Delete From tblUser_Right Where UsrRightUsrCode = @User_Code And CoCode = @CoCode ; " &
+            " Delete From tblUser_Report_Right Where User_Code = @User_Code And CoCode = @CoCode ", iUsrCode)
     End Sub
 
     ''' <summary>
-    ''' Runs one statement with the user's code, a new key, the company, year, entry user and date,
-    ''' and the further name/value pairs given.
+    ''' Runs a statement (ModSlip_Sql) with the user's code, a new key, the company, year, entry user
+    ''' and date, and the further name/value pairs given.
     ''' </summary>
-    Private Sub Run(ByVal Con As SqlClient.SqlConnection, ByVal sSql As String, ByVal iUsrCode As Integer, ParamArray NameValue() As Object)
-        Using Cmd As New SqlClient.SqlCommand(sSql, Con)
-            If sSql.Contains("@Code") Then Cmd.Parameters.AddWithValue("@Code", clsConnection.GetKey("GetKey", 3, True))
-            Cmd.Parameters.AddWithValue("@User_Code", iUsrCode)
-            Cmd.Parameters.AddWithValue("@CoCode", CoCode)
-            Cmd.Parameters.AddWithValue("@YearID", YearID)
-            Cmd.Parameters.AddWithValue("@UserID", UserID)
-            Cmd.Parameters.AddWithValue("@EntryDate", Now.Date)
-            For i As Integer = 0 To NameValue.Length - 2 Step 2
-                Cmd.Parameters.AddWithValue(NameValue(i), NameValue(i + 1))
-            Next
-            Cmd.ExecuteNonQuery()
-        End Using
+    Private Sub Run(ByVal sSql As String, ByVal iUsrCode As Integer, ParamArray NameValue() As Object)
+        Dim oKey As Object = If(sSql.Contains("@Code"), clsConnection.GetKey("GetKey", 3, True), 0)
+        ModSlip_Sql.Execute_Sql(sSql, {"@Code", oKey, "@User_Code", iUsrCode, "@CoCode", CoCode, "@YearID", YearID, "@UserID", UserID, "@EntryDate", Now.Date}.Concat(NameValue).ToArray)
     End Sub
 
     Private Sub trvReport_Right_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvReport_Right.AfterCheck
@@ -207,9 +191,10 @@ Public Class FrmUserMaster
             MsgBox("Please Select User For Query Report Rights.")
             Exit Sub
         End If
-        Dim oRights As New FrmQuery_Reports_Rights
-        oRights.iRep_User_Code = Val(MDI.StatusBar.Items("PkVal").Text)
-        oRights.ShowDialog()
+        Using oRights As New FrmQuery_Reports_Rights
+            oRights.iRep_User_Code = Val(MDI.StatusBar.Items("PkVal").Text)
+            oRights.ShowDialog()
+        End Using
     End Sub
 End Class
 End Namespace

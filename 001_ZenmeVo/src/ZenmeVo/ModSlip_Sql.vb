@@ -3,7 +3,7 @@ Imports UsrRegister
 
 Namespace ZenmeVo
 ''' <summary>
-''' Parameterised statements for the slip entry and ticket edit screens, run on the company
+''' Parameterised statements for the program's screens (slip entry, ticket edit, user master ...), run on the company
 ''' database (clsConnection.ConStrComp). Values are passed as name/value pairs, e.g.
 ''' Execute_Sql("Update tblSlip Set Is_Deleted = 1 Where Ticket_No = @T", "@T", 12).
 ''' </summary>
