@@ -319,8 +319,26 @@ Partial Module ModFunction
             If bln_Set_New_Pass_For_Edit_Delete_Option Then
                 sPassword_For_Edit_Delete(0) = GetSettingValues("Password_For_Print", "") : sPassword_For_Edit_Delete(1) = GetSettingValues("Password_For_Edit", "") : sPassword_For_Edit_Delete(2) = GetSettingValues("Password_For_Delete", "")
             End If
+            blnActive_Delete_Weighment_Entry_Permanently = Val(GetSettingValues("Active_Delete_Weighment_Entry_Permanently", "0")) <> 0
+            blnActive_Add_Other_Charges_In_Amount = Val(GetSettingValues("Active_Add_Other_Charges_In_Amount", "0")) <> 0
+            blnActive_Generate_Ticket_Referance_No = Val(GetSettingValues("Active_Generate_Ticket_Referance_No", "0")) <> 0
+            iReferance_Ticket_No_Generate_On = Val(GetSettingValues("Referance_Ticket_No_Generate_On", "0"))
+            iReferance_Ticket_No_Padding_Digit = Val(GetSettingValues("Referance_Ticket_No_Padding_Digit", "0"))
+            sReferance_Ticket_No_Perfix = GetSettingValues("Referance_Ticket_No_Perfix", "")
+            blnActive_LxBxH_SFT_Calculation = Val(GetSettingValues("Active_LxBxH_SFT_Calculation", "0")) <> 0
+            blnActive_Per_For_Bardan_Weight_Deduction_Facility = Val(GetSettingValues("Active_Per_For_Bardan_Weight_Deduction_Facility", "0")) <> 0
+            blnActive_Round_Deduction = Val(GetSettingValues("Active_Round_Deduction", "0")) <> 0
+            iRound_Deduction_Weight = Val(GetSettingValues("Round_Deduction_Weight", "0"))
+            blnActive_Second_Weight_Less_Charges_Not_Allow_Then_First_Weight_Charges = Val(GetSettingValues("Active_Second_Weight_Less_Charges_Not_Allow_Then_First_Weight_Charges", "0")) <> 0
+            blnActive_Tea_Leaf_Deduction_Rain_Red_Long = Val(GetSettingValues("Active_Tea_Leaf_Deduction_Rain_Red_Long", "0")) <> 0
+            blnActive_Weighbridge_Capacity = Val(GetSettingValues("Active_Weighbridge_Capacity", "0")) <> 0
+            iWB_Max_Capacity = Val(GetSettingValues("WB_Max_Capacity", "60000"))
+            blnDisable_Charge_Field = Val(GetSettingValues("Disable_Charge_Field", "0")) <> 0
+            iDed_Default_Per = Val(GetSettingValues("Ded_Default_Per", "0.0"))
+            sLable_On_Duplicate_Print = GetSettingValues("Lable_On_Duplicate_Print", "")
             sLanguage_Font_Name = GetSettingValues("Font_Name", "")
             sLanguage_Font_Size = Val(GetSettingValues("Font_Size", "12"))
+            blnActive_Account_Facility = Val(GetSettingValues("Active_Accounting_Facility", "0")) <> 0
             blnActive_InOut_Entry_Facility = Val(GetSettingValues("Active_InOut_Entry_Facility", "0")) <> 0
             blnActive_Axle_WB_Faiclity = Val(GetSettingValues("Active_Axle_WB_Faiclity", "0")) <> 0
             blnActive_Batch_Entry_Facility = Val(GetSettingValues("Active_Batch_Entry_Facility", "0")) <> 0
@@ -337,6 +355,7 @@ Partial Module ModFunction
                 sWb_ID = .INIRead("", sSection_Name, "Weighbridge_Name", "WB1")
                 sProvide_By = IIf(.INIRead("", sSection_Name, "Provide_By", "") = "", "ZenmeVo", .INIRead("", sSection_Name, "Provide_By", ""))
                 blnActive_Time_Interval = Val(.INIRead("", sSection_Name, "Active_Time_Interval", "0")) <> 0
+                blnActive_Second_Weighbridge_Facility = Val(.INIRead("", sSection_Name, "Active_Second_Weighbridge_Facility", "0")) <> 0
                 Dim sTime_Interval As String = .INIRead("", sSection_Name, "DtpTimeInterval", "")
                 If IsDate(sTime_Interval) Then iTimeInterval = Val(Format(CDate(sTime_Interval), "yyyyMMdd"))
             End With
