@@ -45,10 +45,45 @@ Public Class FieldMasterTests
             Assert.That(UsrRegister.clsConnection.RecordExist(" Select Count(*) From tblField02 Where Field02_Name = 'Paddy' And Code_No = 'P1' ", 3, True), [Is].EqualTo(1))
             Assert.That(UsrRegister.clsConnection.RecordExist(" Select Count(*) From tblField02 ", 3, True), [Is].EqualTo(1))
         Finally
-            tmr.Dispose()
             ' Closing the main window would end the test process: it is only hidden.
             frmMDI.Hide()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' J3 Field Setting (FrmFiledSetting, 208): a save rewrites every tblField_Setting row, and the label
+    ''' loader of the next start (ModField_Label.Get_Lable_Text) reads them all, a row's master check
+    ''' kept. Save_Data ends the process once it has written, so it is stopped before it writes (no
+    ''' clsComp) and the statement it built is run as it runs it.
+    ''' </summary>
+    <Test>
+    Public Sub Field_Setting_Save_Is_Read_By_The_Label_Loader()
+        ProgramDb.Execute(" Update tblField_Setting Set IsCheck_From_Master = 1 Where Field_Name = 'Item_Name' ")
+        Dim frm As New FrmFiledSetting
+        frm.Show()
+        Application.DoEvents()
+        For Each r As DataGridViewRow In frm.GrdFld.Rows
+            If CStr(r.Cells(1).Value) = "Field01_Name" Then r.Cells(2).Value = "Material"
+        Next
+        Dim oComp As UsrRegister.clsCompanyVariable = ModMain.clsComp
+        ModMain.clsComp = Nothing
+        Try
+            frm.GetType().GetMethod("Save_Data", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, Nothing)
+        Catch ex As TargetInvocationException
+        Finally
+            ModMain.clsComp = oComp
+        End Try
+        UsrRegister.clsConnection.ExicuteNoneQuery(CStr(frm.GetType().GetField("sQry", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm)), 3)
+        frm.Close()
+        ModField_Label.Get_Lable_Text()
+        Assert.That(ModField_Label.sField01_Text, [Is].EqualTo("Material"))
+        Assert.That(ModField_Label.bln_Item_IsCheck_From_Master, [Is].True)
+        Assert.That(ModField_Label.bln_Party_IsCheck_From_Master, [Is].False)
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub Stop_Timer()
+        tmr.Dispose()
     End Sub
 
     Private Sub Answer_Message_Boxes(ByVal sender As Object, ByVal e As EventArgs)

@@ -61,6 +61,8 @@ Public Class FrmFiledSetting
                         .Item(colField_Text, l).Value = ds.Tables("tblFld").Rows(l)("Field_Text")
                         .Item(colIsVisible, l).Value = ds.Tables("tblFld").Rows(l)("IsVisible")
                         .Item(colIsMendetory, l).Value = ds.Tables("tblFld").Rows(l)("IsMendetory")
+                        ' No column shows IsCheck_From_Master: the row keeps it for Save_Data (False where it had none).
+                        .Rows(l).Tag = IIf(IsDBNull(ds.Tables("tblFld").Rows(l)("IsCheck_From_Master")), False, ds.Tables("tblFld").Rows(l)("IsCheck_From_Master"))
                     Next
                 End With
             End If
@@ -106,7 +108,7 @@ Public Class FrmFiledSetting
 
     Private Sub Save_Data()
 
-        Dim strIns As String = " Insert Into tblField_Setting (Field_Code,  SrNo, Field_Name, Field_Text,IsVisible, IsMendetory, CoCode, YearID, UserID, EntryDate) Values  "
+        Dim strIns As String = " Insert Into tblField_Setting (Field_Code,  SrNo, Field_Name, Field_Text,IsVisible, IsMendetory, IsCheck_From_Master, CoCode, YearID, UserID, EntryDate) Values  "
         Dim strRowsValue As String = ""
         Dim strAllRowValue As String = ""
         Dim strName As String = ""
@@ -135,6 +137,7 @@ Public Class FrmFiledSetting
                                     & GrdFld.Item(colField_Name, l).Value & "','" & strName & "', " _
                                        & " '" & IIf(GrdFld.Item(colIsVisible, l).Value = True, TrueValue, FalseValue) & "', '" _
                                            & IIf(GrdFld.Item(colIsMendetory, l).Value = True, TrueValue, FalseValue) _
+                                           & "', '" & IIf(GrdFld.Rows(l).Tag = True, TrueValue, FalseValue) _
                                               & "', " & " " & CoCode & "," & YearID & ", '" & UserID & "', " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & ")"
 
                 ' Each insert is joined with " ; ", for example "Insert ... ( ... )  ;  Insert ...
