@@ -78,8 +78,9 @@ Public Class FrmAskPassword_Only
                 Exit Sub
             End If
 
+            ' Closed, not disposed: ShowDialog ends on the hidden box, and the caller disposes it after
+            ' reading blPassAuthorise.
             Me.Close()
-            Me.Dispose()
         Catch ex As Exception
             ErrorLogWrite(Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.OkOnly, True)
         End Try
