@@ -106,21 +106,15 @@ Partial Public Class FrmSlipEntry
     End Function
 
     ''' <summary>
-    ''' Gives the new ticket the next reference number of its period (0 day, 1 month, 2 year of the
-    ''' ticket's EntryDate), stores Daily_Ticket_No / Daily_Ref_Ticket_No and returns the reference,
-    ''' e.g. prefix "WB" with 4 digits gives "WB0007".
+    ''' Gives the ticket the next reference number of the day (counted on EntryDate when it is
+    ''' generated on the first weight, on Net_Date when on the second), stores Daily_Ticket_No /
+    ''' Daily_Ref_Ticket_No and returns the reference, e.g. prefix "WB" with 4 digits gives "WB0007".
     ''' </summary>
     Private Function Generate_Daily_TK_No(ByVal iTicket_No As Long) As String
         Generate_Daily_TK_No = ""
         Try
-            Dim dtFrom As Date = Now.Date
-            If iReferance_Ticket_No_Generate_On = 1 Then
-                dtFrom = New Date(Now.Year, Now.Month, 1)
-            ElseIf iReferance_Ticket_No_Generate_On = 2 Then
-                dtFrom = New Date(Now.Year, 1, 1)
-            End If
-            Dim dt As DataTable = ModSlip_Sql.Get_Table("Select IsNull(Max(Daily_Ticket_No), 0) As MaxNo From tblSlip Where EntryDate >= @FromDate And Ticket_No <> @Ticket_No", _
-                                                        "@FromDate", dtFrom, "@Ticket_No", iTicket_No)
+            Dim dt As DataTable = ModSlip_Sql.Get_Table("Select IsNull(Max(Daily_Ticket_No), 0) As MaxNo From tblSlip Where " & IIf(iReferance_Ticket_No_Generate_On = 1, "Net_Date", "EntryDate") & " >= @FromDate And Ticket_No <> @Ticket_No", _
+                                                        "@FromDate", Now.Date, "@Ticket_No", iTicket_No)
             Dim iNo As Integer = 1
             If dt.Rows.Count > 0 Then iNo = Val(dt.Rows(0)("MaxNo").ToString) + 1
             Dim sRef As String = sReferance_Ticket_No_Perfix & iNo.ToString().PadLeft(Math.Max(iReferance_Ticket_No_Padding_Digit, 1), "0"c)
