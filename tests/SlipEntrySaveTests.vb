@@ -76,4 +76,31 @@ Public Class SlipEntrySaveTests
         Assert.That(Val(dt.Tables(0).Rows(0)("NetWt").ToString), [Is].EqualTo(12000))
         Assert.That(Val(dt.Tables(0).Rows(0)("Weighment_No").ToString), [Is].EqualTo(2))
     End Sub
+
+    ''' <summary>
+    ''' With Active_Delete_Weighment_Entry_Permanently the entry's DELETE (navigation list, OK) removes
+    ''' the ticket's row; a timer types the ticket number into the input box and answers Yes/OK.
+    ''' </summary>
+    <Test>
+    Public Sub Delete_With_The_Permanent_Option_Removes_The_Row()
+        ZenmeVo.ModVariable.bln_Disable_Password_Protection = True
+        ZenmeVo.ModVariable.blnActive_Delete_Weighment_Entry_Permanently = True
+        UsrRegister.ModVariable.RightDelete = True
+        ProgramDb.Execute("Insert Into tblSlip (Vehicle_No, GrossWt, TareWt, NetWt, GrossDate, Is_Deleted, CoCode, YearID) Values ('GJ01DL0009', 15000, 5000, 10000, '2024/01/02', 0, 1, 1)")
+        Dim iTicket As Integer = CInt(ProgramDb.Scalar("Select Max(Ticket_No) From tblSlip"))
+        Using tmr As New Timer With {.Interval = 200}
+            AddHandler tmr.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         Dim ctls As IEnumerable(Of Control) = f.Controls.Cast(Of Control)()
+                                         For Each txt As TextBox In ctls.OfType(Of TextBox)() : txt.Text = iTicket.ToString : Next
+                                         Dim btn As Button = ctls.OfType(Of Button).FirstOrDefault(Function(b) {"OK", "Yes"}.Contains(b.Text.Replace("&", "")))
+                                         If btn IsNot Nothing Then btn.PerformClick() Else f.Close()
+                                     Next
+                                 End Sub
+            tmr.Start()
+            Ctl("cmbNavigate").Text = "DELETE"
+            CallPrivate("btnOk_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.That(CInt(ProgramDb.Scalar("Select Count(*) From tblSlip Where Ticket_No = " & iTicket)), [Is].EqualTo(0))
+    End Sub
 End Class

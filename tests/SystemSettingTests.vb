@@ -102,6 +102,50 @@ Public Class SystemSettingTests
     End Sub
 
     ''' <summary>
+    ''' The options the weighment entry, printing and reports read only through ModVariable are saved
+    ''' by the form (the accounting facility on its click, the second weighbridge in this PC's INI as
+    ''' its Save writes it) and loaded by the start's loader into the variables those readers use.
+    ''' </summary>
+    <Test>
+    Public Sub Saved_Options_Reach_The_Variables_The_Weighment_Reads()
+        Dim frm As New ZenmeVo.FrmSystemSetting
+        For Each sName As String In {"chkActive_Delete_Weighment_Entry_Permanently", "chkActive_Add_Other_Charges_In_Amount", "chkActive_Generate_Ticket_Referance_No",
+                                     "chkActive_LxBxH_SFT_Calculation", "chkActive_Per_For_Bardan_Weight_Deduction_Facility", "chkActive_Round_Deduction",
+                                     "chkActive_Second_Weight_Less_Charges_Not_Allow_Then_First_Weight_Charges", "chkActive_Tea_Leaf_Deduction_Rain_Red_Long",
+                                     "chkActive_Weighbridge_Capacity", "chkDisable_Charge_Field"}
+            Click_Check(frm, sName, True)
+        Next
+        Type_Text(frm, "txtReferance_Ticket_No_Perfix", "WB")
+        Type_Text(frm, "txtReferance_Ticket_No_Padding_Digit", "4")
+        Type_Text(frm, "txtWB_Max_Capacity", "80000")
+        Type_Text(frm, "txtDed_Default_Per", "2.5")
+        Type_Text(frm, "txtLable_On_Duplicate_Print", "COPY")
+        For Each oPick As Object() In {New Object() {"cmbReferance_Ticket_No_Generate_On", 1}, New Object() {"cmbRound_Deduction_Weight", 4}}
+            Dim cmb As ComboBox = Ctl(frm, oPick(0))
+            cmb.SelectedIndex = oPick(1)
+            CallPrivate(frm, "AllComboBox_SelectionChangeCommitted", cmb, EventArgs.Empty)
+        Next
+        Dim chkAccount As CheckBox = Ctl(frm, "chkActive_Accounting_Facility")
+        chkAccount.Checked = True
+        CallPrivate(frm, "Facility_CheckBox_Click", chkAccount, EventArgs.Empty)
+        CallPrivate(frm, "Save_Setting")
+        frm.Dispose()
+        Call New UsrRegister.clsApplicationSetting().INIWrite("", "WB_Test", "Active_Second_Weighbridge_Facility", "1")
+        ZenmeVo.ModFunction.FillDsGlobalMaster()
+        Assert.That({ZenmeVo.ModVariable.blnActive_Delete_Weighment_Entry_Permanently, ZenmeVo.ModVariable.blnActive_Add_Other_Charges_In_Amount,
+                     ZenmeVo.ModVariable.blnActive_Generate_Ticket_Referance_No, ZenmeVo.ModVariable.blnActive_LxBxH_SFT_Calculation,
+                     ZenmeVo.ModVariable.blnActive_Per_For_Bardan_Weight_Deduction_Facility, ZenmeVo.ModVariable.blnActive_Round_Deduction,
+                     ZenmeVo.ModVariable.blnActive_Second_Weight_Less_Charges_Not_Allow_Then_First_Weight_Charges,
+                     ZenmeVo.ModVariable.blnActive_Tea_Leaf_Deduction_Rain_Red_Long, ZenmeVo.ModVariable.blnActive_Weighbridge_Capacity,
+                     ZenmeVo.ModVariable.blnDisable_Charge_Field, ZenmeVo.ModVariable.blnActive_Account_Facility,
+                     ZenmeVo.ModVariable.blnActive_Second_Weighbridge_Facility}, Has.All.True)
+        Assert.That(New Object() {ZenmeVo.ModVariable.sReferance_Ticket_No_Perfix, ZenmeVo.ModVariable.iReferance_Ticket_No_Padding_Digit,
+                                  ZenmeVo.ModVariable.iReferance_Ticket_No_Generate_On, ZenmeVo.ModVariable.iRound_Deduction_Weight,
+                                  ZenmeVo.ModVariable.iWB_Max_Capacity, ZenmeVo.ModVariable.iDed_Default_Per, ZenmeVo.ModVariable.sLable_On_Duplicate_Print},
+                    [Is].EqualTo(New Object() {"WB", 4, 1, 10, 80000, 2.5, "COPY"}))
+    End Sub
+
+    ''' <summary>
     ''' Once the company has settings, only the controls the user changed are written again.
     ''' </summary>
     <Test>
