@@ -217,8 +217,7 @@ Get_Ticket_No_Again:
             End If
 
             If blnActive_Generate_Ticket_Referance_No Then
-                ' On the second weight only a ticket that has no number yet gets one (a later edit keeps it).
-                If blnNew = (iReferance_Ticket_No_Generate_On = 0) And (blnNew Or txtDaily_Ref_Ticket_No.Text = "0") Then
+                If blnNew = (iReferance_Ticket_No_Generate_On = 0) Then
                     txtDaily_Ref_Ticket_No.Text = Generate_Daily_TK_No(Val(txtTicket_No.Text))
                 End If
             End If
