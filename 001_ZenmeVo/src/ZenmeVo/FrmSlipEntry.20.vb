@@ -35,7 +35,8 @@ Partial Public Class FrmSlipEntry
 
     ''' <summary>
     ''' Tea leaf deduction: rain, red and long leaf are percentages of net weight, e.g. net 1000 with
-    ''' 2 + 1 + 0.5 gives a deduction of 35 and a final weight of 965.
+    ''' 2 + 1 + 0.5 gives a deduction of 35 and a final weight of 965; the amount then follows the
+    ''' final weight through the price rule.
     ''' </summary>
     Private Sub Cal_Rain_Red_Long_Leaf() Handles txtRain_Leaf.LostFocus, txtRed_Leaf.LostFocus, txtLong_Leaf.LostFocus
         Try
@@ -45,6 +46,7 @@ Partial Public Class FrmSlipEntry
             Dim dDeduction As Double = Math.Round(Val(txtNetWt.Text) * dPer / 100, 2)
             txtDeduction_Wt.Text = Format(dDeduction, sDed_Wt_Format)
             txtFinal_Weight_After_Deduction.Text = Format(Val(txtNetWt.Text) - dDeduction, sDed_Wt_Format)
+            txtPrice_TextChanged(Nothing, EventArgs.Empty)
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source)
         End Try
