@@ -26,6 +26,7 @@ Public Class SlipEntrySaveTests
         ZenmeVo.ModVariable.blnActive_Price_And_Amount_Facility = False
         ZenmeVo.ModVariable.blnActive_Bardan_Weight_Deduction_Facility = False
         ZenmeVo.ModVariable.blnActive_Bardan_Qty_Per_Bardan_Wt = False
+        ZenmeVo.ModVariable.blnActive_Add_Other_Charges_In_Amount = False
         frm = New ZenmeVo.FrmSlipEntry()
     End Sub
 
@@ -102,5 +103,35 @@ Public Class SlipEntrySaveTests
             CallPrivate("btnOk_Click", Nothing, EventArgs.Empty)
         End Using
         Assert.That(CInt(ProgramDb.Scalar("Select Count(*) From tblSlip Where Ticket_No = " & iTicket)), [Is].EqualTo(0))
+    End Sub
+
+    ''' <summary>
+    ''' Price first, then the other charges and the bags: the amount saved is the final weight x
+    ''' price + charges (net 15000 - 40 x 0.5 bags = 14980, x 2 + 150).
+    ''' </summary>
+    <Test>
+    Public Sub Bags_And_Charges_After_The_Price_Give_The_Saved_Amount()
+        ZenmeVo.ModVariable.bln_Ticket_Print_Not_Require = True
+        ZenmeVo.ModVariable.bln_Disable_Save_Slip_Massage = True
+        ZenmeVo.ModVariable.blnActive_Price_And_Amount_Facility = True
+        ZenmeVo.ModVariable.blnActive_Bardan_Weight_Deduction_Facility = True
+        ZenmeVo.ModVariable.blnActive_Bardan_Qty_Per_Bardan_Wt = True
+        ZenmeVo.ModVariable.blnActive_Add_Other_Charges_In_Amount = True
+        CallPrivate("ButtonEnable", True)
+        Ctl("cmbVehicle").Text = "GJ01AM0001"
+        Ctl("txtGrossWt").Text = "20000"
+        Ctl("txtTareWt").Text = "5000"
+        Ctl("txtPrice").Text = "2"
+        Ctl("txtAdd_Charge").Text = "150"
+        CallPrivate("txtAdd_Charge_LostFocus", Nothing, EventArgs.Empty)
+        Ctl("txtBardan_Qty").Text = "40"
+        CallPrivate("txtBardan_Qty_LostFocus", Nothing, EventArgs.Empty)
+        Ctl("txtBardan_Wt").Text = "0.5"
+        CallPrivate("txtBardan_Wt_LostFocus", Nothing, EventArgs.Empty)
+        SetField("iWeghingType", ZenmeVo.FrmSlipEntry.WeghingType.WtTare)
+        Assert.That(CallPrivate("SaveData"), [Is].True)
+        Dim dr As DataRow = UsrRegister.clsConnection.FillDataTable("Select * From tblSlip Where Vehicle_No = 'GJ01AM0001'", "tbl", New DataSet, 3, True).Tables(0).Rows(0)
+        Assert.That(Val(dr("Final_Weight_After_Deduction").ToString), [Is].EqualTo(14980))
+        Assert.That(Val(dr("Amount").ToString), [Is].EqualTo(14980 * 2 + 150))
     End Sub
 End Class

@@ -65,10 +65,12 @@ Module ModLoad
             CreateMainDataBaseTable()
             CreateCompanyDataBaseTable()
             Create_Tool_Table()
+            Create_Company_Account_Table()
             Create_Party_Type_Table()
             If blnNew_DataBase Then PrepareSqlProcedure()
             ' Default values first: the default menu takes its master captions from tblField_Setting.
             InsertDefaultValue(1, 1)
+            Insert_Account_Default_Year()
             InsertDefaultMenu()
             Insert_Default_Value_For_Help(1, 1)
         End If

@@ -40,7 +40,7 @@ Partial Public Class FrmSlipEntry
                 sColumnName = DsAudit.Tables(0).Columns(i).ColumnName
                 ' Only these columns of the base slip go into the audit text. Columns tied to
                 ' optional facilities are added below, each only when its facility flag is on.
-                If sColumnName = "Ticket_No" Or sColumnName = "GrossWt" Or sColumnName = "TareWt" Or sColumnName = "NettWt" Or sColumnName = "GrossDate" Or sColumnName = "TareDate" Or sColumnName = "Party_Name" Or sColumnName = "Item_Name" Or sColumnName = "Vehicle_No" Or sColumnName = "Field03_Name" Or sColumnName = "Field01_Name" Or sColumnName = "Field02_Name" Or sColumnName = "Pcs" Or sColumnName = "Field06_Name" Or sColumnName = "Field04_Name" Or sColumnName = "Field05_Name" Then
+                If sColumnName = "Ticket_No" Or sColumnName = "GrossWt" Or sColumnName = "TareWt" Or sColumnName = "NetWt" Or sColumnName = "GrossDate" Or sColumnName = "TareDate" Or sColumnName = "Party_Name" Or sColumnName = "Item_Name" Or sColumnName = "Vehicle_No" Or sColumnName = "Field03_Name" Or sColumnName = "Field01_Name" Or sColumnName = "Field02_Name" Or sColumnName = "Pcs" Or sColumnName = "Field06_Name" Or sColumnName = "Field04_Name" Or sColumnName = "Field05_Name" Then
                     ' Field columns are logged under the labels shown on screen rather than their
                     ' column names.
                     If sColumnName = "Party_Name" Then sColumnName = ModField_Label.sParty_Text

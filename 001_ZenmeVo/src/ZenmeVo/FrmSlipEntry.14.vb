@@ -240,6 +240,8 @@ Partial Public Class FrmSlipEntry
             If txtFinal_Weight_After_Deduction.Text <> "" Then
                 txtFinal_Weight_After_Deduction.Text = Format(CDbl(txtFinal_Weight_After_Deduction.Text), sDed_Wt_Format)
             End If
+            ' The amount follows the new final weight through the price rule.
+            txtPrice_TextChanged(Nothing, EventArgs.Empty)
 
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source)

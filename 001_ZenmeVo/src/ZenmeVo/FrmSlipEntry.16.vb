@@ -565,7 +565,7 @@ Partial Public Class FrmSlipEntry
 
 
                 If d_Weight <> 0 And txtPrice.Text <> "" Then
-                    txtAmount.Text = Math.Round(d_Weight * CDbl(txtPrice.Text), 2)
+                    txtAmount.Text = Math.Round(d_Weight * CDbl(txtPrice.Text) + IIf(blnActive_Add_Other_Charges_In_Amount, Val(txtAdd_Charge.Text), 0), 2)
                 End If
             ElseIf blnActive_No_Of_Bag_And_Average_Weight_Facility = True Then
                 '-----------------------------------

@@ -49,8 +49,6 @@ Partial Public Class FrmSlipEntry
                         If txtDeduction_Wt.Text <> "" And Not CDbl(txtDeduction_Wt.Text) = 0 Then txtDeduction_Wt.Text = Format(CDbl(txtDeduction_Wt.Text), sFormat)
                     End If
                     Check_Deduction_Weight()
-                    ' The amount follows the new final weight through the price rule.
-                    txtPrice_TextChanged(sender, e)
                 End If
             End If
         End If

@@ -53,13 +53,12 @@ Partial Public Class FrmSlipEntry
     End Sub
 
     ''' <summary>
-    ''' Other charges are added on top of weight x price when that facility is on.
+    ''' Other charges: the price rule adds them on top of weight x price when that facility is on.
     ''' </summary>
     Private Sub txtAdd_Charge_LostFocus(sender As Object, e As EventArgs) Handles txtAdd_Charge.LostFocus
         Try
             If blnActive_Add_Other_Charges_In_Amount = False Then Exit Sub
             txtPrice_TextChanged(sender, e)
-            If Val(txtAmount.Text) <> 0 Then txtAmount.Text = Math.Round(Val(txtAmount.Text) + Val(txtAdd_Charge.Text), 2)
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source)
         End Try
