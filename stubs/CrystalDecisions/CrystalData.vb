@@ -55,11 +55,11 @@ Namespace ReportStandIn
             Next
             result.Add(String.Join(vbTab, cells))
             For Each row As DataRow In table.Rows
-                cells.Clear()
-                For Each col As DataColumn In table.Columns
-                    cells.Add(Convert.ToString(row(col)))
+                ' A value of several lines (a deletion audit's text) goes on under its column, one line each.
+                Dim parts As List(Of String()) = table.Columns.Cast(Of DataColumn)().Select(Function(col) Convert.ToString(row(col)).Replace(vbCr, "").Split(CChar(vbLf))).ToList()
+                For k As Integer = 0 To parts.Max(Function(p) p.Length) - 1
+                    result.Add(String.Join(vbTab, parts.Select(Function(p) If(k < p.Length, p(k), ""))))
                 Next
-                result.Add(String.Join(vbTab, cells))
             Next
             If sums.Length > 0 Then
                 ' The report footer: each summed column's total under it, "Total" in the first.
