@@ -77,7 +77,7 @@ Namespace ReportStandIn
                 result.Add(String.Join(vbTab, cells))
             End If
             For Each name As String In counts
-                If table.Columns.Contains(name) Then result.Add("No Of Count : " & table.Select("[" & name & "] Is Not Null").Length)
+                If table.Columns.Contains(name) Then result.Add("No Of Count : " & table.DefaultView.ToTable(True, name).Select("[" & name & "] Is Not Null").Length)
             Next
             Return result
         End Function
@@ -86,7 +86,7 @@ Namespace ReportStandIn
         ''' A template written for this stand-in (a text file whose first line is CrystalStandIn)
         ''' names the columns shown, in order, in a line such as "Fields=Ticket_No,NetWt" (else all),
         ''' and its report footer in lines such as "Sum=GrossWt,NetWt" (columns totalled) and
-        ''' "Count=Ticket_No" (records counted). A real, binary .rpt gives nothing.
+        ''' "Count=Ticket_No" (its distinct values counted: a ticket on several lines counts once). A real, binary .rpt gives nothing.
         ''' </summary>
         Private Function TemplateList(reportFile As String, key As String) As String()
             If Not File.Exists(reportFile) Then Return New String() {}
