@@ -134,4 +134,32 @@ Public Class SlipEntrySaveTests
         Assert.That(Val(dr("Final_Weight_After_Deduction").ToString), [Is].EqualTo(14980))
         Assert.That(Val(dr("Amount").ToString), [Is].EqualTo(14980 * 2 + 150))
     End Sub
+
+    ''' <summary>
+    ''' Price and other charges saved with the first weight, bardan facility off: the second weight's
+    ''' tare gives the amount net x price + charges (15000 x 2 + 100).
+    ''' </summary>
+    <Test>
+    Public Sub Second_Weight_Keeps_The_Other_Charges_In_The_Amount()
+        ZenmeVo.ModVariable.bln_Ticket_Print_Not_Require = True
+        ZenmeVo.ModVariable.bln_Disable_Save_Slip_Massage = True
+        ZenmeVo.ModVariable.blnActive_Price_And_Amount_Facility = True
+        ZenmeVo.ModVariable.blnActive_Add_Other_Charges_In_Amount = True
+        CallPrivate("ButtonEnable", True)
+        DirectCast(Ctl("opsGrossWeight"), RadioButton).Checked = True
+        Ctl("cmbVehicle").Text = "GJ01AC0100"
+        Ctl("txtGrossWt").Text = "25000"
+        Ctl("txtPrice").Text = "2"
+        Ctl("txtAdd_Charge").Text = "100"
+        CallPrivate("txtAdd_Charge_LostFocus", Nothing, EventArgs.Empty)
+        SetField("iWeghingType", ZenmeVo.FrmSlipEntry.WeghingType.WtGross)
+        Assert.That(CallPrivate("SaveData"), [Is].True)
+        Dim iTicket As Integer = UsrRegister.clsConnection.GetMaxCode("Ticket_No", "tblSlip", "", 3) - 1
+        CallPrivate("FillText", CLng(iTicket))
+        CallPrivate("ButtonEnable", True)
+        Ctl("txtTareWt").Text = "10000"
+        SetField("iWeghingType", ZenmeVo.FrmSlipEntry.WeghingType.WtTare)
+        Assert.That(CallPrivate("SaveData"), [Is].True)
+        Assert.That(Val(ProgramDb.Scalar("Select Amount From tblSlip Where Ticket_No = " & iTicket).ToString), [Is].EqualTo(15000 * 2 + 100))
+    End Sub
 End Class

@@ -69,6 +69,7 @@ Namespace AxCRVIEWERLib
         Public Sub ViewReport()
             Dim rpt As CRAXDDRT.Report = TryCast(ReportSource, CRAXDDRT.Report)
             mPages = If(rpt Is Nothing, Nothing, rpt.Pages())
+            If mPages IsNot Nothing Then mSheet.Width = CInt(mPages(0).WidthPx)
             mPage = 0
             mSheet.Invalidate()
         End Sub

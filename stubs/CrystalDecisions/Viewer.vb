@@ -39,6 +39,7 @@ Namespace CrystalDecisions.Windows.Forms
                 mSource = value
                 Dim doc As ReportDocument = TryCast(value, ReportDocument)
                 mPages = If(doc Is Nothing, Nothing, doc.Pages())
+                If mPages IsNot Nothing Then mSheet.Width = CInt(mPages(0).WidthPx)
                 mPage = 0
                 mSheet.Invalidate()
             End Set

@@ -30,26 +30,36 @@ Namespace ReportStandIn
 
         ''' <summary>
         ''' Lays plain lines out on as many pages as they need, 16 px apart. Cells of a line
-        ''' split by tabs line up in columns as wide as their longest text.
+        ''' split by tabs line up in columns as wide as their widest text as Draw draws it; the
+        ''' page is wider than A4 when its columns need it.
         ''' </summary>
         Public Function PagesFromLines(lines As IEnumerable(Of String), Optional firstBold As Integer = 0) As List(Of RenderedPage)
-            Const margin As Single = 48, lineHeight As Single = 16, charWidth As Single = 6.5F
-            Dim widths As New List(Of Integer)
-            For Each line As String In lines
-                If line.IndexOf(ControlChars.Tab) < 0 Then Continue For
-                Dim cells As String() = line.Split(ControlChars.Tab)
-                For i As Integer = 0 To cells.Length - 1
-                    If i = widths.Count Then widths.Add(0)
-                    widths(i) = Math.Max(widths(i), cells(i).Length)
+            Const margin As Single = 48, lineHeight As Single = 16, gap As Single = 14
+            Dim widths As New List(Of Single)
+            Dim n As Integer = 0
+            Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp)
+                For Each line As String In lines
+                    n += 1
+                    If line.IndexOf(ControlChars.Tab) < 0 Then Continue For
+                    Dim cells As String() = line.Split(ControlChars.Tab)
+                    Using f As New Font(FontFamily.GenericSansSerif, 10, If(n <= firstBold, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Point)
+                        For i As Integer = 0 To cells.Length - 1
+                            If i = widths.Count Then widths.Add(0)
+                            widths(i) = Math.Max(widths(i), g.MeasureString(cells(i), f).Width)
+                        Next
+                    End Using
                 Next
-            Next
+            End Using
+            Dim pageWidth As Single = margin * 2 - gap
+            For Each w As Single In widths : pageWidth += w + gap : Next
+            pageWidth = Math.Max(New RenderedPage().WidthPx, pageWidth)
             Dim pages As New List(Of RenderedPage)
             Dim page As RenderedPage = Nothing
             Dim y As Single = 0
-            Dim n As Integer = 0
+            n = 0
             For Each line As String In lines
                 If page Is Nothing OrElse y + lineHeight > page.HeightPx - margin Then
-                    page = New RenderedPage()
+                    page = New RenderedPage With {.WidthPx = pageWidth}
                     pages.Add(page)
                     y = margin
                 End If
@@ -60,7 +70,7 @@ Namespace ReportStandIn
                     Dim cells As String() = line.Split(ControlChars.Tab)
                     For i As Integer = 0 To cells.Length - 1
                         page.Add(x, y, cells(i), 10, n < firstBold)
-                        x += widths(i) * charWidth + 14
+                        x += widths(i) + gap
                     Next
                 End If
                 y += lineHeight
@@ -166,7 +176,9 @@ Namespace ReportStandIn
                                               ' PrintDocument draws in hundredths of an inch; Mono's libgdiplus takes a
                                               ' printer page's units as points, font sizes too (converted to hundredths).
                                               Dim blnMono As Boolean = Environment.OSVersion.Platform = PlatformID.Unix
-                                              Draw(e.Graphics, pages(index), If(blnMono, 72.0F, 100.0F) / 96.0F, 0, 0, If(blnMono, 0.72F, 1.0F))
+                                              ' A page wider than A4 is printed smaller, to A4's width.
+                                              Dim fit As Single = Math.Min(1.0F, New RenderedPage().WidthPx / pages(index).WidthPx)
+                                              Draw(e.Graphics, pages(index), If(blnMono, 72.0F, 100.0F) / 96.0F * fit, 0, 0, If(blnMono, 0.72F, 1.0F) * fit)
                                               index += 1
                                               e.HasMorePages = index < pages.Count
                                           End Sub

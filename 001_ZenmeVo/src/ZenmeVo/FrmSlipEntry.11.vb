@@ -302,7 +302,7 @@ L:
                 End If
 
                 If SftWt <> 0 And txtPrice.Text <> "" Then
-                    txtAmount.Text = Math.Round(SftWt * txtPrice.Text, 2)
+                    txtAmount.Text = Math.Round(SftWt * txtPrice.Text + IIf(blnActive_Add_Other_Charges_In_Amount, Val(txtAdd_Charge.Text), 0), 2)
                 End If
             End If
 
@@ -372,7 +372,7 @@ L:
                 End If
 
                 If SftWt <> 0 And txtPrice.Text <> "" Then
-                    txtAmount.Text = Math.Round(SftWt * txtPrice.Text, 2)
+                    txtAmount.Text = Math.Round(SftWt * txtPrice.Text + IIf(blnActive_Add_Other_Charges_In_Amount, Val(txtAdd_Charge.Text), 0), 2)
                 End If
             End If
 
