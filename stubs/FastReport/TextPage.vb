@@ -176,12 +176,12 @@ Namespace ReportStandIn
                                               ' PrintDocument draws in hundredths of an inch; Mono's libgdiplus takes a
                                               ' printer page's units as points, font sizes too (converted to hundredths).
                                               Dim blnMono As Boolean = Environment.OSVersion.Platform = PlatformID.Unix
-                                              ' A page wider than A4 is printed smaller, to A4's width.
-                                              Dim fit As Single = Math.Min(1.0F, New RenderedPage().WidthPx / pages(index).WidthPx)
-                                              Draw(e.Graphics, pages(index), If(blnMono, 72.0F, 100.0F) / 96.0F * fit, 0, 0, If(blnMono, 0.72F, 1.0F) * fit)
+                                              Draw(e.Graphics, pages(index), If(blnMono, 72.0F, 100.0F) / 96.0F, 0, 0, If(blnMono, 0.72F, 1.0F))
                                               index += 1
                                               e.HasMorePages = index < pages.Count
                                           End Sub
+                ' A page wider than A4 prints on paper of its own size (hundredths of an inch).
+                If pages(0).WidthPx > New RenderedPage().WidthPx Then doc.DefaultPageSettings.PaperSize = New PaperSize("Report", CInt(pages(0).WidthPx * 100 / 96), CInt(pages(0).HeightPx * 100 / 96))
                 doc.Print()
             End Using
         End Sub
