@@ -37,17 +37,17 @@ Namespace ReportStandIn
             Const margin As Single = 48, lineHeight As Single = 16, gap As Single = 14
             Dim widths As New List(Of Single)
             Dim n As Integer = 0
-            Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp)
+            Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp),
+                  regular As New Font(FontFamily.GenericSansSerif, 10, FontStyle.Regular, GraphicsUnit.Point),
+                  bold As New Font(FontFamily.GenericSansSerif, 10, FontStyle.Bold, GraphicsUnit.Point)
                 For Each line As String In lines
                     n += 1
                     If line.IndexOf(ControlChars.Tab) < 0 Then Continue For
                     Dim cells As String() = line.Split(ControlChars.Tab)
-                    Using f As New Font(FontFamily.GenericSansSerif, 10, If(n <= firstBold, FontStyle.Bold, FontStyle.Regular), GraphicsUnit.Point)
-                        For i As Integer = 0 To cells.Length - 1
-                            If i = widths.Count Then widths.Add(0)
-                            widths(i) = Math.Max(widths(i), g.MeasureString(cells(i), f).Width)
-                        Next
-                    End Using
+                    For i As Integer = 0 To cells.Length - 1
+                        If i = widths.Count Then widths.Add(0)
+                        widths(i) = Math.Max(widths(i), g.MeasureString(cells(i), If(n <= firstBold, bold, regular)).Width)
+                    Next
                 Next
             End Using
             Dim pageWidth As Single = margin * 2 - gap
