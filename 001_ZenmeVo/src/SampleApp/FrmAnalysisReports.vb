@@ -246,8 +246,8 @@ Public Class FrmAnalysisReports
 
                 ' Both slip numbers are needed; either one alone adds no slip filter. The range is
                 ' inclusive, e.g. 100 to 120 covers 21 slips.
-                If txtFromSlipNo.Text <> "" And txtToSlipNo.Text <> "" Then
-                    sFilter = IIf(sFilter = "", "", sFilter & " And ") & " {tblSlip.Ticket_No}  >=  " & txtFromSlipNo.Text & " And {tblSlip.Ticket_No} <= " & txtToSlipNo.Text & " "
+                If Get_Slip_No_Text(txtFromSlipNo.Text) <> "" And Get_Slip_No_Text(txtToSlipNo.Text) <> "" Then
+                    sFilter = IIf(sFilter = "", "", sFilter & " And ") & " {tblSlip.Ticket_No}  >=  " & Get_Slip_No_Text(txtFromSlipNo.Text) & " And {tblSlip.Ticket_No} <= " & Get_Slip_No_Text(txtToSlipNo.Text) & " "
                 End If
                 If cmb_Ticket_Status.Text <> "(ALL)" Then
                     If cmb_Ticket_Status.SelectedIndex = 0 Then ' complate weighment
@@ -279,9 +279,9 @@ Public Class FrmAnalysisReports
             crReportDocument.Database.LogOnServer("p2sodbc.dll", "CustomDSN", clsComp.pSqlCompDbNm, clsComp.pSqlUserNm, clsComp.pSqlPass)
             ' Formula values are wrapped in single quotes so Crystal reads them as string
             ' constants.
-            crReportDocument.FormulaFields.GetItemByName("CoName").Text = "' " & clsComp.pCompNm & "'"
-            crReportDocument.FormulaFields.GetItemByName("MainHeading").Text = "'" & clsComp.pCompAdd & "'"
-            crReportDocument.FormulaFields.GetItemByName("SubHeading").Text = "'" & clsComp.pCompAdd2 & "'"
+            crReportDocument.FormulaFields.GetItemByName("CoName").Text = "' " & Replace(clsComp.pCompNm, "'", "''") & "'"
+            crReportDocument.FormulaFields.GetItemByName("MainHeading").Text = "'" & Replace(clsComp.pCompAdd, "'", "''") & "'"
+            crReportDocument.FormulaFields.GetItemByName("SubHeading").Text = "'" & Replace(clsComp.pCompAdd2, "'", "''") & "'"
             crReportDocument.DisplayProgressDialog = True
             If sFilter <> "" Then crReportDocument.RecordSelectionFormula = sFilter
             ' Only the three master layouts have a Col_Name1 formula. It receives the configured
@@ -356,6 +356,12 @@ Public Class FrmAnalysisReports
         Catch ex As Exception
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
+    End Function
+
+    Private Function Get_Slip_No_Text(ByVal sText As String) As String
+        Dim lNo As Long
+        If Long.TryParse(sText, lNo) Then Return CStr(lNo)
+        Return ""
     End Function
 
     ' Click Event for Button Show
@@ -659,8 +665,8 @@ Loop_3:         For i = 0 To Me.TrvReports.Nodes.Count - 1
                     End If
                 End If
 
-                If txtFromSlipNo.Text <> "" And txtToSlipNo.Text <> "" Then
-                    sFilter = IIf(sFilter = "", "", sFilter & " And ") & " A.Ticket_No  >=  " & txtFromSlipNo.Text & " And A.Ticket_No <= " & txtToSlipNo.Text & " "
+                If Get_Slip_No_Text(txtFromSlipNo.Text) <> "" And Get_Slip_No_Text(txtToSlipNo.Text) <> "" Then
+                    sFilter = IIf(sFilter = "", "", sFilter & " And ") & " A.Ticket_No  >=  " & Get_Slip_No_Text(txtFromSlipNo.Text) & " And A.Ticket_No <= " & Get_Slip_No_Text(txtToSlipNo.Text) & " "
                 End If
                 If cmb_Ticket_Status.Text <> "(ALL)" Then
                     If cmb_Ticket_Status.SelectedIndex = 0 Then ' complate weighment
@@ -868,32 +874,32 @@ Loop_3:         For i = 0 To Me.TrvReports.Nodes.Count - 1
                 ' Every formula named here must exist in whichever slip register layout was
                 ' chosen. A missing one throws and shows the message box. The formulas after it
                 ' stay unset, but the report is still shown.
-                Rpt.FormulaFields.GetItemByName("sItem_Name").Text = "'" & sItem_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sItem_Name").Text = "'" & Replace(sItem_Text, "'", "''") & "'"
                 ' Visibility flags are passed as the quoted strings '1' and '0', not as numbers.
                 Rpt.FormulaFields.GetItemByName("Is_Item_Name_Visible").Text = "'" & IIf(bln_Item_IsVisible, "1", "0") & "'"
-                Rpt.FormulaFields.GetItemByName("sParty_Text").Text = "'" & sParty_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sParty_Text").Text = "'" & Replace(sParty_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Party_Name_Visible").Text = "'" & IIf(bln_Party_IsVisible, "1", "0") & "'"
 
-                Rpt.FormulaFields.GetItemByName("sField01_Text").Text = "'" & sField01_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sField01_Text").Text = "'" & Replace(sField01_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Field01_Name_Visible").Text = "'" & IIf(bln_Field01_IsVisible, "1", "0") & "'"
-                Rpt.FormulaFields.GetItemByName("sField02_Text").Text = "'" & sField02_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sField02_Text").Text = "'" & Replace(sField02_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Field02_Name_Visible").Text = "'" & IIf(bln_Field02_IsVisible, "1", "0") & "'"
-                Rpt.FormulaFields.GetItemByName("sField03_Text").Text = "'" & sField03_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sField03_Text").Text = "'" & Replace(sField03_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Field03_Name_Visible").Text = "'" & IIf(bln_Field03_IsVisible, "1", "0") & "'"
 
-                Rpt.FormulaFields.GetItemByName("sVehicle_Text").Text = "'" & sVehicle_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sVehicle_Text").Text = "'" & Replace(sVehicle_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Vehicle_Name_Visible").Text = "'" & IIf(bln_Vehicle_IsVisible, "1", "0") & "'"
 
-                Rpt.FormulaFields.GetItemByName("sPcs_Text").Text = "'" & sPcsText & "'"
+                Rpt.FormulaFields.GetItemByName("sPcs_Text").Text = "'" & Replace(sPcsText, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Pcs_Visible").Text = "'" & IIf(bln_Pcs_IsVisible, "1", "0") & "'"
-                Rpt.FormulaFields.GetItemByName("sField04_Text").Text = "'" & sField04_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sField04_Text").Text = "'" & Replace(sField04_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Field04_Visible").Text = "'" & IIf(bln_Field04_IsVisible, "1", "0") & "'"
 
-                Rpt.FormulaFields.GetItemByName("sField05_Text").Text = "'" & sField05_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sField05_Text").Text = "'" & Replace(sField05_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Field05_Visible").Text = "'" & IIf(bln_Field05_IsVisible, "1", "0") & "'"
-                Rpt.FormulaFields.GetItemByName("sField06_Text").Text = "'" & sField06_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sField06_Text").Text = "'" & Replace(sField06_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Field06_Visible").Text = "'" & IIf(bln_Field06_IsVisible, "1", "0") & "'"
-                Rpt.FormulaFields.GetItemByName("sCharges_Text").Text = "'" & sCharges_Text & "'"
+                Rpt.FormulaFields.GetItemByName("sCharges_Text").Text = "'" & Replace(sCharges_Text, "'", "''") & "'"
                 Rpt.FormulaFields.GetItemByName("Is_Charges_Visible").Text = "'" & IIf(bln_Charges_IsVisible, "1", "0") & "'"
 
                 Rpt.FormulaFields.GetItemByName("IsDateVisible").Text = "'" & IIf(blnDateIsVisible, "1", "0") & "'"
