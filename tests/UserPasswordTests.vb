@@ -95,6 +95,19 @@ Public Class UserPasswordTests
         Assert.That(Login("old-pass"), [Is].True)
     End Sub
 
+    <Test>
+    Public Sub Enter_In_The_Password_Box_Of_A_Password_Prompt_Checks_The_Password()
+        ' Enter as the box receives it.
+        Dim Press_Enter As Action(Of Control) = Sub(c) GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, New Object() {New KeyEventArgs(Keys.Enter)})
+        Using frm As New FrmAskPassword
+            frm.Show()
+            Application.DoEvents()
+            frm.txtPassword.Text = "old-pass"
+            Press_Enter(frm.txtPassword)
+            Assert.That(frm.blPassAuthorise, [Is].True)
+        End Using
+    End Sub
+
     ''' <summary>Types the three passwords, presses OK and gives the message shown.</summary>
     Private Function Change(ByVal sOld As String, ByVal sNew As String, ByVal sRepeat As String) As String
         Using frm As New FrmChange_User_Password

@@ -34,7 +34,7 @@ Public Class FrmAskPassword
         End Try
     End Sub
 
-    Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassword.KeyDown
         Try
             If e.KeyCode = Keys.Enter Then
                 btnOK_Click(0, EventArgs.Empty)
