@@ -16,7 +16,7 @@ Public Class FrmComport_Setup
             CloseForm(iFormKey)
             ' Closes the test port and stops the timer so no tick reads after the form has gone.
             ' Any failure here is swallowed so closing is never blocked.
-            Call btnStop_Click(EventArgs.Empty, sender)
+            Call btnStop_Click(sender, EventArgs.Empty)
         Catch ex As Exception
         End Try
     End Sub
