@@ -99,6 +99,26 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
+    Public Sub Search_Dialog_Not_Equal_To_A_Name_Leaves_Out_That_Name()
+        Dim frm As FrmPartyMaster = Open(New FrmPartyMaster, 202)
+        For Each s As String() In {New String() {"PA21", "Anand Transport"}, New String() {"PA22", "Balaji Roadways"}}
+            frm.txtParty_Code_No.Text = s(0)
+            frm.txtParty_Name.Text = s(1)
+            ModMain.ToolClickHandel("TLSave")
+        Next
+        Dim frmHelp As New FrmFormHelp With {.iFormKey = 202, .iConType = 3}
+        frmHelp.Show()
+        Application.DoEvents()
+        frmHelp.cmdField.Text = "Party_Name"
+        frmHelp.cmbCondition.Text = "<>"
+        frmHelp.txtFieldValue.Text = "Anand Transport"
+        frmHelp.btnSearch.PerformClick()
+        Dim lNames As List(Of String) = CType(frmHelp.Grd.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Party_Name"))).ToList()
+        frmHelp.Close()
+        Assert.That(lNames, Has.Member("Balaji Roadways").And.No.Member("Anand Transport"))
+    End Sub
+
+    <Test>
     Public Sub Vehicle_Steps_Is_Updated_With_Audit_Refuses_An_Empty_Number_Deletes_And_Exits()
         Dim frm As FrmVehicleMaster = Open(New FrmVehicleMaster, 205)
         For Each s As String In {"MH12AB1234", "MH14CD5678"}

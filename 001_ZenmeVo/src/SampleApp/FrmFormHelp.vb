@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Text.RegularExpressions
 
 Namespace ZenmeVo
 Public Class FrmFormHelp
@@ -103,10 +104,10 @@ Public Class FrmFormHelp
 
             If strSub <> "" Then
                 TmpStr = ""
-                ' Everything from the first "From" (any case) to the end is kept, so the text-cast
+                ' Everything from the first whole word "From" (any case) to the end is kept, so the text-cast
                 ' column list replaces the original select list. For example, "Select Code, Name
                 ' From tblItem Where Active = 1" gives "From tblItem Where Active = 1".
-                TmpStr = Mid(sHelpQry, InStr(sHelpQry, "From", CompareMethod.Text), Len(sHelpQry))
+                TmpStr = Mid(sHelpQry, Regex.Match(sHelpQry, "\bFrom\b", RegexOptions.IgnoreCase).Index + 1, Len(sHelpQry))
                 strSub = " select " & strSub & " " & TmpStr
                 FillGrid(strSub)
                 FillCombo()
@@ -270,7 +271,7 @@ Public Class FrmFormHelp
                 ElseIf cmbCondition.Text = "=<" Then
                     strSub = cmdField.Text & " <= '" & Val(txtFieldValue.Text) & "'"
                 ElseIf cmbCondition.Text = "<>" Then
-                    strSub = cmdField.Text & " <> '" & Val(txtFieldValue.Text) & "'"
+                    strSub = cmdField.Text & " <> '" & txtFieldValue.Text.Replace("'", "''") & "'"
                 ElseIf cmbCondition.Text = "Like" Then
                     ' This test always uses %, whatever the database type.
                     strSub = cmdField.Text & " Like '%" & txtFieldValue.Text.Replace("'", "''") & "%'"
