@@ -49,9 +49,11 @@ Partial Public Class FrmSlipEntry
             ' left margin wherever it is used.
             sFill1 = Microsoft.VisualBasic.StrDup(iLineLimit, "-")
 
-            ' The ticket is written only when Print_Ticket.txt already exists, and it is
-            ' overwritten, not appended. If the file is missing, nothing is written here, but the
-            ' batch job below still runs.
+            ' Print_Ticket.txt is created when it is missing, and the ticket is overwritten, not
+            ' appended.
+            If System.IO.File.Exists(sPrintFile) = False Then
+                System.IO.File.WriteAllText(sPrintFile, String.Empty)
+            End If
             If System.IO.File.Exists(sPrintFile) = True Then
                 FileWrite = New System.IO.StreamWriter(sPrintFile, False)
                 Try
@@ -106,10 +108,6 @@ Partial Public Class FrmSlipEntry
                         For iFldCtr = 0 To Ds_Print.Tables("tblFld").Rows.Count - 1
                             sFldNm = ""
                             sFldNm = Ds_Print.Tables("tblFld").Rows(iFldCtr)("Field_Name")
-                            ' The name is cut to iValWdt before the comparisons below. If iValWdt
-                            ' is shorter than a name, say 8 against "Vehicle_No", no branch
-                            ' matches and that field is not printed.
-                            sFldNm = Microsoft.VisualBasic.Mid(Ds_Print.Tables("tblFld").Rows(iFldCtr)("Field_Name"), 1, iValWdt)
                             If sFldNm = "Party_Name" Then
                                 If bln_Party_IsVisible = True Then
                                     sParty_Text = Microsoft.VisualBasic.Mid(sParty_Text, 1, iHdrWdt)
@@ -253,9 +251,14 @@ Partial Public Class FrmSlipEntry
                                 sTemp = ""
                             End If
                         Next iFldCtr
+                        If sTemp <> "" Then
+                            FileWrite.WriteLine(sTemp)
+                        End If
+                        sTemp = ""
                     End If
                     If objDos_Print.Print_Charge = True Then
-                        sTemp = sSpace + "Charges :" + Microsoft.VisualBasic.Space(iHdrWdt - Microsoft.VisualBasic.Len("Charges :")) + ": " + Get_String_Len(txtCharges.Text, iValWdt)
+                        sTemp = Microsoft.VisualBasic.Mid("Charges", 1, iHdrWdt)
+                        sTemp = sSpace + sTemp + Microsoft.VisualBasic.Space(iHdrWdt - Microsoft.VisualBasic.Len(sTemp)) + ": " + Get_String_Len(txtCharges.Text, iValWdt)
                         FileWrite.WriteLine(sTemp)
                     End If
 
@@ -281,8 +284,9 @@ Partial Public Class FrmSlipEntry
                     End If
                     If objDos_Print.Print_Net_Wt = True Then
                         sString = objDos_Print.Net_Weight_Caption
-                        ' Net_Weight_Caption is not cut to iHdrWdt here, so it must be no longer
-                        ' than iHdrWdt or Space gets a negative count.
+                        ' Net_Weight_Caption is cut to iHdrWdt so that Space never gets a negative
+                        ' count.
+                        sString = Microsoft.VisualBasic.Mid(sString, 1, iHdrWdt)
                         sTemp = IIf(objDos_Print.Print_Net_Wt = True, sString + Microsoft.VisualBasic.Space(iHdrWdt - Microsoft.VisualBasic.Len(sString)) + ": " + AlignRight(Microsoft.VisualBasic.Val(txtNetWt.Text), WtChar) + " Kg.", "")
                         FileWrite.WriteLine(sSpace & sTemp)
                     End If
@@ -302,10 +306,8 @@ Partial Public Class FrmSlipEntry
                     End If
                     If objDos_Print.Print_Footer Then
 
-                        ' This is the WriteLine(format, arg) overload, so the second value is a
-                        ' format argument and not a width, and any braces in the footer text are
-                        ' read as format items.
-                        FileWrite.WriteLine(sSpace + objDos_Print.Print_Footer_Text, iLineLimit - Microsoft.VisualBasic.Len(sSpacer))
+                        ' The footer is padded or cut to the line width less Right_Space.
+                        FileWrite.WriteLine(Get_String_Len(sSpace + objDos_Print.Print_Footer_Text, iLineLimit - Microsoft.VisualBasic.Len(sSpacer)))
                     End If
                     ' Bottom_Blank_Line empty lines follow the ticket, and the file always ends
                     ' with a single "-" line.
