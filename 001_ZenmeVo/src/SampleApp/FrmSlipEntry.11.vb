@@ -28,8 +28,8 @@ Partial Public Class FrmSlipEntry
     '                       Using Dos Command 
     '-----------------------------------------------------
     Private Sub Create_Dos_Print_File()
-        ' Any failure skips the remaining assignments silently, leaving those print settings at
-        ' their previous values.
+        ' Any failure skips the remaining assignments, leaving those print settings at their
+        ' previous values, and is written to the error log.
         Try
             Dim objFileStream As System.IO.FileStream
 
@@ -101,7 +101,7 @@ Partial Public Class FrmSlipEntry
             objDos_Print.Net_Weight_Caption = ModFunction.GetSettingValues("Dos_Net_Wt_Caption", "Net Wteight")
 
         Catch ex As Exception
-
+            ModErrorHand.ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError)
         End Try
 
     End Sub
@@ -120,7 +120,7 @@ Partial Public Class FrmSlipEntry
             Ds_Print = ModConnection.FillDataTable(sQry, "tblFld", Ds_Print, 3)
 
         Catch ex As Exception
-
+            ModErrorHand.ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError)
         End Try
     End Sub
 
@@ -201,6 +201,10 @@ Partial Public Class FrmSlipEntry
                 lRet = procs(i).MainWindowHandle
                 Exit For
             End If
+        Next
+
+        For Each p As System.Diagnostics.Process In procs
+            p.Dispose()
         Next
 
         fnGetProcessHandle = lRet
