@@ -89,7 +89,8 @@ Partial Public Class FrmSlipEntry
                 If bln_Enable_Manual_Tare_Entry Then
                     ' Val keeps only the leading number, so "1250 kg" gives 1250 and text with no
                     ' leading number gives 0.
-                    txtTareWt.Text = Val(InputBox(" Please Enter Manual Tare Weight .......", "Manual Tare Weight Entry"))
+                    Dim strTareReply As String = InputBox(" Please Enter Manual Tare Weight .......", "Manual Tare Weight Entry")
+                    If strTareReply <> "" Then txtTareWt.Text = Val(strTareReply)
                 End If
             End If
 
@@ -103,7 +104,7 @@ Partial Public Class FrmSlipEntry
     End Sub
 
     ''' <summary>
-    ''' If any refill throws, the lists after it are left as they were and nothing is logged.
+    ''' If any refill throws, the lists after it are left as they were and the error is logged.
     ''' </summary>
     Private Sub Refresh_Combo()
         Dim pvtValue As Long
@@ -137,6 +138,7 @@ Partial Public Class FrmSlipEntry
             cmbField03.SelectedValue = pvtValue
 
         Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 #End Region
