@@ -92,6 +92,7 @@ Partial Public Class FrmSlipEntry
                 ' A DBNull Weight_Seq fails this assignment and goes to the Catch, after every
                 ' field above has already been filled.
                 sWeight_Seq = Ds.Tables("tbl").Rows(0)("Weight_Seq")
+                FillText = True
 
             End If
         Catch ex As Exception
