@@ -161,9 +161,9 @@ Partial Public Class FrmSlipEntry
                 ' date and time. The UPDATE is joined to the INSERT with ";" and sent as a single
                 ' call.
                 If opsGrossWeight.Checked = True Or opsNettWeight.Checked = True Then
-                    sQry = sQry & "  " & ";   Update tblSlip " & " Set GrossDate = " & DFStart & Format(DtpGrossDate.Value, DateFormatStore) & DFEnd & ", " & " GrossTime = '" & DtpGrossTime.Text & "' " & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " "
+                    sQry = sQry & "  " & ";   Update tblSlip " & " Set GrossDate = " & DFStart & Format(DtpGrossDate.Value, DateFormatStore) & DFEnd & ", " & " GrossTime = '" & DtpGrossTime.Text & "' " & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " and CoCode = " & CoCode & " "
                 Else
-                    sQry = sQry & "  " & ";   Update tblSlip " & " Set TareDate = " & DFStart & Format(DtpTareDate.Value, DateFormatStore) & DFEnd & ", " & " TareTime = '" & DtpTareTime.Text & "' " & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " "
+                    sQry = sQry & "  " & ";   Update tblSlip " & " Set TareDate = " & DFStart & Format(DtpTareDate.Value, DateFormatStore) & DFEnd & ", " & " TareTime = '" & DtpTareTime.Text & "' " & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " and CoCode = " & CoCode & " "
                 End If
 
                 If clsComp.pDataBase_Type = 0 Then
@@ -196,12 +196,12 @@ Partial Public Class FrmSlipEntry
                     & " Field06_Name = '" & Replace(txtField06.Text, "'", "''") & "', " _
                     & " File_Path_2 = '" & sFile_Path & "', " _
                     & " weight_Seq = '" & sWeight_Seq & "' " _
-                    & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " "
+                    & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " and CoCode = " & CoCode & " "
 
                 If opsGrossWeight.Checked = True Or opsNettWeight.Checked = True Then
-                    sQry = sQry & "  " & ";   Update tblSlip " & " Set GrossDate = " & DFStart & Format(DtpGrossDate.Value, DateFormatStore) & DFEnd & ", " & " GrossTime = '" & DtpGrossTime.Text & "' " & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " "
+                    sQry = sQry & "  " & ";   Update tblSlip " & " Set GrossDate = " & DFStart & Format(DtpGrossDate.Value, DateFormatStore) & DFEnd & ", " & " GrossTime = '" & DtpGrossTime.Text & "' " & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " and CoCode = " & CoCode & " "
                 Else
-                    sQry = sQry & "  " & ";   Update tblSlip " & " Set TareDate = " & DFStart & Format(DtpTareDate.Value, DateFormatStore) & DFEnd & ", " & " TareTime = '" & DtpTareTime.Text & "' " & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " "
+                    sQry = sQry & "  " & ";   Update tblSlip " & " Set TareDate = " & DFStart & Format(DtpTareDate.Value, DateFormatStore) & DFEnd & ", " & " TareTime = '" & DtpTareTime.Text & "' " & " where SlipCode =" & Val(txtSlipCode.Text.Trim) & " and CoCode = " & CoCode & " "
 
                 End If
 
@@ -209,7 +209,7 @@ Partial Public Class FrmSlipEntry
                 ' The net date is stamped from the tare date picker, and only when the net weight
                 ' is positive.
                 If Val(txtNetWt.Text) > 0 Then
-                    sQry = sQry & "  " & ";   Update tblSlip " & " Set Net_Date = " & DFStart & Format(DtpTareDate.Value, DateFormatStore) & DFEnd & "  where SlipCode =" & Val(txtSlipCode.Text.Trim) & " "
+                    sQry = sQry & "  " & ";   Update tblSlip " & " Set Net_Date = " & DFStart & Format(DtpTareDate.Value, DateFormatStore) & DFEnd & "  where SlipCode =" & Val(txtSlipCode.Text.Trim) & " and CoCode = " & CoCode & " "
                 End If
 
 
