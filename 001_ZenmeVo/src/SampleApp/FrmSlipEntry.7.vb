@@ -380,39 +380,39 @@ Partial Public Class FrmSlipEntry
 
          ' The value is wrapped in single quotes so the report formula reads it as a string
          ' literal.
-         .DataDefinition.FormulaFields.Item("sParty_Text").Text = "'" & sParty_Text & "'"
+         .DataDefinition.FormulaFields.Item("sParty_Text").Text = "'" & Replace(sParty_Text, "'", "''") & "'"
          ' Visibility is passed as the string '1' or '0', not a Boolean, so the report formulas
          ' must compare against those strings.
          .DataDefinition.FormulaFields.Item("Is_Party_Name_Visible").Text = "'" & IIf(bln_Party_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sItem_Name").Text = "'" & sItem_Text & "'"
+         .DataDefinition.FormulaFields.Item("sItem_Name").Text = "'" & Replace(sItem_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Item_Name_Visible").Text = "'" & IIf(bln_Item_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sVehicle_Text").Text = "'" & sVehicle_Text & "'"
+         .DataDefinition.FormulaFields.Item("sVehicle_Text").Text = "'" & Replace(sVehicle_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Vehicle_Name_Visible").Text = "'" & IIf(bln_Vehicle_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sField01_Text").Text = "'" & sField01_Text & "'"
+         .DataDefinition.FormulaFields.Item("sField01_Text").Text = "'" & Replace(sField01_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Field01_Name_Visible").Text = "'" & IIf(bln_Field01_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sField02_Text").Text = "'" & sField02_Text & "'"
+         .DataDefinition.FormulaFields.Item("sField02_Text").Text = "'" & Replace(sField02_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Field02_Name_Visible").Text = "'" & IIf(bln_Field02_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sField03_Text").Text = "'" & sField03_Text & "'"
+         .DataDefinition.FormulaFields.Item("sField03_Text").Text = "'" & Replace(sField03_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Field03_Name_Visible").Text = "'" & IIf(bln_Field03_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sPcs_Text").Text = "'" & sPcsText & "'"
+         .DataDefinition.FormulaFields.Item("sPcs_Text").Text = "'" & Replace(sPcsText, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Pcs_Visible").Text = "'" & IIf(bln_Pcs_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sField04_Text").Text = "'" & sField04_Text & "'"
+         .DataDefinition.FormulaFields.Item("sField04_Text").Text = "'" & Replace(sField04_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Field04_Visible").Text = "'" & IIf(bln_Field04_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sField05_Text").Text = "'" & sField05_Text & "'"
+         .DataDefinition.FormulaFields.Item("sField05_Text").Text = "'" & Replace(sField05_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Field05_Visible").Text = "'" & IIf(bln_Field05_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sField06_Text").Text = "'" & sField06_Text & "'"
+         .DataDefinition.FormulaFields.Item("sField06_Text").Text = "'" & Replace(sField06_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Field06_Visible").Text = "'" & IIf(bln_Field06_IsVisible = True, "1", "0") & "'"
 
-         .DataDefinition.FormulaFields.Item("sCharges_Text").Text = "'" & sCharges_Text & "'"
+         .DataDefinition.FormulaFields.Item("sCharges_Text").Text = "'" & Replace(sCharges_Text, "'", "''") & "'"
          .DataDefinition.FormulaFields.Item("Is_Charges_Visible").Text = "'" & IIf(bln_Charges_IsVisible = True, "1", "0") & "'"
 
          ' Date visibility has only a flag and no caption.
