@@ -124,9 +124,9 @@ Partial Public Class FrmSlipEntry
 
             ' Each value is wrapped in single quotes so the formula text becomes a Crystal string
             ' literal. CoName also gets a leading space inside the quotes.
-            oRpt.FormulaFields.GetItemByName("CoName").Text = "' " & clsComp.pCompNm & "'"
-            oRpt.FormulaFields.GetItemByName("MainHeading").Text = "'" & clsComp.pCompAdd & "'"
-            oRpt.FormulaFields.GetItemByName("SubHeading").Text = "'" & clsComp.pCompAdd2 & "'"
+            oRpt.FormulaFields.GetItemByName("CoName").Text = "' " & clsComp.pCompNm.Replace("'", "''") & "'"
+            oRpt.FormulaFields.GetItemByName("MainHeading").Text = "'" & clsComp.pCompAdd.Replace("'", "''") & "'"
+            oRpt.FormulaFields.GetItemByName("SubHeading").Text = "'" & clsComp.pCompAdd2.Replace("'", "''") & "'"
 
             ' Val returns 0 for empty or non-numeric text, so such input selects ticket 0.
             oRpt.RecordSelectionFormula = "{tblSlip.Ticket_No} = " & Val(txtTicket_No.Text) & " "
@@ -184,12 +184,12 @@ Partial Public Class FrmSlipEntry
             sQry = " Delete From tblWeigh_Data "
             ExicuteNoneQuery_MDB(sQry)
 
-            ' The weight texts are inserted without quotes, so they must hold numeric text. An
-            ' empty box makes the statement fail, and the error is shown as a message. Single
-            ' quotes in the vehicle number are doubled so the text literal stays intact.
+            ' The weight texts are inserted as numbers read with Val, so an empty or non-numeric
+            ' box gives 0. Single quotes in the vehicle number are doubled so the text literal
+            ' stays intact.
             sQry = " Insert Into tblWeigh_Data(Ticket_No, Tare_Weight, Gross_Weight, Nett_Weight, Vehicle_No) Values(  " & _
-                Val(txtTicket_No.Text) & ", " & txtTareWt.Text & ", " & txtGrossWt.Text & "," & _
-                txtNetWt.Text & ",  '" & cmbVehicle.Text.Replace("'", "''") & "')"
+                Val(txtTicket_No.Text) & ", " & Str(Val(txtTareWt.Text)) & ", " & Str(Val(txtGrossWt.Text)) & "," & _
+                Str(Val(txtNetWt.Text)) & ",  '" & cmbVehicle.Text.Replace("'", "''") & "')"
 
             ExicuteNoneQuery_MDB(sQry)
 
@@ -316,12 +316,16 @@ Partial Public Class FrmSlipEntry
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            If blnTicket_Print_With_Deaft_Printing = True Then
+                iniText()
+            End If
         End Try
     End Sub
 
     Private Sub Direct_Edit()
         Dim iTmpTicketNo As Integer
+        Dim iPrevCommand As ArCommand = iCommand
         Try
             My.Forms.FrmAskPassword.ShowDialog()
 
@@ -357,7 +361,8 @@ Partial Public Class FrmSlipEntry
             End If
 
         Catch ex As Exception
-
+            iCommand = iPrevCommand
+            MsgBox(ex.Message)
         End Try
     End Sub
 
