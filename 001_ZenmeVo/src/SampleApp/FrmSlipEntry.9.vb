@@ -27,9 +27,14 @@ Partial Public Class FrmSlipEntry
             sQry = "Insert Into tblSlip_Deleted  Select *  From tblSlip Where Ticket_No =" & iTicket & "  And CoCode = " & CoCode
             If ExicuteNoneQuery(sQry, 3) = False Then
                 'Error
+                MsgBox(" Error In Delete Record")
+                Exit Sub
             End If
             sQry = "Delete From tblSlip Where Ticket_No =" & iTicket & "  And CoCode = " & CoCode
-            If ExicuteNoneQuery(sQry, 3) = False Then MsgBox(" Error In Delete Record")
+            If ExicuteNoneQuery(sQry, 3) = False Then
+                MsgBox(" Error In Delete Record")
+                Exit Sub
+            End If
             ButtonEnable(False)
             MsgBox(" Ticket Deleted..")
         Catch ex As Exception
@@ -154,7 +159,7 @@ Partial Public Class FrmSlipEntry
             ' column order, not the order of the list.
             For cnt As Integer = 0 To dst.Tables(0).Columns.Count - 1
                 sFieldName = dst.Tables(0).Columns(cnt).ColumnName
-                If sFieldName = "Ticket_No" Or sFieldName = "GrossWt" Or sFieldName = "TareWt" Or sFieldName = "NettWt" Or sFieldName = "GrossDate" Or sFieldName = "TareDate" Or sFieldName = "Party_Name" Or sFieldName = "Item_Name" Or sFieldName = "Field03_Name" Or sFieldName = "Field01_Name" Or sFieldName = "Field02_Name" Or sFieldName = "Pcs" Or sFieldName = "Field06" Or sFieldName = "Field04" Or sFieldName = "Field05" Then
+                If sFieldName = "Ticket_No" Or sFieldName = "GrossWt" Or sFieldName = "TareWt" Or sFieldName = "NetWt" Or sFieldName = "GrossDate" Or sFieldName = "TareDate" Or sFieldName = "Party_Name" Or sFieldName = "Item_Name" Or sFieldName = "Field03_Name" Or sFieldName = "Field01_Name" Or sFieldName = "Field02_Name" Or sFieldName = "Pcs" Or sFieldName = "Field06" Or sFieldName = "Field04" Or sFieldName = "Field05" Then
                     ' Entries are joined by " :, " and a line break. For example: "Ticket_No :--15
                     ' :, " + CrLf + "GrossWt :--1200".
                     sField = sField & IIf(sField = "", "", " :, " & vbCrLf) & sFieldName & " :--" & dst.Tables(0).Rows(0).Item(cnt).ToString
