@@ -78,7 +78,7 @@ Partial Public Class FrmSlipEntry
     ''' nCmdShow takes one of the SW_ constants below. Auto picks the ANSI or Unicode entry point by
     ''' platform.
     ''' </summary>
-    Public Declare Auto Function ShowWindow Lib "user32.dll" (ByVal hwnd As IntPtr, ByVal nCmdShow As Int32) As Long
+    Public Declare Auto Function ShowWindow Lib "user32.dll" (ByVal hwnd As IntPtr, ByVal nCmdShow As Int32) As Int32
     Private Const SW_SHOWNORMAL As Integer = 1
     Private Const SW_SHOW As Integer = 5
     ''' <summary>
