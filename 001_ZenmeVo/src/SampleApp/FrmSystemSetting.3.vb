@@ -164,7 +164,7 @@ Partial Public Class FrmSystemSetting
                 ' Keeps the path up to and including "System", which is six characters, hence the
                 ' +5. For example, "C:\App\System\Data.mdb" has "System" at position 8, so the
                 ' first 13 characters give "C:\App\System". The match ignores case.
-                txt_Auto_Backup_Source_Path.Text = Mid(clsComp.pAccess_DataBase_Path, 1, InStr(clsComp.pAccess_DataBase_Path, "System", CompareMethod.Text) + 5)
+                txt_Auto_Backup_Source_Path.Text = IIf(InStr(clsComp.pAccess_DataBase_Path, "System", CompareMethod.Text) > 0, Mid(clsComp.pAccess_DataBase_Path, 1, InStr(clsComp.pAccess_DataBase_Path, "System", CompareMethod.Text) + 5), "")
                 txt_Auto_Backup_Destination_Path.Text = clsApp.INIRead("", "WB_2_11", "Auto_Backup_Destination_Path", "")
                 If (txt_Auto_Backup_Destination_Path.Text = "") Then
                     ' The default destination is set only when drive D: exists, giving
