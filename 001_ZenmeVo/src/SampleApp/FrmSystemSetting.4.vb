@@ -59,9 +59,9 @@ Partial Public Class FrmSystemSetting
             Dim open_File As New OpenFileDialog
 
             open_File.Filter = "Access File (*.mdb)|*.mdb"
-            open_File.ShowDialog()
-
-            txtPrivelor_India_MDB_Path.Text = open_File.FileName
+            If (open_File.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+                txtPrivelor_India_MDB_Path.Text = open_File.FileName
+            End If
             open_File = Nothing
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
@@ -72,9 +72,9 @@ Partial Public Class FrmSystemSetting
         Try
             Dim oFD As New FolderBrowserDialog
 
-            oFD.ShowDialog()
-
-            txtCCTV_File_Path.Text = oFD.SelectedPath
+            If (oFD.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+                txtCCTV_File_Path.Text = oFD.SelectedPath
+            End If
             oFD = Nothing
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
@@ -222,7 +222,7 @@ Partial Public Class FrmSystemSetting
 
             End If
         Catch ex As Exception
-
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
     End Sub
 
