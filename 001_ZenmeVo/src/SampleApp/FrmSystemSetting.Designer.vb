@@ -2191,7 +2191,7 @@ Partial Class FrmSystemSetting
         Me.txt_Auto_Backup_Destination_Path.iLostFoucsColor = System.Drawing.Color.Empty
         Me.txt_Auto_Backup_Destination_Path.iMax = CType(0, Long)
         Me.txt_Auto_Backup_Destination_Path.iMin = CType(0, Long)
-        Me.txt_Auto_Backup_Destination_Path.iTextType = UserControlLibrery.NumericTextBox.EnmTextType.Integer
+        Me.txt_Auto_Backup_Destination_Path.iTextType = UserControlLibrery.NumericTextBox.EnmTextType.TextBox
         Me.txt_Auto_Backup_Destination_Path.Location = New System.Drawing.Point(12, 134)
         Me.txt_Auto_Backup_Destination_Path.Name = "txt_Auto_Backup_Destination_Path"
         Me.txt_Auto_Backup_Destination_Path.Size = New System.Drawing.Size(424, 22)
