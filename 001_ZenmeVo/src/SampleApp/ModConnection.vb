@@ -316,6 +316,7 @@ REM 0 = Sql Server, 1= Access
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, True)
             Affect = -1
+            RecordExist = Affect
             If Not bTran Is Nothing Then bTran.Rollback()
             If Not Access_Tran Is Nothing Then Access_Tran.Rollback()
         Finally
@@ -560,7 +561,7 @@ REM 0 = Sql Server, 1= Access
                 If Ds.Tables(0).Rows.Count > 0 Then
                     Dim Strc As StructureCombo
                     For i As Integer = 0 To Ds.Tables(0).Rows.Count - 1
-                        If Not String.IsNullOrEmpty(CStr(Ds.Tables(0).Rows(i).Item(0))) Then
+                        If Not String.IsNullOrEmpty(Ds.Tables(0).Rows(i).Item(0).ToString) Then
                             Strc = New StructureCombo(Ds.Tables(0).Rows(i).Item(0).ToString, CInt(Val(Ds.Tables(0).Rows(i).Item(1))))
                             .Add(Strc)
                         End If
@@ -723,7 +724,11 @@ REM 0 = Sql Server, 1= Access
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, True)
         Finally
-
+            If clsComp.pDataBase_Type = 0 Then
+                If Con.State = ConnectionState.Open Then Con.Close()
+            ElseIf clsComp.pDataBase_Type = 1 Then
+                If Access_Con.State = ConnectionState.Open Then Access_Con.Close()
+            End If
         End Try
     End Function
     Public Function GetSchema(ByVal objType As String, ByVal tblName() As String, Optional ByVal ConType As Integer = 3) As DataTable
@@ -761,9 +766,11 @@ REM 0 = Sql Server, 1= Access
             Cmd_MDB.CommandType = CommandType.Text
             Cmd_MDB.ExecuteNonQuery()
             Con_MDB.Close()
+            ExicuteNoneQuery_MDB = True
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            If Not Con_MDB Is Nothing AndAlso Con_MDB.State = ConnectionState.Open Then Con_MDB.Close()
         End Try
     End Function
 End Module
