@@ -259,9 +259,9 @@ Module ModDataBase
                     CheckField("Field01_Name", "nVarChar(50)", "tblSlip", 3)
                     CheckField("Field02_Name", "nVarChar(50)", "tblSlip", 3)
                     CheckField("Pcs", "nVarChar(50)", "tblSlip", 3)
-                    CheckField("Field04", "nVarChar(50)", "tblSlip", 3)
-                    CheckField("Field05", "nVarChar(50)", "tblSlip", 3)
-                    CheckField("Field06", "nVarChar(50)", "tblSlip", 3)
+                    CheckField("Field04_Name", "nVarChar(50)", "tblSlip", 3)
+                    CheckField("Field05_Name", "nVarChar(50)", "tblSlip", 3)
+                    CheckField("Field06_Name", "nVarChar(50)", "tblSlip", 3)
                     CheckField("Stable_Gross_Tare", "Int", "tblSlip", 3)
                     CheckField("Reference_Ticket_No", "Int", "tblSlip", 3)
                     CheckField("File_Path_1", "nVarChar(200)", "tblSlip", 3)
@@ -459,7 +459,7 @@ Module ModDataBase
                     CheckField("Is_Decimal_Point", "YesNo", "tbl_ComPort_Setup", 3)
                     CheckField("Decimal_Point_In_String", "Integer", "tbl_ComPort_Setup", 3)
                     CheckField("Weighing_Type", "Int", "tbl_ComPort_Setup", 3)
-                    CheckField("Is_Selected", "Int", "tbl_ComPort_Setup", 3)
+                    CheckField("Is_Selected", "YesNo", "tbl_ComPort_Setup", 3)
                     CheckField("Total_String_Len", "Int", "tbl_ComPort_Setup", 3)
                 End If
 
@@ -976,6 +976,7 @@ Module ModDataBase
                     "Field03_Name, Field02_Name, Pcs, Field04_Name, Field05_Name, Field06_Name " & _
                     "FROM tblSlip "
             ExicuteNoneQuery(sQry, 3)
+            Create_View = True
 
         Catch myerror As Exception
             Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, myerror.Message, myerror.Source, BtMsgType.BtError, True)
@@ -1089,7 +1090,7 @@ Module ModDataBase
                 sQry = "Insert Into tbl_ComPort_Setup(ComPort_Setup_Code, Port_Name, Buad_Rate, Data_Bit, " & _
                     " Total_String_Len, Char_Start_From, Char_Len, sChar_Format, PrintSize, Is_Selected," & _
                     " Weighing_Type, Decimal_Point_In_String, Is_Decimal_Point, Comp_Description, SrNo, " & _
-                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM1', '2400',8, 10, 2, 7,'#######', 1," & TrueValue & ", 0, 0," & FalseValue & ", 'IT Kit', 1, '', " & CoCode & ", " & YearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & ") "
+                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM1', '2400',8, 10, 2, 7,'#######', 1," & TrueValue & ", 0, 0," & FalseValue & ", 'IT Kit', 1, '', " & CoCode & ", " & iYearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & ") "
                 ExicuteNoneQuery(sQry, 3)
             End If
 
@@ -1100,7 +1101,7 @@ Module ModDataBase
                 sQry = "Insert Into tbl_ComPort_Setup(ComPort_Setup_Code, Port_Name, Buad_Rate, Data_Bit, " & _
                     " Total_String_Len, Char_Start_From, Char_Len, sChar_Format, PrintSize, Is_Selected," & _
                     " Weighing_Type, Decimal_Point_In_String, Is_Decimal_Point, Comp_Description, SrNo, " & _
-                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM2', '1200',8, 7, 1, 7,'#######', 1," & FalseValue & ", 1, 0, " & FalseValue & ", 'Indicator', 2, '', " & CoCode & ", " & YearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & " ) "
+                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM2', '1200',8, 7, 1, 7,'#######', 1," & FalseValue & ", 1, 0, " & FalseValue & ", 'Indicator', 2, '', " & CoCode & ", " & iYearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & " ) "
                 ExicuteNoneQuery(sQry, 3)
             End If
 
@@ -1110,7 +1111,7 @@ Module ModDataBase
                 sQry = "Insert Into tbl_ComPort_Setup(ComPort_Setup_Code, Port_Name, Buad_Rate, Data_Bit, " & _
                     " Total_String_Len, Char_Start_From, Char_Len, sChar_Format, PrintSize, Is_Selected," & _
                     " Weighing_Type, Decimal_Point_In_String, Is_Decimal_Point, Comp_Description, SrNo, " & _
-                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM3', '2400',8, 13, 7, 5,'#####', 1," & FalseValue & ", 0, 0, " & FalseValue & ", 'New IT Kit', 3, '', " & CoCode & ", " & YearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & " ) "
+                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM3', '2400',8, 13, 7, 5,'#####', 1," & FalseValue & ", 0, 0, " & FalseValue & ", 'New IT Kit', 3, '', " & CoCode & ", " & iYearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & " ) "
                 ExicuteNoneQuery(sQry, 3)
             End If
 
@@ -1120,7 +1121,7 @@ Module ModDataBase
                 sQry = "Insert Into tbl_ComPort_Setup(ComPort_Setup_Code, Port_Name, Buad_Rate, Data_Bit, " & _
                     " Total_String_Len, Char_Start_From, Char_Len, sChar_Format, PrintSize, Is_Selected," & _
                     " Weighing_Type, Decimal_Point_In_String, Is_Decimal_Point, Comp_Description, SrNo, " & _
-                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM4', '2400', 8, 9, 3, 6, '######', 1," & FalseValue & ", 0, 0, " & FalseValue & ", 'LEON Indicator', 4, 'P', " & CoCode & ", " & YearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & " ) "
+                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM4', '2400', 8, 9, 3, 6, '######', 1," & FalseValue & ", 0, 0, " & FalseValue & ", 'LEON Indicator', 4, 'P', " & CoCode & ", " & iYearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & " ) "
                 ExicuteNoneQuery(sQry, 3)
             End If
             If RecordExist("Select count(*) as Cnt From tbl_ComPort_Setup Where Comp_Description = 'CAS Indicator' ", 3) = 0 Then
@@ -1129,7 +1130,7 @@ Module ModDataBase
                 sQry = "Insert Into tbl_ComPort_Setup(ComPort_Setup_Code, Port_Name, Buad_Rate, Data_Bit, " & _
                     " Total_String_Len, Char_Start_From, Char_Len, sChar_Format, PrintSize, Is_Selected," & _
                     " Weighing_Type, Decimal_Point_In_String, Is_Decimal_Point, Comp_Description, SrNo, " & _
-                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM5', '9600', 8, 20, 10, 8, '########', 1," & FalseValue & ", 1, 0, " & FalseValue & ", 'CAS Indicator', 5, '', " & CoCode & ", " & YearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & " ) "
+                    " Start_Char,  CoCode, YearID, EntryDate) Values  (" & iComPortNo & ", 'COM5', '9600', 8, 20, 10, 8, '########', 1," & FalseValue & ", 1, 0, " & FalseValue & ", 'CAS Indicator', 5, '', " & CoCode & ", " & iYearID & ", " & DFStart & Format(Now.Date, DateFormatStore) & DFEnd & " ) "
                 ExicuteNoneQuery(sQry, 3)
             End If
 
