@@ -1,6 +1,8 @@
 Namespace SampleApp
 Module ModErrorHand
 
+    Private bLogFailing As Boolean
+
     ''' <summary>
     ''' Appends one entry to this month's log and, when RaiseError is True, also shows it to the
     ''' operator in a message box.
@@ -63,7 +65,14 @@ Module ModErrorHand
             End If
             Exit Function
         Catch ex As Exception
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source)
+            If Not bLogFailing Then
+                bLogFailing = True
+                Try
+                    ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source)
+                Finally
+                    bLogFailing = False
+                End Try
+            End If
         End Try
     End Function
 
