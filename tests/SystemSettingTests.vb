@@ -181,6 +181,17 @@ Public Class SystemSettingTests
     End Sub
 
     ''' <summary>
+    ''' A company with no stored settings yet: the setting saved through SaveSettingValues (as the
+    ''' net print setting's OK saves the ticket type) is written.
+    ''' </summary>
+    <Test>
+    Public Sub Setting_Is_Saved_For_A_Company_Without_Settings()
+        ZenmeVo.ModFunction.FillDsGlobalMaster()
+        Assert.That(ZenmeVo.ModFunction.SaveSettingValues("Net_Print_Ticket_Type", "1", 1), [Is].True)
+        Assert.That(Stored("tblCompany_Setting", "Net_Print_Ticket_Type"), [Is].EqualTo("1"))
+    End Sub
+
+    ''' <summary>
     ''' A quote is stored as "~" and shown as a quote again.
     ''' </summary>
     <Test>

@@ -134,9 +134,8 @@ Namespace ZenmeVo
             Dim bRetval As Boolean = False, StrSql As String = ""
             Try
                 dv = New DataView(DsGlobalMaster.Tables("tblCompanySetting"))
-                ' When the cached table has no rows at all, nothing is written and the function
-                ' still returns True.
-                If dv.Count > 0 Then
+                ' An empty cached table still leads to the insert branch below.
+                If dv.Table IsNot Nothing Then
                     dv.RowFilter = " SettingName='" & SettingName & "' "
                     ' Whether to update or insert is decided from the cached DsGlobalMaster table,
                     ' not from the database. The cache is not refreshed here, so GetSettingValues
