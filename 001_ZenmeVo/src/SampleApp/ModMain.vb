@@ -182,7 +182,7 @@ Module ModMain
                 frm = FrmFiledSetting
             ElseIf iFormKey = 504 Then
                 frm = FrmAnalysisReports
-            ElseIf iFormKey = 404 Then
+            ElseIf iFormKey = 604 Then
                 frm = FrmExportSAPData
             End If
 
@@ -258,7 +258,7 @@ Module ModMain
 
                         ElseIf Command = ArCommand.ArCommandEdit Then
                             obj.On_Begin_Edit()
-                            If HandelCancelEvent Then GoTo FinishCommand
+                            If HandelCancelEvent Then HandelCancelEvent = False : GoTo FinishCommand
 
                             objDataMani.UpdateData(obj, frm)
                             obj.On_End_Save()
