@@ -56,6 +56,8 @@ Public Class clsComPort
 
             ' Parity is fixed at none; stop bits keep the default.
             com1 = My.Computer.Ports.OpenSerialPort(iPComName, CInt(iPRate), Parity.None, CInt(iPData_Bit))
+            ' A line read waits at most one timer interval.
+            com1.ReadTimeout = Tm.Interval
 
             MsgBox("Port Open")
             ' Polling starts only after the port opened without an exception.
@@ -209,7 +211,7 @@ Public Class clsComPort
                                 ' Otherwise CLng rounds to a whole number, ties to even, e.g.
                                 ' "122.5" gives 122.
                                 If InStr(iCharFormat, ".", CompareMethod.Text) Then
-                                    D = Double.Parse(iTmp2)
+                                    D = Double.Parse(iTmp2, Globalization.CultureInfo.InvariantCulture)
                                     iNewWeigh = iSin & D.ToString(iCharFormat)
                                 Else
                                     iNewWeigh = iSin & CLng(iTmp2)
@@ -285,13 +287,14 @@ LL:
 
                     If InStr(iTmp2, ".", CompareMethod.Text) = 0 Then
                         If iIsDecimalePoint = True And iTmp2 <> 0 Then
-                            ' Same insertion without padding, e.g. "12345" with 2 gives "123.45".
+                            ' Same insertion, e.g. "12345" with 2 gives "123.45"; shorter fields get leading zeros first.
+                            If Len(iTmp2) < iDecimalePoint Then iTmp2 = iTmp2.PadLeft(iDecimalePoint, "0"c)
                             iTmp2 = Mid(iTmp2, 1, Len(iTmp2) - iDecimalePoint) & "." & Mid(iTmp2, (Len(iTmp2) - iDecimalePoint) + 1, iDecimalePoint)
                         End If
                     End If
 
                     If InStr(iCharFormat, ".", CompareMethod.Text) Then
-                        D = Double.Parse(iTmp2)
+                        D = Double.Parse(iTmp2, Globalization.CultureInfo.InvariantCulture)
                         iNewWeigh = iSin & D.ToString(iCharFormat)
                     Else
                         iNewWeigh = iSin & CLng(iTmp2)
@@ -304,6 +307,9 @@ LL:
 
 
             End If
+        Catch ex As TimeoutException
+            ' No whole line within the read timeout: the weight stays as it was.
+            Exit Sub
         Catch ex As Exception
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod.Name, Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError, True)
             Exit Sub
