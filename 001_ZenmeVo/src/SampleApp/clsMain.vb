@@ -1132,7 +1132,7 @@ Friend Class clsMain
                     ElseIf TypeOf ControllObj Is ListBox Then
                         'Pers Controll Vendor Type
                         cntrListBox = CType(ControllObj, ListBox)
-                        cntrListBox.SelectedIndex = 0
+                        If cntrListBox.Items.Count > 0 Then cntrListBox.SelectedIndex = 0
                         cntrListBox = Nothing
                     End If
                 End If
@@ -1146,7 +1146,7 @@ Friend Class clsMain
                 If Me.Item(CType(ii, Short)).pFormFieldType = 1 Then
                     ControllObj = Me.Item(CType(ii, Short)).pControlNm
                     If ControllObj Is Nothing Then
-                        Exit For
+                        Continue For
                     End If
                     If ControllObj.tabindex = 1 Then
                         ControllObj.Select()
@@ -1235,6 +1235,9 @@ Friend Class clsMain
             If InStr(1, SearchQry, "Where", CompareMethod.Text) <> 0 Then
                 SearchSubStr = Mid(SearchQry, InStr(1, SearchQry, "Where", CompareMethod.Text), _
                 Len(SearchQry) - InStr(1, SearchQry, "Where", CompareMethod.Text) + 1)
+                If InStr(1, SearchSubStr, "Order By", CompareMethod.Text) <> 0 Then
+                    SearchSubStr = Mid(SearchSubStr, 1, InStr(1, SearchSubStr, "Order By", CompareMethod.Text) - 1)
+                End If
             End If
             sQry = ""
 
@@ -1382,6 +1385,7 @@ Friend Class clsMain
                             OLdVal = DwNaviMain.Item(0).Item(sAuditDetailStr).ToString.Trim
                             OLdVal = IIf(OLdVal = "True", 1, OLdVal)
                             OLdVal = IIf(OLdVal = "False", 0, OLdVal)
+                            If Me.Item(CType(cntr, Short)).pDataType = SqlDbType.DateTime AndAlso IsDate(OLdVal) Then OLdVal = Format(CDate(OLdVal), DateFormatStore)
                             If OLdVal <> Trim(sAuditDetailValStr) Then
                                 If TmpId = 0 Then
                                     sAuditFldStr = "Audit_Type, Form_Name, Audit_Date, Audit_Time, Key_Code, Audit_Code, CoCode , YearID , UserId , EntryDate "
@@ -1542,7 +1546,7 @@ Friend Class clsMain
 
                         'Check Empty Or Value 0
                         If Me.Item(CType(iCValStor, Short)).pCheckEmpty Then
-                            If sUpdateFldVal = "" Then
+                            If sUpdateFldVal = "" Or sUpdateFldVal = "''" Then
                                 MsgBox(sUpdateFldName & " Field Not Allowed")
                                 MakeUpdateString = ""
                                 Exit Function
@@ -1569,7 +1573,10 @@ Friend Class clsMain
                 MakeUpdateString = sUpdateString
                 Exit Function
             End If
-            If SubTblNm = "" Then Exit Function
+            If SubTblNm = "" Then
+                MakeUpdateString = sUpdateString
+                Exit Function
+            End If
 
             MakeUpdateString = sUpdateString & "  ;   " & MakeInsertStringForGrid()
         Catch ex As Exception
@@ -1720,7 +1727,10 @@ Friend Class clsMain
                 MakeInsertString = sInsertString
                 Exit Function
             End If
-            If SubTblNm = "" Then Exit Function
+            If SubTblNm = "" Then
+                MakeInsertString = sInsertString
+                Exit Function
+            End If
 
             MakeInsertString = sInsertString & "  ;  " & MakeInsertStringForGrid()
         Catch ex As Exception
