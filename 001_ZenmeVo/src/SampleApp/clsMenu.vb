@@ -24,7 +24,7 @@ Public Class clsMenu
             Dim dvLvl3 As New DataView(Ds.Tables("Level2"))
             Dim i As Integer, j As Integer, k As Integer, m1 As Integer, m2 As Integer, m3 As Integer, m4 As Integer
 
-            If Ds.Tables(0).Rows.Count < 0 Then Exit Sub
+            If Ds.Tables(0).Rows.Count = 0 Then Exit Sub
             Dim msub(0) As ToolStripMenuItem, subsub(0) As ToolStripMenuItem, subsubsub(0) As ToolStripMenuItem, menuseparator(0) As ToolStripSeparator
             m1 = 0 : m2 = 0
             m3 = 0 : m4 = 0
