@@ -105,7 +105,7 @@ Partial Public Class FrmSlipEntry
             ' it is being edited.
             txtTicket_No.Enabled = False
         Catch exp As Exception
-
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, exp.Message, exp.Source, BtMsgType.BtError, True)
         End Try
 
     End Sub
@@ -395,6 +395,7 @@ Partial Public Class FrmSlipEntry
             Timer1.Enabled = True
         Catch exp As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, exp.Message, exp.Source, BtMsgType.BtError, True)
+            Timer1.Enabled = True
         End Try
     End Sub
 
