@@ -35,6 +35,7 @@ Partial Public Class FrmAnalysisReports
             lblToDate.Visible = False
             DtpToDate.Visible = False
             lblFronSlipNo.Visible = False
+            lblFronSlipNo.Text = "From Slip No :"
             txtFromSlipNo.Visible = False
             lblToSlipNo.Visible = False
             txtToSlipNo.Visible = False
@@ -256,10 +257,8 @@ Partial Public Class FrmAnalysisReports
                 lblFronSlipNo.Visible = True
                 txtFromSlipNo.Visible = True
 
-                ' The reset at the top never restores label text, and the Multi Weighing Slip
-                ' block below renames this label. Only reports that pass through here get "From
-                ' Slip No :" back. A report that shows the slip range only through the register
-                ' block keeps whatever text was last set.
+                ' The reset at the top restores this label text for every report, and the Multi
+                ' Weighing Slip block below renames this label. Setting it here again is harmless.
                 lblFronSlipNo.Text = "From Slip No :"
             End If
 
