@@ -162,6 +162,20 @@ Public Class AnalysisReportsTests
     End Sub
 
     <Test>
+    Public Sub Multi_Weight_Register_By_Entry_Date_Keeps_The_Last_Days_Tickets()
+        Execute("Update tblSlip Set EntryDate = '2024/01/04 15:30:00' Where Ticket_No = " & (iFirst_Ticket + 3))
+        Try
+            Select_Report(GetField("Rep_Multi_Wt_Slip_Register_Report"))
+            Date_Range(2, 4)
+            CType(Ctl("cmbDate_type"), ComboBox).SelectedIndex = 3
+            Dim dt As DataTable = Query(CallPrivate("Get_Query_With_Filter"))
+            Assert.That(dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("Ticket_No"))).ToArray(), [Is].EqualTo({iFirst_Ticket + 1, iFirst_Ticket + 2, iFirst_Ticket + 3}))
+        Finally
+            Execute("Update tblSlip Set EntryDate = '2024/01/04' Where Ticket_No = " & (iFirst_Ticket + 3))
+        End Try
+    End Sub
+
+    <Test>
     Public Sub Checked_Party_List_Filled_From_Slips_Filters_By_Party_Name()
         ' The list filled from the slips holds Party_Name first and Party_code second.
         SetField("blnActive_Report_Filter_Fill_From_Slip_Entry", True)

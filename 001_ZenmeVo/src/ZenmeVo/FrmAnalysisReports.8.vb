@@ -152,7 +152,13 @@ Partial Public Class FrmAnalysisReports
                     ElseIf cmbDate_type.SelectedIndex = 1 Then
                         nQryCondition = IIf(nQryCondition = "", "", nQryCondition & " And ") & " A.TareDate  >=  " & DFStart & Format(DtpFrom.Value, DateFormatStore) & DFEnd & " And A.TareDate  <= " & DFStart & Format(DtpToDate.Value, DateFormatStore) & DFEnd & " "
                     ElseIf cmbDate_type.SelectedIndex = 3 Then
-                        nQryCondition = IIf(nQryCondition = "", "", nQryCondition & " And ") & " A.EntryDate  >=  " & DFStart & Format(DtpFrom.Value, DateFormatStore) & DFEnd & " And A.EntryDate  <= " & DFStart & Format(DtpToDate.Value, DateFormatStore) & DFEnd & " "
+                        If clsComp.pDataBase_Type = 0 Then
+                            nQryCondition = IIf(nQryCondition = "", "", nQryCondition & " And ") & " Convert(varchar(10), A.EntryDate, 111) >=  " & DFStart & Format(DtpFrom.Value, DateFormatStore) & DFEnd & " And Convert(varchar(10), A.EntryDate, 111) <= " & DFStart & Format(DtpToDate.Value, DateFormatStore) & DFEnd & " "
+                        ElseIf clsComp.pDataBase_Type = 1 Then
+                            nQryCondition = IIf(nQryCondition = "", "", nQryCondition & " And ") & " DateValue(A.EntryDate)  >=  " & DFStart & Format(DtpFrom.Value, DateFormatStore) & DFEnd & " And DateValue(A.EntryDate) <= " & DFStart & Format(DtpToDate.Value, DateFormatStore) & DFEnd & " "
+                        ElseIf clsComp.pDataBase_Type = 2 Then
+                            nQryCondition = IIf(nQryCondition = "", "", nQryCondition & " And ") & " To_Date(A.EntryDate,'YYYY/MM/DD')  >=  " & DFStart & Format(DtpFrom.Value, DateFormatStore) & DFEnd & " And To_Date(A.EntryDate,'YYYY/MM/DD') <= " & DFStart & Format(DtpToDate.Value, DateFormatStore) & DFEnd & " "
+                        End If
                     End If
                 End If
 
