@@ -54,7 +54,7 @@ Partial Public Class FrmAnalysisReports
         ElseIf sFld = "Charges" Then
             Get_Customize_Slip_Field_Lable = sFld & " As " & ModField_Label.sCharges_Text
         ElseIf sFld = "GrossDate_T" Then
-            Get_Customize_Slip_Field_Lable = sFld & IIf(iLanguage_Type <> 0, "As [Gross Date]", ResourceString("Gross_Date"))
+            Get_Customize_Slip_Field_Lable = sFld & IIf(iLanguage_Type <> 0, " As [Gross Date]", ResourceString("Gross_Date"))
         ElseIf sFld = "TareDate_T" Then
             Get_Customize_Slip_Field_Lable = sFld & " As [Tare Date]"
         ElseIf sFld = "Net_Date_T" Then
@@ -189,8 +189,8 @@ Partial Public Class FrmAnalysisReports
     Private Function WriteData(Ds As DataSet, objCells As Excel.Range) As String
         Dim Row As Integer
         Dim col As Integer
-        Dim i As Int16
-        Dim j As Int16
+        Dim i As Integer
+        Dim j As Integer
         Dim dt1 As System.Data.DataTable
         dt1 = Ds.Tables(0)
         ' Rows 1 to 3 hold the company name, the heading and a blank line. The header row is row 4
@@ -376,7 +376,7 @@ Partial Public Class FrmAnalysisReports
 
                         If i = 0 Then
                             For iCol As Integer = 0 To Ds.Tables(0).Columns.Count - 1
-                                strLine = strLine.Trim.ToUpper & Replace(Ds.Tables(0).Rows(i)(iCol).ToString.Trim.ToUpper, ",", "-") & sComma
+                                strLine = strLine.ToUpper & Replace(Ds.Tables(0).Rows(i)(iCol).ToString.Trim.ToUpper, ",", "-") & sComma
                             Next
                         Else
 
@@ -385,12 +385,13 @@ Partial Public Class FrmAnalysisReports
                             ' party skips columns 0 to 4 and starts at column 5.
                             If Ds.Tables(0).Rows(i)(0).ToString() = Ds.Tables(0).Rows(i - 1)(0).ToString() Then
 
+                                strLine = sComma & sComma & sComma & sComma & sComma
                                 For iCol As Integer = 5 To Ds.Tables(0).Columns.Count - 1
-                                    strLine = sComma & strLine.Trim.ToUpper & Replace(Ds.Tables(0).Rows(i)(iCol).ToString.Trim.ToUpper, ",", "-") & sComma
+                                    strLine = strLine.ToUpper & Replace(Ds.Tables(0).Rows(i)(iCol).ToString.Trim.ToUpper, ",", "-") & sComma
                                 Next
                             Else
                                 For iCol As Integer = 0 To Ds.Tables(0).Columns.Count - 1
-                                    strLine = strLine.Trim.ToUpper & Replace(Ds.Tables(0).Rows(i)(iCol).ToString.Trim.ToUpper, ",", "-") & sComma
+                                    strLine = strLine.ToUpper & Replace(Ds.Tables(0).Rows(i)(iCol).ToString.Trim.ToUpper, ",", "-") & sComma
                                 Next
                             End If
 
