@@ -14,6 +14,8 @@ Namespace ZenmeVo
 Partial Public Class FrmCCTV_Setting
     Inherits System.Windows.Forms.Form
 
+    Private blnSetting_Write_Failed As Boolean
+
     Private Sub FrmCCTV_Setting_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Runs each time the form regains focus, so user rights are applied again and the main
         ' toolbar stays disabled while this window is active.
@@ -85,7 +87,13 @@ Partial Public Class FrmCCTV_Setting
             iAudit_Sr_No = 1
             iAudit_Old_Value = ""
 
-            Setting_Save()
+            blnSetting_Write_Failed = False
+            If Setting_Save() = False Or blnSetting_Write_Failed Then
+                Pr.Visible = False
+                btnSave.Enabled = True
+                btnClose.Enabled = True
+                Exit Sub
+            End If
 
             Get_CCTV_Loading_Setting()
             If blnActive_Event_Log_Facility_For_This_PC Then
@@ -108,6 +116,8 @@ Partial Public Class FrmCCTV_Setting
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source)
             Pr.Visible = False
+            btnSave.Enabled = True
+            btnClose.Enabled = True
         End Try
     End Sub
 
@@ -139,12 +149,13 @@ Partial Public Class FrmCCTV_Setting
             ' Clear the filter so later lookups against DW_Setting_Data see every row again.
             DW_Setting_Data.RowFilter = ""
 
-            If sQry <> "" Then Call clsConnection.ExicuteNoneQuery(sQry, 3)
+            If sQry <> "" AndAlso clsConnection.ExicuteNoneQuery(sQry, 3) = False Then blnSetting_Write_Failed = True
             Wait(2)
 
             Audit_Trail_Save_Setting("System Setting", SettingName, iAudit_Old_Value, SettingValue)
 
         Catch ex As Exception
+            blnSetting_Write_Failed = True
             ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source)
         End Try
     End Sub
