@@ -242,6 +242,27 @@ Public Class MasterDataTests
         End Using
     End Sub
 
+    <Test>
+    Public Sub Second_Company_Picked_In_The_Search_Is_Shown_And_Saved_Under_Its_Own_Name()
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Insert Into tblCompany (CoCode1, CoCode, CompShortName, CompName, PlantID, No_Of_WB) Values (2, 2, 'KS', 'Kale Sugars', 'PL-2', 1) ", 2, True)
+        Try
+            Using frm As New FrmCompanyMaster
+                CallPrivate(frm, "FillDs")
+                CallPrivate(frm, "Navigatore", "TLFirst")
+                sPick = "Kale Sugars"
+                CallPrivate(frm, "Navigatore", "TLSearch")
+                Assert.That(frm.txtCompanyName.Text, [Is].EqualTo("Kale Sugars"))
+                frm.txtCity.Text = "Sangli"
+                CallPrivate(frm, "Navigatore", "TLSave")
+                Assert.That(lMsg.Last(), [Is].EqualTo("Data Save"))
+                Assert.That(UsrRegister.clsConnection.RecordExist(" Select Count(*) From tblCompany Where CoCode = 2 And CompCity = 'Sangli' ", 2, True), [Is].EqualTo(1))
+            End Using
+        Finally
+            UsrRegister.ModVariable.CoCode = 1
+            UsrRegister.clsConnection.ExicuteNoneQuery(" Delete From tblCompany Where CoCode = 2 ", 2, True)
+        End Try
+    End Sub
+
     Private Shared Function CallPrivate(ByVal frm As Object, ByVal sName As String, ParamArray args() As Object) As Object
         Return frm.GetType().GetMethod(sName, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, args)
     End Function

@@ -38,7 +38,7 @@ Public Class FrmCompanyMaster
     Private Function SaveRecord() As Boolean
         SaveRecord = False
         Try
-            sQry = "Select * From tblCompany Where CompName = '" & txtCompanyName.Text.Trim & "' And CoCode <> " & CoCode
+            sQry = "Select * From tblCompany Where CompName = '" & txtCompanyName.Text.Trim & "' And CoCode <> " & Val(txtCoCode.Text.Trim)
             If RecordExist(sQry, 2, True) > 0 Then
                 MsgBox("Company Exist ...")
             Else
@@ -117,7 +117,7 @@ Public Class FrmCompanyMaster
                         FrmFormHelp.iConType = 2
                         FrmFormHelp.ShowDialog()
                         If Val(MDI.StatusBar.Items.Item("PkVal").Text) <> 0 Then
-                            GetRecordPosition("TLCurPos") : FillText(iPkVal)
+                            GetRecordPosition("TLCurPos", Val(MDI.StatusBar.Items.Item("PkVal").Text)) : FillText(iPkVal)
                         End If
                     Else
                         Exit Sub
@@ -336,7 +336,7 @@ Public Class FrmCompanyMaster
     Private Sub Generate_Company_Detail_File()
         Try
             Dim sFileName As String = ""
-            sFileName = Application.StartupPath & "\" & Now.Date.ToString("yyyyMMdd") & "-" & txtCompanyName.Text & ".txt"
+            sFileName = Application.StartupPath & "\" & Now.Date.ToString("yyyyMMdd") & "-" & String.Join("_", txtCompanyName.Text.Split(System.IO.Path.GetInvalidFileNameChars())) & ".txt"
 
             Dim fs As System.IO.FileStream = Nothing
             If Not System.IO.File.Exists(sFileName) Then
