@@ -50,13 +50,13 @@ Partial Public Class FrmComport_Setup
                 ' ComPort_Setup_Code, so renaming an indicator in the file makes it insert a new
                 ' row instead of updating the old one.
                 sQry = " Select Count(*) as cnt From  tblComPort_Setup Where Comp_Description = '" & ds.Tables(0).Rows(i).Item("Comp_Description").ToString.Replace("'", "''") & "' "
-                If RecordExist(sQry, DB.MainDB) = False Then
-                    ' VB converts the text "TRUE" or "FALSE" to a Boolean here; any other text,
-                    ' including an empty value, throws and stops the import at this row.
-                    bIs_Reverse = UCase(ds.Tables(0).Rows(i).Item("Is_Reverse_String").ToString)
+                ' VB converts the text "TRUE" or "FALSE" to a Boolean here; any other text,
+                ' including an empty value, throws and stops the import at this row.
+                bIs_Reverse = UCase(ds.Tables(0).Rows(i).Item("Is_Reverse_String").ToString)
 
-                    sIs_Selected = UCase(ds.Tables(0).Rows(i).Item("Is_Selected").ToString)
-                    bIs_Decimal = UCase(ds.Tables(0).Rows(i).Item("Is_Decimal_Point").ToString)
+                sIs_Selected = UCase(ds.Tables(0).Rows(i).Item("Is_Selected").ToString)
+                bIs_Decimal = UCase(ds.Tables(0).Rows(i).Item("Is_Decimal_Point").ToString)
+                If RecordExist(sQry, DB.MainDB) = False Then
                     sLocal_Indicator_Name = ds.Tables(0).Rows(i).Item("Comp_Description").ToString
 
                     ' Val takes the leading number of the text and gives 0 when there is none, so
@@ -96,7 +96,8 @@ Partial Public Class FrmComport_Setup
                                " '" & Val(ds.Tables(0).Rows(i).Item("Indicator_Type").ToString) & "', " & _
                                " '" & Val(ds.Tables(0).Rows(i).Item("Indicator_Port").ToString) & "', " & _
                                " '" & ds.Tables(0).Rows(i).Item("Indicator_IP").ToString.Replace("'", "''") & "', " & _
-                               " '" & ds.Tables(0).Rows(i).Item("IP_User_Name").ToString.Replace("'", "''") & "' " & _
+                               " '" & ds.Tables(0).Rows(i).Item("IP_User_Name").ToString.Replace("'", "''") & "', " & _
+                               " '" & IIf(UCase(ds.Tables(0).Rows(i).Item("Dtr_Enable").ToString) = UCase("true"), TrueValue, FalseValue) & "' " & _
                                " )"
                 Else
                     ' The update keeps the stored ComPort_Setup_Code, SrNo, CoCode, YearID,
@@ -238,14 +239,14 @@ Partial Public Class FrmComport_Setup
 
             sFile_Path = Application.StartupPath & "\ComPort_Setup_XML\"
             If Directory.Exists(sFile_Path) Then
-                ' Every file in the folder is listed, not only XML files, and only the part before
-                ' the first dot is shown, so "Indicator_Setting_A.1.XML" appears as
-                ' "Indicator_Setting_A" and import then looks for "Indicator_Setting_A.Xml".
+                ' Every file in the folder is listed, not only XML files, and only the extension
+                ' is dropped, so "Indicator_Setting_A.1.XML" appears as
+                ' "Indicator_Setting_A.1" and import then looks for "Indicator_Setting_A.1.Xml".
                 For Each foundFile As String In My.Computer.FileSystem.GetFiles(sFile_Path)
                     myFileLoader = foundFile
                     NamesA = myFileLoader.Split("\")
                     iTotalNumbers = NamesA.Length
-                    myArr = NamesA(iTotalNumbers - 1).Split(".")
+                    myArr = New String() {Path.GetFileNameWithoutExtension(NamesA(iTotalNumbers - 1))}
                     lstImport_Indicator_File_List.Items.Add(myArr(0).ToString)
                 Next
             End If
