@@ -22,21 +22,22 @@ Public Class FrmComport_Setup_Query
         Try
 
             Dim sSql As String = ""
-            ' Deletes then inserts in one batch, so each Comp_Description keeps at most one row.
+            ' Deletes then inserts, so each Comp_Description keeps at most one row. Server SQL runs
+            ' both in one batch; the Access engine runs them one after the other.
             ' The description has quotes doubled, but the command texts have quotes removed, so a
             ' typed ' is lost. The clear-after-sent flag is always written as FalseValue because
             ' this form has no control for it.
-            sSql = " Delete From tblComPort_Setup_Query Where Comp_Description = '" & sComp_Description.Replace("'", "''") & "' " & _
-                    "     ;        Insert Into tblComPort_Setup_Query (Comp_Description, Actie_Query_Sending_Text_For_Weight_Receive, " & _
+            Dim sSqlDelete As String = " Delete From tblComPort_Setup_Query Where Comp_Description = '" & sComp_Description.Replace("'", "''") & "' "
+            sSql = " Insert Into tblComPort_Setup_Query (Comp_Description, Actie_Query_Sending_Text_For_Weight_Receive, " & _
                     " Query_Sending_Text_For_Weight_Receive, " & _
                     "Actie_Query_Sending_Text_For_Lock_Unlock_Weight, " & _
                     "  Query_Sending_Text_For_Lock_Weight, Query_Sending_Text_For_UnLock_Weight, " & _
                     " Query_Sending_Text_For_Zero_Weight, Query_Wait_After_Sending_Text, " & _
                     "  Actie_Query_Clear_Sending_Text_After_Sent, EntryDate, UserID ) " & _
                     " Values (  '" & sComp_Description.Replace("'", "''") & "', " & _
-                    chkActie_Query_Sending_Text_For_Weight_Receive.Checked & ", " & _
+                    CInt(chkActie_Query_Sending_Text_For_Weight_Receive.Checked) & ", " & _
                     " '" & txtQuery_Sending_Text_For_Weight_Receive.Text.Replace("'", "") & "', " & _
-                    " " & chkActie_Query_Sending_Text_For_Lock_Unlock_Weight.Checked & ", " & _
+                    " " & CInt(chkActie_Query_Sending_Text_For_Lock_Unlock_Weight.Checked) & ", " & _
                     " '" & txtQuery_Sending_Text_For_Lock_Weight.Text.Replace("'", "") & "'," & _
                     " '" & txtQuery_Sending_Text_For_UnLock_Weight.Text.Replace("'", "") & "', " & _
                     " '" & txtQuery_Sending_Text_For_Zero_Weight.Text.Replace("'", "") & "', " & _
@@ -47,8 +48,9 @@ Public Class FrmComport_Setup_Query
                 ' Any database type other than 0 or 1 runs no statement, yet the form still
                 ' closes.
                 If clsComp.pDataBase_Type = 0 Then
-                    clsConnection.ExicuteNoneQuery(sSql, 3, True)
+                    clsConnection.ExicuteNoneQuery(sSqlDelete & "     ;        " & sSql, 3, True)
                 ElseIf clsComp.pDataBase_Type = 1 Then
+                    clsConnection.ExicuteNoneQuery_Access(sSqlDelete, 3, True)
                     clsConnection.ExicuteNoneQuery_Access(sSql, 3, True)
                 End If
             End If
