@@ -94,9 +94,10 @@ Public Class FrmInsert_Query
             ModConnection_ERP.sInsert_Query = txtInsert_Query.Text
             ModConnection_ERP.sUpdate_Query = txtUpdate_Query.Text
             ModConnection_ERP.sDelete_Query = txtDelete_Query.Text
-            btnSave_Setting.Enabled = True
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            btnSave_Setting.Enabled = True
         End Try
     End Sub
 
