@@ -54,10 +54,10 @@ Partial Public Class FrmNetPrintSetting
                 For Each Found_File As String In My.Computer.FileSystem.GetFiles(FilePath)
                     arrDir = Found_File.Split("\")
                     intTotalLength = arrDir.Length
-                    ' Only the text before the first dot is listed, so "A.B.XML" shows as "A".
+                    ' The name is listed without its extension, so "A.B.XML" shows as "A.B".
                     ' Files of any extension in the folder are listed.
                     arrFile = arrDir(intTotalLength - 1).Split(".")
-                    LstFile_List.Items.Add(arrFile(0).ToString)
+                    LstFile_List.Items.Add(Path.GetFileNameWithoutExtension(arrDir(intTotalLength - 1)))
                 Next
             End If
         Catch ex As Exception
