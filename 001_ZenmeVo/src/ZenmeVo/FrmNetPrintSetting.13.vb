@@ -150,8 +150,8 @@ Partial Public Class FrmNetPrintSetting
                     btnBtn.Width = 83
 
                     btnBtn.Height = 27
-                    ' X starts at 15 and moves right by Height + 15 = 42 per button (15, 57,
-                    ' 99...), while Y stays at iBottom_Of_Last_Ctrl for every button.
+                    ' X starts at 15 and moves right by Width + 15 = 98 per button (15, 113,
+                    ' 211...), while Y stays at iBottom_Of_Last_Ctrl for every button.
                     btnBtn.Location = New System.Drawing.Point(iDistance, iBottom_Of_Last_Ctrl)
                     btnBtn.TextAlign = System.Drawing.ContentAlignment.MiddleRight
                     btnBtn.Font = New System.Drawing.Font(Me.Font.FontFamily, 11.25)
@@ -169,7 +169,7 @@ Partial Public Class FrmNetPrintSetting
                     btnBtn.Text = dsT.Tables("tblFld").Rows(i)("UDF_Name").ToString().Replace("_", " ")
                     btnBtn.Tag = dsT.Tables("tblFld").Rows(i)("UDF_ID").ToString()
                     pnl_Report.Controls.Add(btnBtn)
-                    iDistance = iDistance + btnBtn.Height + 15
+                    iDistance = iDistance + btnBtn.Width + 15
                 Next
             End If
             dsT = Nothing
