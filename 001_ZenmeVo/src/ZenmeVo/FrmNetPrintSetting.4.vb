@@ -44,6 +44,7 @@ Partial Public Class FrmNetPrintSetting
             Dim Temp_Visible_On As Integer = 0
             For Each Ctrl As Control In pnl_Report.Controls
                 'Set text align
+                Temp_Text_Align = 0
                 If TypeOf Ctrl Is Button Then
                     If CType(Ctrl, Button).TextAlign = ContentAlignment.MiddleLeft Then
                         Temp_Text_Align = 0
