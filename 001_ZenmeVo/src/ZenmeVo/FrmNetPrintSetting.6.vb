@@ -154,8 +154,6 @@ Partial Public Class FrmNetPrintSetting
 				Net_Wt.Top = Net_Weight.Top
 				Nt_Kg.Top = Net_Weight.Top
 
-				Batch_No.Left = Print_Date.Left
-				Reel_No.Left = Print_Time.Left - 43
 				Batch_No.Top = Net_Weight.Top
 				Reel_No.Top = Net_Weight.Top
 
@@ -194,6 +192,8 @@ Partial Public Class FrmNetPrintSetting
 				' with the header's right edge.
 				Print_Date.Left = 350
 				Print_Time.Left = 600
+				Batch_No.Left = Print_Date.Left
+				Reel_No.Left = Print_Time.Left - 43
 				Gross_Date.Left = Print_Date.Left
 				Tare_Date.Left = Print_Date.Left
 				Gross_Time.Left = Print_Time.Left
@@ -255,7 +255,6 @@ Partial Public Class FrmNetPrintSetting
 				' unit. This assumes Gross_Wt.Left is 15.
 				Deduction_Weight.Left = Deduction_Wt.Left + Deduction_Wt.Width + 2
 				Deduction_Kg.Left = Deduction_Weight.Left + Deduction_Weight.Width + 3
-				Deduction_Per.Left = Price.Width + Price.Left + 3
 				Final_Wt.Left = Operator_sign.Left
 				Final_Weight.Left = Final_Wt.Left + Final_Wt.Width + 2
 				Final_Kg.Left = Final_Weight.Left + Final_Weight.Width + 3
@@ -274,6 +273,7 @@ Partial Public Class FrmNetPrintSetting
 				Amount.Width = 130
 				Price_Text.Left = Gross_Wt.Left
 				Price.Left = Price_Text.Left + Price_Text.Width + 2
+				Deduction_Per.Left = Price.Width + Price.Left + 3
 				Amount_text.Left = Operator_sign.Left
 				Amount.Left = Amount_text.Left + Amount_text.Width + 2
 
@@ -368,8 +368,6 @@ Partial Public Class FrmNetPrintSetting
 				Field04_Name.Width = Supplier_Name.Width
 				Field05_Name.Width = Supplier_Name.Width
 				Field06_Name.Width = Supplier_Name.Width
-				Charges.Width = Supplier_Name.Width - Gross_Time.Width
-				PaymentMode.Width = Gross_Time.Width
 
 				Gross_Weight.Width = Ticket_No.Width
 				Tare_Weight.Width = Ticket_No.Width
@@ -399,6 +397,7 @@ Partial Public Class FrmNetPrintSetting
 
 				' The right column starts below the date/time row, and the left column starts
 				' below Ticket_No.
+				Print_Date.Top = Ticket_No.Top
 				Supplier_Name.Top = Print_Date.Bottom + 1
 				Item_Name.Top = Supplier_Name.Bottom + 1
 				Field04_Name.Top = Item_Name.Bottom + 1
@@ -427,9 +426,6 @@ Partial Public Class FrmNetPrintSetting
 				Batch_No.Top = Net_Weight.Top
 				Reel_No.Top = Net_Weight.Top
 
-				Batch_No.Left = Tare_Date.Left
-				Reel_No.Left = Batch_No.Right + 5
-
 				InOut_Type.Top = Net_Weight.Top
 				Gross_Wt.Width = 125
 				Tare_Wt.Width = Gross_Wt.Width
@@ -449,6 +445,8 @@ Partial Public Class FrmNetPrintSetting
 				Gross_Time.Width = Print_Time.Width
 				Tare_Time.Width = Print_Time.Width
 				InOut_Type.Width = Print_Time.Width
+				Charges.Width = Supplier_Name.Width - Gross_Time.Width
+				PaymentMode.Width = Gross_Time.Width
 
 				Print_Date.Top = Ticket_No.Top
 				Print_Time.Top = Ticket_No.Top
@@ -463,6 +461,8 @@ Partial Public Class FrmNetPrintSetting
 				Tare_Time.Left = Print_Time.Left
 				Nt_Kg.Left = Net_Weight.Left + Net_Weight.Width + 3
 				InOut_Type.Left = Print_Time.Left
+				Batch_No.Left = Tare_Date.Left
+				Reel_No.Left = Batch_No.Right + 5
 
 
 				Charges.Left = Supplier_Name.Left
@@ -513,7 +513,6 @@ Partial Public Class FrmNetPrintSetting
 				Deduction_Wt.Left = Gross_Wt.Left
 				Deduction_Weight.Left = Deduction_Wt.Left + Deduction_Wt.Width + 2
 				Deduction_Kg.Left = Deduction_Weight.Left + Deduction_Weight.Width + 3
-				Deduction_Per.Left = Price.Width + Price.Left + 3
 				Final_Wt.Left = Operator_sign.Left
 				Final_Weight.Left = Final_Wt.Left + Final_Wt.Width + 2
 				Final_Kg.Left = Final_Weight.Left + Final_Weight.Width + 3
@@ -531,6 +530,7 @@ Partial Public Class FrmNetPrintSetting
 				Amount.Width = 130
 				Price_Text.Left = Gross_Wt.Left
 				Price.Left = Price_Text.Left + Price_Text.Width + 2
+				Deduction_Per.Left = Price.Width + Price.Left + 3
 				Amount_text.Left = Operator_sign.Left
 				Amount.Left = Amount_text.Left + Amount_text.Width + 2
 
