@@ -132,6 +132,23 @@ Public Class PrintingTests
         Print_Without_Asking()
         Assert.That(CInt(fWidth.GetValue(Nothing)), [Is].GreaterThan(0))
     End Sub
+
+    ''' <summary>A layout whose rows have no entry-date flag (stored before that column) is shown
+    ''' with its fields where they were saved.</summary>
+    <Test>
+    Public Sub Layout_Without_Entry_Date_Flag_Is_Shown_As_Saved()
+        Move_Fields_And_Save(New Point(402, 301), New Point(203, 352))
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set Is_Print_Entry_Date = Null ", 3, True)
+        Try
+            Using frm As New ZenmeVo.FrmNetPrintSetting
+                frm.Show()
+                Assert.That(Ctl(frm, "Vehicle_No").Location, [Is].EqualTo(New Point(402, 301)))
+            End Using
+        Finally
+            UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set Is_Print_Entry_Date = 1 Where Is_Print_Entry_Date Is Null ", 3, True)
+            Print_Without_Asking()
+        End Try
+    End Sub
 #End Region
 
 #Region "J11 net print"

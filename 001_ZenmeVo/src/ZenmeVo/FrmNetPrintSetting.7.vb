@@ -64,7 +64,7 @@ Partial Public Class FrmNetPrintSetting
             txtHeading_size.Text = Val(DsTmp.Tables("Visi_Field").Rows(0).Item("Heading_Size").ToString)
             TxtValue_Size.Text = Val(DsTmp.Tables("Visi_Field").Rows(0).Item("Value_Size").ToString)
 
-            If DsTmp.Tables("Visi_Field").Rows(0).Item("Value_Size").ToString = "" Then
+            If DsTmp.Tables("Visi_Field").Rows(0).Item("Is_Print_Entry_Date").ToString = "" Then
                 OpsSlip_Print_Date.Checked = True
                 blnIs_Print_Entry_Date = True
             Else
