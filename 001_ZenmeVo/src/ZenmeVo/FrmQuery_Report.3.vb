@@ -65,9 +65,11 @@ Namespace ZenmeVo
                 report.SetParameterValue("sNet_Wt", "'" & ResourceString("sNet_Wt", False) & "'")
                 report.SetParameterValue("sGr_Time", "'" & ResourceString("sGr_Time", False) & "'")
                 report.SetParameterValue("sTr_Time", "'" & ResourceString("sTr_Time", False) & "'")
+                Return True
             Catch ex As Exception
                 ' Errors are only shown to the user and are not rethrown.
                 MsgBox(ex.Message)
+                Return False
             End Try
         End Function
 #End Region
