@@ -164,7 +164,7 @@ Partial Public Class FrmQuery_Report
                             ElseIf cmbTime_type.SelectedIndex = 2 Then
                                 qFilter = IIf(qFilter = "", "", qFilter & " And ") & " A.Net_Time >=  '" & Format(DtpFrom_Time.Value, "HH:mm:ss") & "' And A.Net_Time <= '" & Format(DtpTo_time.Value, "HH:mm:ss") & "' "
                             End If
-                            sFilter = IIf(sFilter = "", "", sFilter & ",  ") & "Date:- " & Format(DtpFrom_Time.Value, "HH:mm:ss") & " To " & Format(DtpTo_time.Value, "HH:mm:ss")
+                            sFilter = IIf(sFilter = "", "", sFilter & ",  ") & "Time:- " & Format(DtpFrom_Time.Value, "HH:mm:ss") & " To " & Format(DtpTo_time.Value, "HH:mm:ss")
                         End If
                     End If
                 ElseIf chkIsAudit.Checked = True Then
@@ -211,7 +211,7 @@ Partial Public Class FrmQuery_Report
                             ElseIf cmbTime_type.SelectedIndex = 2 Then
                                 qFilter = IIf(qFilter = "", "", qFilter & " And ") & " A.Net_Time >=  '" & Format(DtpFrom_Time.Value, "HH:mm:ss") & "' And A.Net_Time <= '" & Format(DtpTo_time.Value, "HH:mm:ss") & "' "
                             End If
-                            sFilter = IIf(sFilter = "", "", sFilter & ",  ") & "Date:- " & Format(DtpFrom_Time.Value, "HH:mm:ss") & " To " & Format(DtpTo_time.Value, "HH:mm:ss")
+                            sFilter = IIf(sFilter = "", "", sFilter & ",  ") & "Time:- " & Format(DtpFrom_Time.Value, "HH:mm:ss") & " To " & Format(DtpTo_time.Value, "HH:mm:ss")
                         End If
                     End If
                 ElseIf chkIsAudit.Checked = True Then
