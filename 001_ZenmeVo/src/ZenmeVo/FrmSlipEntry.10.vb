@@ -173,7 +173,8 @@ Partial Public Class FrmSlipEntry
                     End If
                 End If
             End If
-        Catch
+        Catch ex As Exception
+            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Name, ex.Message, ex.Source, BtMsgType.StopMess, True)
         End Try
     End Sub
 
@@ -313,7 +314,7 @@ Partial Public Class FrmSlipEntry
                     ' Quotes in the vehicle number are doubled so the number stays one SQL
                     ' literal.
                     Dim iVehicleTareWt As Double = CDbl(GetCode2Name("Select TareWeight From tblVehicle_Master Where Vehicle_No = '" & cmbVehicle.Text.Replace("'", "''") & "' ", 3, "0", True))
-                    If iVehicleTareWt >= 0 Then
+                    If iVehicleTareWt > 0 Then
                         ' Example: master tare 8000, weighed 8150 and tolerance 100 gives a
                         ' difference of 150, so the operator is asked. Answering No cancels the
                         ' save.
