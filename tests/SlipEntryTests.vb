@@ -68,6 +68,16 @@ Public Class SlipEntryTests
     End Sub
 
     <Test>
+    Public Sub Carton_Weight_Cleared_Gives_The_Net_Back()
+        ZenmeVo.ModVariable.blnActive_Carton_Weight_Deduction_Facility = True
+        Ctl("txtGrossWt").Text = "20000"
+        Ctl("txtTareWt").Text = "8000"
+        Ctl("txtCarton_Wt").Text = "150"
+        Ctl("txtCarton_Wt").Text = "0"
+        Assert.That(Ctl("txtNetWt").Text, [Is].EqualTo("12000"))
+    End Sub
+
+    <Test>
     Public Sub Negative_Net_Swaps_Gross_And_Tare()
         SetField("isDisable_Net_Weight_Negative_Indication", True)
         Ctl("txtGrossWt").Text = "12000"

@@ -94,6 +94,9 @@ Partial Public Class FrmSlipEntry
 
                     If Ds.Tables("tbl").Rows.Count > 0 Then
                         iRTO_Weight = Val(Ds.Tables("tbl").Rows(0)("RTO_Wt").ToString)
+                    Else
+                        Ds.Tables.Clear()
+                        Exit Try
                     End If
 
                     Ds.Tables.Clear()
@@ -131,7 +134,7 @@ Partial Public Class FrmSlipEntry
                 Dim max As Double = Val(Ds.Tables("tbl").Rows(0)("Upper_Limit").ToString)
                 Dim min As Double = Val(Ds.Tables("tbl").Rows(0)("Lower_Limit").ToString)
 
-                If max > 0 And txtTareWt.Text > 0 Then
+                If max > 0 And Val(txtTareWt.Text) > 0 Then
                     ' Both limits are exclusive. With Lower_Limit 7000 and Upper_Limit 7500, a
                     ' tare of exactly 7000 or 7500 still goes to the approval prompt.
                     If Not (Val(txtTareWt.Text) > min And Val(txtTareWt.Text) < max) Then
@@ -403,7 +406,7 @@ L:
     ''' </summary>
     Private Sub txtCarton_Wt_TextChanged(sender As Object, e As EventArgs) Handles txtCarton_Wt.TextChanged
         Try
-            If blnActive_Carton_Weight_Deduction_Facility = True And Val(txtCarton_Wt.Text) <> 0 Then
+            If blnActive_Carton_Weight_Deduction_Facility = True And (Val(txtCarton_Wt.Text) <> 0 Or (Val(txtGrossWt.Text) <> 0 And Val(txtTareWt.Text) <> 0)) Then
                 txtNetWt.Text = Val(txtGrossWt.Text) - Val(txtTareWt.Text) - Val(txtCarton_Wt.Text)
                 txtNetWt.Text = Format(CDbl(txtNetWt.Text), sFormat)
 
