@@ -162,4 +162,25 @@ Public Class SlipEntrySaveTests
         Assert.That(CallPrivate("SaveData"), [Is].True)
         Assert.That(Val(ProgramDb.Scalar("Select Amount From tblSlip Where Ticket_No = " & iTicket).ToString), [Is].EqualTo(15000 * 2 + 100))
     End Sub
+
+    ''' <summary>
+    ''' A party name with an apostrophe that is in the party master passes the master check.
+    ''' </summary>
+    <Test>
+    Public Sub Party_Name_With_An_Apostrophe_Is_Found_In_The_Master()
+        ProgramDb.Execute("Insert Into tblParty_Master (Party_Code, Party_Name) Values (91, 'D''Souza Traders')")
+        ZenmeVo.ModField_Label.bln_Party_IsCheck_From_Master = True
+        Try
+            Using tmr As New Timer With {.Interval = 300}
+                AddHandler tmr.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList() : f.Close() : Next
+                                     End Sub
+                tmr.Start()
+                CallPrivate("FillMasterDs")
+                Assert.That(CallPrivate("Check_Master_Entry", "Customer", "D'Souza Traders"), [Is].True)
+            End Using
+        Finally
+            ZenmeVo.ModField_Label.bln_Party_IsCheck_From_Master = False
+        End Try
+    End Sub
 End Class

@@ -14,6 +14,7 @@ Partial Public Class FrmSlipEntry
     Inherits System.Windows.Forms.Form
 
     Private Function Preview_Reports_2008_Export_Pdf() As Boolean
+        Dim RptDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Try
             ' An empty path means no export location is set, so nothing is exported.
             If sExport_PDF_File_Path = "" Then
@@ -21,7 +22,7 @@ Partial Public Class FrmSlipEntry
                 Exit Function
             End If
 
-            Dim RptDoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument()
+            RptDoc = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
             RptDoc.Load(ModVariable.ReportPath & ModVariable.sExport_Report_Name)
             ' Each value is wrapped in single quotes so Crystal Reports reads it as a string
             ' literal.
@@ -42,7 +43,7 @@ Partial Public Class FrmSlipEntry
             ' 125_2.pdf becomes 125_2_EDIT_14_5_9.pdf, with the hours, minutes and seconds not
             ' zero-padded.
             If System.IO.File.Exists(sExport_PDF_File_Path & "\" & txtTicket_No.Text & "_" & iWeighment_No & ".pdf") Then
-                System.IO.File.Copy(sExport_PDF_File_Path & "\" & txtTicket_No.Text & "_" & iWeighment_No & ".pdf", sExport_PDF_File_Path & "\" & txtTicket_No.Text & "_" & iWeighment_No & "_EDIT_" & Now.TimeOfDay.Hours & "_" & Now.TimeOfDay.Minutes & "_" & Now.TimeOfDay.Seconds & ".pdf")
+                System.IO.File.Copy(sExport_PDF_File_Path & "\" & txtTicket_No.Text & "_" & iWeighment_No & ".pdf", sExport_PDF_File_Path & "\" & txtTicket_No.Text & "_" & iWeighment_No & "_EDIT_" & Now.TimeOfDay.Hours & "_" & Now.TimeOfDay.Minutes & "_" & Now.TimeOfDay.Seconds & ".pdf", True)
                 System.IO.File.Delete(sExport_PDF_File_Path & "\" & txtTicket_No.Text & "_" & iWeighment_No & ".pdf")
             End If
 
@@ -61,12 +62,18 @@ Partial Public Class FrmSlipEntry
                 .FormatOptions = CrFormatTypeOptions
             End With
             RptDoc.Export()
+            Preview_Reports_2008_Export_Pdf = True
 
             RptDoc.Dispose()
             RptDoc = Nothing
 
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source)
+        Finally
+            If RptDoc IsNot Nothing Then
+                RptDoc.Dispose()
+                RptDoc = Nothing
+            End If
         End Try
     End Function
 
@@ -285,7 +292,7 @@ Partial Public Class FrmSlipEntry
                 End If
                 txtSupplier_Wt_Diffrence.Text = CDbl(txtFinal_Weight_After_Deduction.Text) - CDbl(txtSupplier_Wt.Text)
             ElseIf iSupplier_Wt_Deduction_From = 3 Then
-                If CDbl(txtNetWt.Text) < 0 Or Val(txtSupplier_Wt.Text) < 0 Then
+                If CDbl(txtNetWt.Text) < 0 Or Val(txtSupplier_Wt.Text) <= 0 Then
                     Exit Sub
                 End If
                 txtSupplier_Wt_Diffrence.Text = Math.Round(CDbl(txtNetWt.Text) / CDbl(txtSupplier_Wt.Text), 0)
@@ -383,7 +390,7 @@ Partial Public Class FrmSlipEntry
         Try
             ' The filter stays on DwParty after the call, so other users of the view see only
             ' matching rows until it is reset.
-            DwParty.RowFilter = " " & sFldFilter & " = '" & sFldWhereVal & "'"
+            DwParty.RowFilter = " " & sFldFilter & " = '" & sFldWhereVal.Replace("'", "''") & "'"
             If DwParty.Count > 0 Then
                 GetParty_Charges = DwParty.Item(0).Item(sFldReturnVal)
             End If
@@ -447,38 +454,38 @@ Partial Public Class FrmSlipEntry
                 Or bln_Field03_IsCheck_From_Master = True Then
 
                 If iType = "Customer" Then
-                    DwParty.RowFilter = " Party_Name = '" & Trim(sText) & "' "
+                    DwParty.RowFilter = " Party_Name = '" & Trim(sText).Replace("'", "''") & "' "
                     If DwParty.Count > 0 Then
                         Check_Master_Entry = True
                     End If
                     ' Each filter is cleared after the lookup so the view shows all rows again.
                     DwParty.RowFilter = ""
                 ElseIf iType = "Supplier" Then
-                    DwSupp.RowFilter = " Supplier_Name = '" & Trim(sText) & "' "
+                    DwSupp.RowFilter = " Supplier_Name = '" & Trim(sText).Replace("'", "''") & "' "
                     If DwSupp.Count > 0 Then
                         Check_Master_Entry = True
                     End If
                     DwSupp.RowFilter = ""
                 ElseIf iType = "Product" Then
-                    DwProd.RowFilter = " Item_Name = '" & Trim(sText) & "' "
+                    DwProd.RowFilter = " Item_Name = '" & Trim(sText).Replace("'", "''") & "' "
                     If DwProd.Count > 0 Then
                         Check_Master_Entry = True
                     End If
                     DwProd.RowFilter = ""
                 ElseIf iType = "Field01" Then
-                    DwField01.RowFilter = " Field01_Name = '" & Trim(sText) & "' "
+                    DwField01.RowFilter = " Field01_Name = '" & Trim(sText).Replace("'", "''") & "' "
                     If DwField01.Count > 0 Then
                         Check_Master_Entry = True
                     End If
                     DwField01.RowFilter = ""
                 ElseIf iType = "Field02" Then
-                    DwField02.RowFilter = " Field02_Name = '" & Trim(sText) & "' "
+                    DwField02.RowFilter = " Field02_Name = '" & Trim(sText).Replace("'", "''") & "' "
                     If DwField02.Count > 0 Then
                         Check_Master_Entry = True
                     End If
                     DwField02.RowFilter = ""
                 ElseIf iType = "Field03" Then
-                    DwField03.RowFilter = " Field03_Name = '" & Trim(sText) & "' "
+                    DwField03.RowFilter = " Field03_Name = '" & Trim(sText).Replace("'", "''") & "' "
                     If DwField03.Count > 0 Then
                         Check_Master_Entry = True
                     End If
