@@ -75,6 +75,7 @@ Partial Public Class FrmSlipEntry
                 Ds.Tables.Clear()
             End If
         Catch ex As Exception
+            lblInstruction.Text = ex.Message
         End Try
     End Sub
 
@@ -134,6 +135,7 @@ Partial Public Class FrmSlipEntry
                 Calculate_Pieces()
             End If
         Catch ex As Exception
+            lblInstruction.Text = ex.Message
         End Try
     End Sub
     Private Sub Calculate_Pieces()
@@ -153,7 +155,9 @@ Partial Public Class FrmSlipEntry
                     ' Pieces = round(net weight × Item_Max_Qty ÷ Item_Min_Qty). For example, net
                     ' 500 with Min 250 and Max 10 gives 20. Math.Round with no mode rounds halves
                     ' to the even number, so 2.5 becomes 2.
-                    txtPcs.Text = Math.Round((Val(txtNetWt.Text) * Val(Ds_Temp.Tables("tbl").Rows(0).Item("Item_Max_Qty").ToString())) / Val(Ds_Temp.Tables("tbl").Rows(0).Item("Item_Min_Qty").ToString()), 0)
+                    If Val(Ds_Temp.Tables("tbl").Rows(0).Item("Item_Min_Qty").ToString()) <> 0 Then
+                        txtPcs.Text = Math.Round((Val(txtNetWt.Text) * Val(Ds_Temp.Tables("tbl").Rows(0).Item("Item_Max_Qty").ToString())) / Val(Ds_Temp.Tables("tbl").Rows(0).Item("Item_Min_Qty").ToString()), 0)
+                    End If
                     ' The message shows the stored ratio. For example, Min 250 and Max 10 reads
                     ' "250 gram = 10 Pieces".
                     lblInstruction.Text = "conversion ratio is : " & Val(Ds_Temp.Tables("tbl").Rows(0).Item("Item_Min_Qty").ToString()) & " gram = " & Val(Ds_Temp.Tables("tbl").Rows(0).Item("Item_Max_Qty").ToString()) & " Pieces."
@@ -204,7 +208,7 @@ Partial Public Class FrmSlipEntry
             ElseIf iCCTV_Connectivity_Type = CCTV_Connectivity_Type.IP_Camera Then
                 Login_DVR_IP()
             ElseIf iCCTV_Connectivity_Type = CCTV_Connectivity_Type.RTSP Then
-                IIf(bln_VLC_Valid, Login_RTSP(VlcControl1, VlcControl2, VlcControl3, VlcControl4), "")
+                If bln_VLC_Valid Then Login_RTSP(VlcControl1, VlcControl2, VlcControl3, VlcControl4)
             End If
         End If
         If bln_Login_Status = True Then
@@ -331,6 +335,7 @@ Partial Public Class FrmSlipEntry
                 Else
                     tmpImg.Save(sCCTV_Folder_Path_Temp_anti_theft & "tmp1.jpg")
                 End If
+                tmpImg.Dispose()
                 tmpImg = Nothing
                 fs.Close()
                 fs.Dispose()
@@ -341,12 +346,14 @@ Partial Public Class FrmSlipEntry
                 Next
                 fs2 = New IO.FileStream(sCCTV_Folder_Path_Temp_anti_theft & "t2.jpg", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
                 Pic_Img2.Image = Image.FromStream(fs2)
+                fs2.Position = 0
                 Dim tmpImg2 As New Bitmap(fs2)
                 If bln_Compress_Image_File = True Then
                     Compress_Image_File_Anti(tmpImg2, "tmp2.jpg")
                 Else
                     tmpImg2.Save(sCCTV_Folder_Path_Temp_anti_theft & "tmp2.jpg")
                 End If
+                tmpImg2.Dispose()
                 tmpImg2 = Nothing
                 fs2.Close()
                 fs2.Dispose()
