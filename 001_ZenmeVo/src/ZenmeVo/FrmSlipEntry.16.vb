@@ -99,16 +99,19 @@ Partial Public Class FrmSlipEntry
 
                 ' With cropping on, CropImage fills the picture box and writes tmp<n>.jpg itself,
                 ' using the camera's own compress flag instead of bln_Compress_Image_File.
+                Dim oldImg1 As Image = Pic_Img1.Image
                 If blnActive_Cam1_Crop_Facility = True Then
                     CropImage(_Points1, bm1, Pic_Img1, "tmp1.jpg", blnCompress_Cam1_Crop_Image)
                 Else
-                    Pic_Img1.Image = Image.FromStream(PicDir1)
+                    Pic_Img1.Image = New Bitmap(bm1)
                     If bln_Compress_Image_File = True Then
                         Compress_Image_File(bm1, "tmp1.jpg")
                     Else
                         bm1.Save(sCCTV_Folder_Path_Temp & "tmp1.jpg")
                     End If
                 End If
+                If oldImg1 IsNot Nothing AndAlso oldImg1 IsNot Pic_Img1.Image Then oldImg1.Dispose()
+                If bm1 IsNot Pic_Img1.Image Then bm1.Dispose()
                 bm1 = Nothing
 
                 '-----------------------------------
@@ -125,16 +128,19 @@ Partial Public Class FrmSlipEntry
                 PicDir2 = New FileStream(sCCTV_Folder_Path_Temp & "t2.jpg", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 bm2 = New Bitmap(PicDir2)
 
+                Dim oldImg2 As Image = Pic_Img2.Image
                 If blnActive_Cam2_Crop_Facility = True Then
                     CropImage(_Points2, bm2, Pic_Img2, "tmp2.jpg", blnCompress_Cam2_Crop_Image)
                 Else
-                    Pic_Img2.Image = Image.FromStream(PicDir2)
+                    Pic_Img2.Image = New Bitmap(bm2)
                     If bln_Compress_Image_File = True Then
                         Compress_Image_File(bm2, "tmp2.jpg")
                     Else
                         bm2.Save(sCCTV_Folder_Path_Temp & "tmp2.jpg")
                     End If
                 End If
+                If oldImg2 IsNot Nothing AndAlso oldImg2 IsNot Pic_Img2.Image Then oldImg2.Dispose()
+                If bm2 IsNot Pic_Img2.Image Then bm2.Dispose()
                 bm2 = Nothing
 
                 '-----------------------------------
@@ -150,16 +156,19 @@ Partial Public Class FrmSlipEntry
                 Next
                 PicDir3 = New FileStream(sCCTV_Folder_Path_Temp & "t3.jpg", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 bm3 = New Bitmap(PicDir3)
+                Dim oldImg3 As Image = Pic_Img3.Image
                 If blnActive_Cam3_Crop_Facility = True Then
                     CropImage(_Points3, bm3, Pic_Img3, "tmp3.jpg", blnCompress_Cam3_Crop_Image)
                 Else
-                    Pic_Img3.Image = Image.FromStream(PicDir3)
+                    Pic_Img3.Image = New Bitmap(bm3)
                     If bln_Compress_Image_File = True Then
                         Compress_Image_File(bm3, "tmp3.jpg")
                     Else
                         bm3.Save(sCCTV_Folder_Path_Temp & "tmp3.jpg")
                     End If
                 End If
+                If oldImg3 IsNot Nothing AndAlso oldImg3 IsNot Pic_Img3.Image Then oldImg3.Dispose()
+                If bm3 IsNot Pic_Img3.Image Then bm3.Dispose()
                 bm3 = Nothing
 
                 '-----------------------------------
@@ -175,16 +184,19 @@ Partial Public Class FrmSlipEntry
                 Next
                 PicDir4 = New FileStream(sCCTV_Folder_Path_Temp & "t4.jpg", FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 bm4 = New Bitmap(PicDir4)
+                Dim oldImg4 As Image = Pic_Img4.Image
                 If blnActive_Cam4_Crop_Facility = True Then
                     CropImage(_Points4, bm4, Pic_Img4, "tmp4.jpg", blnCompress_Cam4_Crop_Image)
                 Else
-                    Pic_Img4.Image = Image.FromStream(PicDir4)
+                    Pic_Img4.Image = New Bitmap(bm4)
                     If bln_Compress_Image_File = True Then
                         Compress_Image_File(bm4, "tmp4.jpg")
                     Else
                         bm4.Save(sCCTV_Folder_Path_Temp & "tmp4.jpg")
                     End If
                 End If
+                If oldImg4 IsNot Nothing AndAlso oldImg4 IsNot Pic_Img4.Image Then oldImg4.Dispose()
+                If bm4 IsNot Pic_Img4.Image Then bm4.Dispose()
                 bm4 = Nothing
 
                 '-----------------------------------
@@ -372,8 +384,8 @@ Partial Public Class FrmSlipEntry
     ''' </summary>
     Private Sub BtnSave_tare_weight_Click(sender As Object, e As EventArgs) Handles BtnSave_tare_weight.Click
         Try
-            Dim Id As Short
-            Dim Weight As Short
+            Dim Id As Long
+            Dim Weight As Double
             Dim Enter_Res As String
             If cmbVehicle.Text = "" Then Return
             Id = Val(cmbVehicle.SelectedValue)
@@ -407,7 +419,7 @@ Partial Public Class FrmSlipEntry
                     ' SQL literal. DFStart and DFEnd wrap the date in the delimiters the database
                     ' expects.
                     Enter_Res = " Insert into tblVehicle_Master (Vehicle_Code, Vehicle_No, TareWeight, CoCode, YearID, UserID, EntryDate, TareDate, TareTime) values (" & GetKey("Getkey", 3, True) & _
-                    ",'" & Replace(cmbVehicle.Text, "'", "''") & "'," & Weight & "," & CoCode & "," & YearID & ",  " & _
+                    ",'" & Replace(cmbVehicle.Text, "'", "''") & "'," & Str(Weight) & "," & CoCode & "," & YearID & ",  " & _
                     UserID & ",'" & Date.Now & "', " & DFStart & _
                     Format(Now, DateFormatStore) & DFEnd & _
                     ", '" & Now.ToString("HH:mm:ss") & "' )"
@@ -419,7 +431,7 @@ Partial Public Class FrmSlipEntry
             Else
 
                 ' sPrefix_Word is placed before the time literal only in the update.
-                Enter_Res = " Update tblVehicle_Master set TareWeight=" & Weight & ", " & _
+                Enter_Res = " Update tblVehicle_Master set TareWeight=" & Str(Weight) & ", " & _
                 " TareDate = " & DFStart & Format(Date.Now.Date, DateFormatStore) & DFEnd & "," & _
                 " TareTime = " & sPrefix_Word & "'" & Now.ToString("HH:mm:ss") & "' " & _
                 " Where Vehicle_Code=" & Id & " "
@@ -450,7 +462,7 @@ Partial Public Class FrmSlipEntry
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
