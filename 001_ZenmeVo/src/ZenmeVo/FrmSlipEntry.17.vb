@@ -67,36 +67,43 @@ Partial Public Class FrmSlipEntry
             If bln_Active_First_Camera Then
                 ' The fixed address is only the fallback for when the INI key is absent.
                 RTSPPath = objAPPSetting.INIRead("", sSection_Name, "RTSPCamera_Link1", "rtsp://192.168.1.171:554/Streaming/Channels/101?transportmode=unicast&profile=Profile_1")
-                ' The message is set, but the empty link still goes to New Uri. Any exception
-                ' there jumps to the catch, so later cameras are not started and bln_Login_Status
-                ' is not set.
+                ' The message is set, and an empty link is not passed to New Uri, so the later
+                ' cameras still start and bln_Login_Status is still set.
                 If RTSPPath = "" Then Login_RTSP = "CCTV RTSP Link Field Should Not Blank Allow."
                 ' The aspect ratio is the control's own pixel size, e.g. "203:223", so the picture
                 ' fills the control instead of keeping the camera's shape.
                 VLC1.Video.AspectRatio = VLC1.Width.ToString + ":" + VLC1.Height.ToString
-                VLC1.SetMedia(New Uri(RTSPPath))
-                VLC1.Play()
+                If RTSPPath <> "" Then
+                    VLC1.SetMedia(New Uri(RTSPPath))
+                    VLC1.Play()
+                End If
             End If
             If bln_Active_Second_Camera Then
                 RTSPPath = objAPPSetting.INIRead("", sSection_Name, "RTSPCamera_Link2", "rtsp://192.168.1.172:554/Streaming/Channels/101?transportmode=unicast&profile=Profile_1")
                 If RTSPPath = "" Then Login_RTSP = "CCTV RTSP Link Field Should Not Blank Allow."
                 VLC2.Video.AspectRatio = VLC2.Width.ToString + ":" + VLC2.Height.ToString
-                VLC2.SetMedia(New Uri(RTSPPath))
-                VLC2.Play()
+                If RTSPPath <> "" Then
+                    VLC2.SetMedia(New Uri(RTSPPath))
+                    VLC2.Play()
+                End If
             End If
             If bln_Active_Third_Camera Then
                 RTSPPath = objAPPSetting.INIRead("", sSection_Name, "RTSPCamera_Link3", "rtsp://192.168.1.173:554/Streaming/Channels/101?transportmode=unicast&profile=Profile_1")
                 If RTSPPath = "" Then Login_RTSP = "CCTV RTSP Link Field Should Not Blank Allow."
                 VLC3.Video.AspectRatio = VLC3.Width.ToString + ":" + VLC3.Height.ToString
-                VLC3.SetMedia(New Uri(RTSPPath))
-                VLC3.Play()
+                If RTSPPath <> "" Then
+                    VLC3.SetMedia(New Uri(RTSPPath))
+                    VLC3.Play()
+                End If
             End If
             If bln_Active_Four_Camera Then
                 RTSPPath = objAPPSetting.INIRead("", sSection_Name, "RTSPCamera_Link4", "rtsp://192.168.1.174:554/Streaming/Channels/101?transportmode=unicast&profile=Profile_1")
                 If RTSPPath = "" Then Login_RTSP = "CCTV RTSP Link Field Should Not Blank Allow."
                 VLC4.Video.AspectRatio = VLC4.Width.ToString + ":" + VLC4.Height.ToString
-                VLC4.SetMedia(New Uri(RTSPPath))
-                VLC4.Play()
+                If RTSPPath <> "" Then
+                    VLC4.SetMedia(New Uri(RTSPPath))
+                    VLC4.Play()
+                End If
             End If
             ' The return value is never empty after the "MSG :- " assignment, so this logs
             ' whenever the event log facility is on.
@@ -328,6 +335,8 @@ Partial Public Class FrmSlipEntry
             End If
             Me.ResumeLayout()
         Catch ex As Exception
+            Me.ResumeLayout()
+            ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, System.Reflection.MethodInfo.GetCurrentMethod.DeclaringType.ToString, ex.Message, "", BtMsgType.Information, True)
             MDI.StatusBar.Items("MSG").Text = "Check Your VLC File Path"
         End Try
     End Sub
