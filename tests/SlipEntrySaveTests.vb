@@ -183,4 +183,24 @@ Public Class SlipEntrySaveTests
             ZenmeVo.ModField_Label.bln_Party_IsCheck_From_Master = False
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Add with the auto delete of completed tickets (permanent delete on) removes this company's
+    ''' completed ticket and leaves another company's.
+    ''' </summary>
+    <Test>
+    Public Sub Auto_Delete_On_Add_Leaves_Other_Companies_Tickets()
+        ZenmeVo.ModVariable.blnActive_Auto_Delete_Ticket_on_First_Weight = True
+        ZenmeVo.ModVariable.blnActive_Delete_Weighment_Entry_Permanently = True
+        UsrRegister.ModVariable.RightAdd = True
+        ProgramDb.Execute("Insert Into tblSlip (Vehicle_No, GrossWt, TareWt, NetWt, GrossDate, Is_Deleted, CoCode, YearID) Values ('GJ01AD0001', 15000, 5000, 10000, '2024/01/02', 0, 1, 1)")
+        ProgramDb.Execute("Insert Into tblSlip (Vehicle_No, GrossWt, TareWt, NetWt, GrossDate, Is_Deleted, CoCode, YearID) Values ('GJ01AD0002', 16000, 5000, 11000, '2024/01/02', 0, 2, 1)")
+        Try
+            CallPrivate("btnAdd_Click", Nothing, EventArgs.Empty)
+        Finally
+            ZenmeVo.ModVariable.blnActive_Auto_Delete_Ticket_on_First_Weight = False
+        End Try
+        Assert.That(CInt(ProgramDb.Scalar("Select Count(*) From tblSlip Where Vehicle_No = 'GJ01AD0001'")), [Is].EqualTo(0))
+        Assert.That(CInt(ProgramDb.Scalar("Select Count(*) From tblSlip Where Vehicle_No = 'GJ01AD0002'")), [Is].EqualTo(1))
+    End Sub
 End Class

@@ -55,7 +55,7 @@ Partial Public Class FrmSlipEntry
             End If
             sQry = ""
         Catch ex As Exception
-
+            Call ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, UsrRegister.BtMsgType.None, True)
         End Try
     End Sub
 
@@ -137,11 +137,11 @@ Partial Public Class FrmSlipEntry
 
                     Dim dsCheck As New DataSet
 
-                    sQry = "Select * From tblSlip Where  NetWt > 0 "
+                    sQry = "Select * From tblSlip Where  NetWt > 0 And CoCode = " & CoCode
                     dsCheck = FillDataTable(sQry, "tbl", dsCheck, 3, True)
                     If dsCheck.Tables("tbl").Rows.Count > 0 Then
                         For i As Integer = 0 To dsCheck.Tables("tbl").Rows.Count - 1
-                            sQry = " Delete From  tblSlip Where Ticket_No = " & Val(dsCheck.Tables("tbl").Rows(i).Item("Ticket_No").ToString)
+                            sQry = " Delete From  tblSlip Where Ticket_No = " & Val(dsCheck.Tables("tbl").Rows(i).Item("Ticket_No").ToString) & " And CoCode = " & CoCode
                             ExicuteNoneQuery(sQry, 3, True)
 
                             If System.IO.File.Exists(dsCheck.Tables("tbl").Rows(i).Item("File_Path_1").ToString) Then System.IO.File.Delete(dsCheck.Tables("tbl").Rows(i).Item("File_Path_1").ToString)
