@@ -165,6 +165,22 @@ Public Class SystemSettingTests
     End Sub
 
     ''' <summary>
+    ''' A changed setting is saved for the company alone: another company's row of that setting keeps its
+    ''' value, and the company's own row, stored in an earlier year, takes the new one.
+    ''' </summary>
+    <Test>
+    Public Sub Setting_Is_Saved_For_The_Own_Company_Only()
+        ProgramDb.Execute(" Insert Into tblCompany_Setting (SettingName, SettingValue, CoCode, YearID) Values ('Active_Auto_Save_Entry', '0', 1, 0) ")
+        ProgramDb.Execute(" Insert Into tblCompany_Setting (SettingName, SettingValue, CoCode, YearID) Values ('Active_Auto_Save_Entry', '0', 2, 1) ")
+        Dim frm As New ZenmeVo.FrmSystemSetting
+        Click_Check(frm, "chkActive_Auto_Save_Entry", True)
+        CallPrivate(frm, "Save_Setting")
+        frm.Dispose()
+        Assert.That(ProgramDb.Scalar(" Select SettingValue From tblCompany_Setting Where SettingName = 'Active_Auto_Save_Entry' And CoCode = 1 "), [Is].EqualTo("1"))
+        Assert.That(ProgramDb.Scalar(" Select SettingValue From tblCompany_Setting Where SettingName = 'Active_Auto_Save_Entry' And CoCode = 2 "), [Is].EqualTo("0"))
+    End Sub
+
+    ''' <summary>
     ''' The print/edit/delete passwords are written only while their option is checked.
     ''' </summary>
     <Test>

@@ -32,7 +32,8 @@ Partial Public Class FrmSystemSetting
             Else
                 ' A null stored value is audited as an empty string.
                 iAudit_Old_Value = IIf(IsDBNull(DW_Setting_Data(0).Item("SettingValue")), "", DW_Setting_Data(0).Item("SettingValue"))
-                sQry = " Update tblCompany_Setting Set SettingValue = '" & Trim(SettingValue) & "' Where SettingName ='" & Replace(SettingName, "'", "''") & "' "
+                sQry = " Update tblCompany_Setting Set SettingValue = '" & Trim(SettingValue) & "' Where SettingName ='" & Replace(SettingName, "'", "''") & "' " & _
+                    " And CoCode = " & CoCode & " "
             End If
             ' The filter is cleared so the view shows every setting again for the next call.
             DW_Setting_Data.RowFilter = ""
