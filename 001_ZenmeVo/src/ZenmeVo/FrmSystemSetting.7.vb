@@ -104,6 +104,9 @@ Partial Public Class FrmSystemSetting
             btnClose.Enabled = True
 
         Catch ex As Exception
+            Pr.Visible = False
+            btnSave.Enabled = True
+            btnClose.Enabled = True
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -124,13 +127,16 @@ Partial Public Class FrmSystemSetting
                 ' Clearing the custom size here stops a stale value from being reused later.
                 txtCustome_Paper_Size.Clear()
             End If
-            ' Width comes from the first character of the size name and height from the third, so
-            ' "4X6" gives 4 and 6. The name needs a digit in both places. Otherwise CInt throws,
-            ' the empty Catch hides it with no message, and pr_paper stays visible.
-            UsrRegister.CustomPaperSize.CustomPaperSize.AddCustomPaperSizeToDefaultPrinter(SPaperSize, CInt(Mid(SPaperSize, 1, 1)), CInt(Mid(SPaperSize, 3, 1)))
+            ' Width comes from the number before the X in the size name and height from the number
+            ' after it, so "4X6" gives 4 and 6. The name needs a number in both places. Otherwise
+            ' CInt throws, and the Catch shows the message and hides pr_paper.
+            Dim sSizeParts() As String = UCase(SPaperSize).Split("X"c)
+            UsrRegister.CustomPaperSize.CustomPaperSize.AddCustomPaperSizeToDefaultPrinter(SPaperSize, CInt(sSizeParts(0)), CInt(sSizeParts(1)))
             pr_paper.Visible = False
             MsgBox("Paper Size Created.", MsgBoxStyle.Information)
         Catch ex As Exception
+            pr_paper.Visible = False
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -208,7 +214,7 @@ REM_Code:
     Private Sub btnMain_BG_Image_Path_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMain_BG_Image_Path.Click
         Try
             Dim MDIBG_Image As New OpenFileDialog()
-            MDIBG_Image.InitialDirectory = Application.StartupPath + " \Screens"
+            MDIBG_Image.InitialDirectory = Application.StartupPath + "\Screens"
             MDIBG_Image.ShowDialog()
             ' SafeFileName is empty when no file was picked, so a cancel leaves the image
             ' unchanged.
@@ -228,8 +234,7 @@ REM_Code:
     Private Sub btnSelect_Export_PDF_File_Path_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSelect_Export_PDF_File_Path.Click
         Try
             Dim sBrowse As New FolderBrowserDialog()
-            sBrowse.ShowDialog()
-            txtExport_PDF_File_Path.Text = sBrowse.SelectedPath
+            If sBrowse.ShowDialog() = DialogResult.OK Then txtExport_PDF_File_Path.Text = sBrowse.SelectedPath
             Set_ToolTip2_Value(txtExport_PDF_File_Path, "1")
             sBrowse = Nothing
         Catch ex As Exception
