@@ -51,8 +51,10 @@ Public Class FrmTest_GSM_Modem
         ' The button caption doubles as the connection state: "Connect" means the next click opens
         ' the port.
         If btnConnect.Text = "Connect" Then
-            btnConnect.Text = "Disconnect"
             Connect_Port()
+            If iPort IsNot Nothing AndAlso iPort.IsOpen = True Then
+                btnConnect.Text = "Disconnect"
+            End If
         Else
             btnConnect.Text = "Connect"
             Disconnect_Port()
@@ -382,11 +384,11 @@ Public Class FrmTest_GSM_Modem
                 Do
 
                     ' Polls every 1.2 seconds for up to 11 reads, about 13 seconds. Each poll
-                    ' replaces sResults, so only the text from the final read is parsed below.
+                    ' appends to sResults, so the text from every read is parsed below.
                     System.Threading.Thread.Sleep(1200)
 
 
-                    sResults = iPort.ReadExisting()
+                    sResults = sResults & iPort.ReadExisting()
 
 
                     If InStr(sResults, "OK", CompareMethod.Text) > 0 Then
