@@ -76,6 +76,7 @@ Partial Public Class FrmTicket_Edit_Sub
         DtpNetTime.Text = Now.ToString("HH:mm:ss")
 
         cmbParty.Text = ""
+        cmbSupplier_Name.Text = ""
 
         cmbVehicle.Text = ""
         cmbItem.Text = ""
