@@ -66,7 +66,7 @@ Public Class FrmUpdate_Resource_File
             ' If the language's file is missing, the keys are taken from the Hindi file with blank
             ' translations. An empty file is then created for that language, and Save will write
             ' to it.
-            If Not System.IO.File.Exists(sres_File) Then
+            If Not System.IO.File.Exists(sres_File) OrElse (New System.IO.FileInfo(sres_File)).Length = 0 Then
                 sres_File = Application.StartupPath & "\Resource\Resource-Hindi.resx"
                 reader = New ResXResourceReader(sres_File)
                 Dim en As IDictionaryEnumerator = reader.GetEnumerator()
@@ -136,12 +136,12 @@ Public Class FrmUpdate_Resource_File
             ' Clearing the search resets the filter, so every row is back in the grid before the
             ' loop reads GrdFld.Rows.
             txtSearchValue.Clear()
-            Dim wr As ResXResourceWriter = New ResXResourceWriter(sres_File)
+            Using wr As ResXResourceWriter = New ResXResourceWriter(sres_File)
             For ICnt As Integer = 0 To GrdFld.Rows.Count - 1
 
                 ' The blank new row (no Sr_No), empty keys and empty translations are left out.
                 ' Clearing a translation therefore drops that label from the file.
-                If GrdFld.Rows(ICnt).Cells(0).Value Is Nothing Or GrdFld.Rows(ICnt).Cells(1).Value = "" Or GrdFld.Rows(ICnt).Cells(2).Value = "" Then Continue For
+                If GrdFld.Rows(ICnt).Cells(0).Value Is Nothing Or Convert.ToString(GrdFld.Rows(ICnt).Cells(1).Value) = "" Or Convert.ToString(GrdFld.Rows(ICnt).Cells(2).Value) = "" Then Continue For
                 wr.AddResource(GrdFld.Rows(ICnt).Cells(1).Value, GrdFld.Rows(ICnt).Cells(2).Value)
             Next
             ' The whole file is rewritten from the grid, so rows deleted with Button1 are gone
@@ -149,6 +149,7 @@ Public Class FrmUpdate_Resource_File
             wr.Generate()
             MsgBox("Data Save Successfully..")
             wr.Close()
+            End Using
 
             RunApplicationEnd()
 
