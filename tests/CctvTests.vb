@@ -82,6 +82,23 @@ Public Class CctvTests
     End Sub
 
     ''' <summary>
+    ''' An IP camera logs in again when the camera library was started before (a second Start).
+    ''' </summary>
+    <Test>
+    Public Sub Ip_Camera_Logs_In_Again_Once_The_Library_Is_Started()
+        Dim oApp As New UsrRegister.clsApplicationSetting
+        oApp.INIWrite("", "WB_Cctv", "IPCamera_IP1", "127.0.0.1")
+        oApp.INIWrite("", "WB_Cctv", "IPCamera_Port1", iCamera_Port.ToString)
+        ZenmeVo.ModCCTV.bln_Active_First_Camera = True
+        Try
+            ZenmeVo.ModCCTV.Login_DVR_IP()
+            Assert.That(ZenmeVo.ModCCTV.Login_DVR_IP(), Does.Contain("IP Cam-1 Connected"))
+        Finally
+            ZenmeVo.ModCCTV.bln_Active_First_Camera = False
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The finished snapshots of the temp folder go to the image folder under the ticket's file
     ''' name, [Cam1] made [Cam n] for camera n: the names the weighment entry records.
     ''' </summary>

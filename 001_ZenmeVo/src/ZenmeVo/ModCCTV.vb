@@ -88,6 +88,7 @@ Module ModCCTV
 
                 If DeviceIP = "" Or Val(DevicePort) = 0 Or DeviceUser = "" Or DevicePwd = "" Then
                     Login_DVR = "CCTV DVR Parameter Field Should Not Blank Allow."
+                    Exit Function
                 End If
 
                 Dim DeviceInfo As clsCCTV.NET_DVR_DEVICEINFO_V30
@@ -238,7 +239,7 @@ Module ModCCTV
         Login_DVR_IP = ""
 
         Try
-            Dim iLoginInitializes_status As Boolean = False
+            Dim iLoginInitializes_status As Boolean = m_bInitSDK
 
             'Initialize the SDK
             If m_bInitSDK = False Then
@@ -278,8 +279,8 @@ Module ModCCTV
                     DevicePwd = oApplicationSetting.INIRead("", sSection_Name, "IPCamera_Pass1", "12345")
 
                     If DeviceIP = "" Or Val(DevicePort) = 0 Or DeviceUser = "" Or DevicePwd = "" Then
-                        Login_DVR_IP = "CCTV DVR Parameter Field Should Not Blank Allow."
-                    End If
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-1 Parameter Field Should Not Blank Allow. "
+                    Else
 
                     Dim DeviceInfo As clsCCTV.NET_DVR_DEVICEINFO_V30
                     DeviceInfo = New clsCCTV.NET_DVR_DEVICEINFO_V30
@@ -293,6 +294,7 @@ Module ModCCTV
                         bln_Login = True
                         bln_Login_Status = True
                     End If
+                    End If
                 End If
 
                 If bln_Active_Second_Camera = True Then
@@ -302,14 +304,14 @@ Module ModCCTV
                     DevicePwd = oApplicationSetting.INIRead("", sSection_Name, "IPCamera_Pass2", "12345")
 
                     If DeviceIP = "" Or Val(DevicePort) = 0 Or DeviceUser = "" Or DevicePwd = "" Then
-                        Login_DVR_IP = "CCTV DVR Parameter Field Should Not Blank Allow."
-                    End If
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-2 Parameter Field Should Not Blank Allow. "
+                    Else
 
                     Dim DeviceInfo As clsCCTV.NET_DVR_DEVICEINFO_V30
                     DeviceInfo = New clsCCTV.NET_DVR_DEVICEINFO_V30
                     m_lUserID_2 = clsCCTV.NET_DVR_Login_V30(DeviceIP, DevicePort, DeviceUser, DevicePwd, DeviceInfo)
                     If m_lUserID_2 = -1 Then
-                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-2, "
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-2 Login Error, "
                         ' A failed login here never clears a success from an earlier camera.
                         ' Across all four cameras, bln_Login and bln_Login_Status end True if at
                         ' least one camera connected.
@@ -322,9 +324,10 @@ Module ModCCTV
                             bln_Login_Status = False
                         End If
                     Else
-                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-2, "
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-2 Connected. "
                         bln_Login = True
                         bln_Login_Status = True
+                    End If
                     End If
                 End If
 
@@ -335,14 +338,14 @@ Module ModCCTV
                     DevicePwd = oApplicationSetting.INIRead("", sSection_Name, "IPCamera_Pass3", "12345")
 
                     If DeviceIP = "" Or Val(DevicePort) = 0 Or DeviceUser = "" Or DevicePwd = "" Then
-                        Login_DVR_IP = "CCTV DVR Parameter Field Should Not Blank Allow."
-                    End If
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-3 Parameter Field Should Not Blank Allow. "
+                    Else
 
                     Dim DeviceInfo As clsCCTV.NET_DVR_DEVICEINFO_V30
                     DeviceInfo = New clsCCTV.NET_DVR_DEVICEINFO_V30
                     m_lUserID_3 = clsCCTV.NET_DVR_Login_V30(DeviceIP, DevicePort, DeviceUser, DevicePwd, DeviceInfo)
                     If m_lUserID_3 = -1 Then
-                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-3, "
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-3 Login Error, "
                         If bln_Login = True Then
                         Else
                             bln_Login = False
@@ -352,9 +355,10 @@ Module ModCCTV
                             bln_Login_Status = False
                         End If
                     Else
-                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-3, "
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-3 Connected. "
                         bln_Login = True
                         bln_Login_Status = True
+                    End If
                     End If
                 End If
 
@@ -365,14 +369,14 @@ Module ModCCTV
                     DevicePwd = oApplicationSetting.INIRead("", sSection_Name, "IPCamera_Pass4", "12345")
 
                     If DeviceIP = "" Or Val(DevicePort) = 0 Or DeviceUser = "" Or DevicePwd = "" Then
-                        Login_DVR_IP = "CCTV DVR Parameter Field Should Not Blank Allow."
-                    End If
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-4 Parameter Field Should Not Blank Allow. "
+                    Else
 
                     Dim DeviceInfo As clsCCTV.NET_DVR_DEVICEINFO_V30
                     DeviceInfo = New clsCCTV.NET_DVR_DEVICEINFO_V30
                     m_lUserID_4 = clsCCTV.NET_DVR_Login_V30(DeviceIP, DevicePort, DeviceUser, DevicePwd, DeviceInfo)
                     If m_lUserID_4 = -1 Then
-                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-4, "
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-4 Login Error, "
                         If bln_Login = True Then
                         Else
                             bln_Login = False
@@ -382,9 +386,10 @@ Module ModCCTV
                             bln_Login_Status = False
                         End If
                     Else
-                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-4, "
+                        Login_DVR_IP = Login_DVR_IP & " / IP Cam-4 Connected. "
                         bln_Login = True
                         bln_Login_Status = True
+                    End If
                     End If
                 End If
 
@@ -658,7 +663,9 @@ Module ModCCTV
                 ' 121,731 398,731 398,418 the bounds are X 120, Y 418, width 278 and height 313.
                 ' If the bounds reach past the bitmap edge, Clone throws and the catch below shows
                 ' the message.
-                Dim bitmap3 As Bitmap = New Bitmap(bitmap2.Clone(regionPath, bitmap2.PixelFormat))
+                Dim bmpClone As Bitmap = bitmap2.Clone(regionPath, bitmap2.PixelFormat)
+                Dim bitmap3 As Bitmap = New Bitmap(bmpClone)
+                bmpClone.Dispose()
                 ' The picture box keeps bitmap3 for display, which is why it is only released here
                 ' and not disposed.
                 pic_Image.Image = bitmap3
@@ -670,7 +677,7 @@ Module ModCCTV
                 End If
                 bitmap3 = Nothing
             End Using
-            bitmap2 = Nothing
+            bitmap2.Dispose()
             regionPath = Nothing
             path.Dispose()
         Catch ex As Exception
