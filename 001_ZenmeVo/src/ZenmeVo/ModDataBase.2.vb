@@ -687,7 +687,7 @@ Partial Module ModDataBase
                     CheckField("Is_Decimal_Point", "YesNo", "tblComPort_Setup", 3)
                     CheckField("Decimal_Point_In_String", "Integer", "tblComPort_Setup", 3)
                     CheckField("Weighing_Type", "Int", "tblComPort_Setup", 3)
-                    CheckField("Is_Selected", "Int", "tblComPort_Setup", 3)
+                    CheckField("Is_Selected", "YesNo", "tblComPort_Setup", 3)
                     CheckField("Total_String_Len", "Int", "tblComPort_Setup", 3)
                     CheckField("Company_Type", "Int", "tblComPort_Setup", 3)
 
@@ -900,9 +900,9 @@ Partial Module ModDataBase
                 End If
             ElseIf clsComp.pDataBase_Type = 1 Then
                 If CheckTableName("tblField03", 3) = False Then
-                    sQry = " Create Table tblField03(Field03_Code Int, Field03_Name Text(50), " &
+                    sQry = " Create Table tblField03(Field03_Code Int, Field03_Name Text(150), " &
                        " Code_No nVarchar(30), " &
-                       " Remarks nVarchar(50), " &
+                       " Remarks nVarchar(150), " &
                        " CoCode Int, YearID Int, UserID Int, EntryDate Date, UpdateDate Date, Primary Key (Field03_Code))"
                     clsConnection.ExicuteNoneQuery(sQry, 3, True)
                 Else
@@ -1943,7 +1943,7 @@ Partial Module ModDataBase
                                             " Bardan_Qty Number, Bardan_Wt Number, " &
                                             " Price Number, Amount Number, MAC_Id Text(20), " &
                                             " SFT_L Number, SFT_B Number, SFT_H Number, SFT_LBH Number, AmountOnSFT YESNO, " &
-                                            " Supplier_Wt Number, Supplier_Wt_Diffrent Numeric, " &
+                                            " Supplier_Wt Number, Supplier_Wt_Diffrent Number, " &
                                             " GST_Inv_Status YesNo, InOut_Type_Code Int, InOut_Type Text(50), Batch_No Int, " &
                                             "Is_Batch_Finish YesNo, Is_Single_Entry YesNo, " &
                                             "Reel_No Int, Pallat_No Int, " &
@@ -2056,7 +2056,7 @@ Partial Module ModDataBase
                     CheckField("AutoManual_Gross", "NUMBER(19)", "tblSlip_History", 3)
                     CheckField("Supplier_Wt", "NUMBER(19)", "tblSlip_History", 3)
                     CheckField("Supplier_Wt_Diffrent", "NUMBER(19)", "tblSlip_History", 3)
-                    CheckField("GST_Inv_Status", "Char(19)", "tblSlip_History", 3)
+                    CheckField("GST_Inv_Status", "Char(1)", "tblSlip_History", 3)
                     CheckField("MAC_Id", "nVarchar2(20)", "tblSlip_History", 3)
                     CheckField("Price", "NUMBER(19)", "tblSlip_History", 3)
                     CheckField("Amount", "NUMBER(19)", "tblSlip_History", 3)
@@ -2067,7 +2067,7 @@ Partial Module ModDataBase
                     CheckField("Customer_Mobile_No2", "nVarchar2(10)", "tblSlip_History", 3)
                     CheckField("Customer_Mobile_No3", "nVarchar2(10)", "tblSlip_History", 3)
                     CheckField("ROW_ID", "nVarchar2(50)", "tblSlip_History", 3)
-                    CheckField("Remarks", "nVarchar2(150)", "tblSlip_History", 3)
+                    CheckField("Remarks", "nVarchar2(250)", "tblSlip_History", 3)
                     CheckField("Tolerance_Remark", "nVarchar2(250)", "tblSlip_History", 3)
 
                     CheckField("Bardan_Qty", "NUMBER(19)", "tblSlip_History", 3)
@@ -2534,7 +2534,7 @@ Partial Module ModDataBase
                 ' Access joins text with &, which treats NULL as empty. Wb_Id 'WB' with Ticket_No
                 ' 42 gives 'WB42', and a NULL Wb_Id gives '42'.
                 sRef_No = "([Wb_Id] & '' & [Ticket_No]) AS [Ref_No]"
-            ElseIf clsComp.pDataBase_Type = 2 Or clsComp.pDataBase_Type = 0 Then
+            ElseIf clsComp.pDataBase_Type = 0 Then
 
                 ' Here + joins the text after CONVERT, and the same inputs give 'WB42'. Under SQL
                 ' Server's default CONCAT_NULL_YIELDS_NULL setting, a NULL Wb_Id makes the whole
@@ -2542,6 +2542,10 @@ Partial Module ModDataBase
                 ' longest form is 2147483647 (10 digits). Wb_Id is at most 15 characters, which
                 ' fits within nvarchar(20).
                 sRef_No = "(CONVERT(nvarchar(20),[Wb_Id]) + '' + CONVERT(nvarchar(10), [Ticket_No])) AS [Ref_No]"
+            ElseIf clsComp.pDataBase_Type = 2 Then
+
+                ' Oracle joins text with ||, which treats NULL as empty, as Access does.
+                sRef_No = "(Wb_Id || TO_CHAR(Ticket_No)) AS Ref_No"
             End If
 
             Dim sColumn As String
