@@ -218,7 +218,7 @@ Partial Module ModDataBase
 
             If Not System.IO.File.Exists(pAccess_DataBase_Path) Then
                 'Copy File 
-                System.IO.File.Copy(Application.StartupPath + "\Script\Bank WeighingDB.mdb", sTmpPath + "\WeighingDB.mdb")
+                System.IO.File.Copy(Application.StartupPath + "\Script\Bank WeighingDB.mdb", pAccess_DataBase_Path)
 
                 Dim ClsNewAppSetting As New clsApplicationSetting
                 ' The flag is written only when a new file was copied, not when the database
@@ -265,6 +265,7 @@ Partial Module ModDataBase
             End If
             sQry = " Create View Slip_Transaction AS SELECT Ticket_No, Vehicle_No, Charges, GrossWt, TareWt, NetWt, GrossDate, GrossTime, TareDate, TareTime, PaymentMode, Party_Name, Item_Name, Field01_Name,  Field03_Name, Field02_Name, Pcs, Field04_Name, Field05_Name, Field06_Name FROM tblSlip "
             clsConnection.ExicuteNoneQuery(sQry, 3, True)
+            Create_View = True
 
         Catch ex As Exception
             ErrorLogWrite(MethodBase.GetCurrentMethod().Name, MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.Error, True)
