@@ -193,8 +193,11 @@ L0:
         fnum = FreeFile()
         FileOpen(fnum, FileName, OpenMode.Input)
 
-        ' LOF gives the file length, so the whole script is read in one call.
-        TextLine = InputString(fnum, LOF(fnum))
+        ' The script is read line by line until the end of the file.
+        TextLine = ""
+        Do While Not EOF(fnum)
+            TextLine = TextLine & LineInput(fnum) & vbCrLf
+        Loop
         FileClose(fnum)
         ' Splits into batches on the text GO, because a batch separator cannot be sent inside a
         ' command. Split compares case-sensitively and matches GO anywhere in the text, so scripts
@@ -285,7 +288,7 @@ L0:
 
                 ' Unquoted Oracle identifiers are stored in upper case, so both names are
                 ' upper-cased before the lookup and the ALTER.
-                strGetQuery = " SELECT  count(*) FROM ALL_TAB_COLUMNS " & _
+                strGetQuery = " SELECT  count(*) FROM USER_TAB_COLUMNS " & _
                            " WHERE   TABLE_NAME = '" & UCase(TableName.Trim).Replace("'", "''") & "' " & _
                               " AND COLUMN_NAME = '" & UCase(FldName.Trim).Replace("'", "''") & "' "
 
