@@ -246,6 +246,52 @@ Public Class PrintingTests
         ZenmeVo.ModDraft_Printing.Print_DosBase(iTicket, "None")
         Assert.That(Draft_Jobs(lstBefore).Count, [Is].EqualTo(iJobs))
     End Sub
+
+    ''' <summary>The draft job printed with the Dos_* settings given ("Name=Value|Name=Value") and
+    ''' the field sHidden_Field hidden; the print reads its settings again for this job and once more
+    ''' after they are taken back.</summary>
+    <TestCase("Dos_Net_Wt_Caption=Net Weight In Kg", "", "Net Weight I: ")>
+    <TestCase("Dos_Print_Footer=1|Dos_Footer_Text=Thank You {Visit Again}", "", "     Thank You {Visit Again}")>
+    <TestCase("Dos_Column_Value_width=8", "", "Vehicle_No  : MH12AB12")>
+    <TestCase("Dos_Slip_Column=2", "Item_Name", "Vehicle_No  : MH12AB1234")>
+    Public Sub Draft_Job_Prints_Each_Field_With_These_Settings(ByVal sSettings As String, ByVal sHidden_Field As String, ByVal sExpected As String)
+        Dim fDs_Print As FieldInfo = GetType(ZenmeVo.ModDraft_Printing).GetField("Ds_Print", BindingFlags.Static Or BindingFlags.NonPublic)
+        Try
+            For Each sSetting As String In sSettings.Split("|"c)
+                Dim Cmd As New SqlClient.SqlCommand(" Delete From tblCompany_Setting Where SettingName = @Name ; " &
+                    " Insert Into tblCompany_Setting (SettingName, SettingValue, SettingType, CoCode) Values (@Name, @Value, 2, @CoCode) ")
+                Cmd.Parameters.AddWithValue("@Name", sSetting.Split("="c)(0))
+                Cmd.Parameters.AddWithValue("@Value", sSetting.Split("="c)(1))
+                Cmd.Parameters.AddWithValue("@CoCode", UsrRegister.ModVariable.CoCode)
+                UsrRegister.clsConnection.Excute_SP(Cmd, 3, True)
+            Next
+            Set_Field_Visible(sHidden_Field, 0)
+            ZenmeVo.ModFunction.FillDsGlobalMaster()
+            fDs_Print.SetValue(Nothing, Nothing)
+            Dim lstBefore As List(Of String) = Spool_Files()
+            ZenmeVo.ModDraft_Printing.Print_DosBase(iTicket, "None")
+            Dim lstJobs As List(Of String) = Draft_Jobs(lstBefore)
+            Assert.That(lstJobs.Count, [Is].EqualTo(1))
+            Assert.That(lstJobs(0), [Does].Contain(sExpected))
+            Assert.That(lstJobs(0), [Does].Contain("15440"))
+        Finally
+            For Each sSetting As String In sSettings.Split("|"c)
+                Dim Cmd As New SqlClient.SqlCommand(" Delete From tblCompany_Setting Where SettingName = @Name ")
+                Cmd.Parameters.AddWithValue("@Name", sSetting.Split("="c)(0))
+                UsrRegister.clsConnection.Excute_SP(Cmd, 3, True)
+            Next
+            Set_Field_Visible(sHidden_Field, 1)
+            ZenmeVo.ModFunction.FillDsGlobalMaster()
+            fDs_Print.SetValue(Nothing, Nothing)
+        End Try
+    End Sub
+
+    Private Shared Sub Set_Field_Visible(ByVal sField_Name As String, ByVal iVisible As Integer)
+        Dim Cmd As New SqlClient.SqlCommand(" Update tblField_Setting Set IsVisible = @IsVisible Where Field_Name = @Field_Name ")
+        Cmd.Parameters.AddWithValue("@IsVisible", iVisible)
+        Cmd.Parameters.AddWithValue("@Field_Name", sField_Name)
+        UsrRegister.clsConnection.Excute_SP(Cmd, 3, True)
+    End Sub
 #End Region
 
 #Region "J11 Crystal print"

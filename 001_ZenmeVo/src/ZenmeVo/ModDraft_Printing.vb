@@ -20,8 +20,8 @@ Public Module ModDraft_Printing
             End If
             File_Stream = Nothing
             ' Ds_Print is set only here, and Print_DosBase calls this only while Ds_Print is
-            ' Nothing. So the field list and all Dos_* settings are read once per process, and
-            ' later changes are not picked up.
+            ' Nothing. So after a successful load the field list and all Dos_* settings are not
+            ' read again, and later changes are not picked up.
             Ds_Print = Nothing
             Ds_Print = New DataSet
             Dim sQry As Object
@@ -75,6 +75,8 @@ Public Module ModDraft_Printing
             objDos_Print.Net_Weight_Caption = GetSettingValues("Dos_Net_Wt_Caption", "Net Wteight")
 
         Catch ex As Exception
+            Ds_Print = Nothing
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, "", ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
     End Sub
 
@@ -193,11 +195,8 @@ Public Module ModDraft_Printing
                             For i As Integer = 0 To Ds_Print.Tables("tblFld").Rows.Count - 1
                                 sHeader = ""
                                 sHeader = Ds_Print.Tables("tblFld").Rows(i).Item("Field_Name")
-                                ' The field name is cut to the value width, not the header width,
-                                ' before it is compared. If Dos_Column_Value_width is set shorter
-                                ' than a name such as "Supplier_Name" (13), that field no longer
-                                ' matches and is skipped.
-                                sHeader = Mid(Ds_Print.Tables("tblFld").Rows(i).Item("Field_Name"), 1, iColumn_Value_Width)
+                                ' The whole field name is compared, whatever the column widths.
+                                sHeader = Ds_Print.Tables("tblFld").Rows(i).Item("Field_Name").ToString()
 
                                 If sHeader = "Party_Name" Then
                                     If bln_Party_IsVisible Then
@@ -394,6 +393,8 @@ Public Module ModDraft_Printing
                                     sBody = ""
                                 End If
                             Next
+                            If sBody <> "" Then Call sw.WriteLine(sBody)
+                            sBody = ""
                         End If
                         ' The Charges row is always written on its own line at the left margin,
                         ' whatever the column setting.
@@ -406,6 +407,7 @@ Public Module ModDraft_Printing
                                 StrCharge = "Charges"
                             End If
 
+                            StrCharge = Mid(StrCharge, 1, iColumn_Header_Width)
                             sBody = sLeft_Space & StrCharge & Space(iColumn_Header_Width - Len(StrCharge)) & ": " & Get_String_Len(Ds_Draft.Tables("tbl").Rows(0).Item("Charges").ToString(), iColumn_Value_Width)
                             sw.WriteLine(sBody)
                         End If
@@ -461,6 +463,7 @@ Public Module ModDraft_Printing
                                 Dim sStr As String = ModLanguage.get_ResourceString(sNetWt, True)
                                 If sStr <> "" Then sNetWt = sStr
                             End If
+                            sNetWt = Mid(sNetWt, 1, iColumn_Header_Width)
                             ' The outer If has already checked Print_Net_Wt, so the IIf always
                             ' takes its first branch here.
                             sNetWt = IIf(objDos_Print.Print_Net_Wt = True, sNetWt & Space((iColumn_Header_Width - Len(sNetWt))) & ": " & Chr(27) & "W" & Chr(1) & AlignRight((Val(Ds_Draft.Tables("tbl").Rows(0).Item("NetWt").ToString())), iWt_Char) & Chr(27) & "W" & Chr(0) & " Kg." & "", "")
@@ -470,7 +473,7 @@ Public Module ModDraft_Printing
                         End If
                         ' Price and Amount share one line, with Amount after the middle gap when
                         ' Price is present. Nothing is written when both are off.
-                        If blnActive_Bardan_Weight_Deduction_Facility Then
+                        If blnActive_Price_And_Amount_Facility Then
                             sBody = ""
                             If objDos_Print.Print_Price Then
                                 Dim sPrice As String
@@ -497,8 +500,8 @@ Public Module ModDraft_Printing
                             If sBody <> "" Then Call sw.WriteLine(sLeft_Space & sBody)
                         End If
                         ' The deduction and final-weight row follows the same pattern, gated by
-                        ' blnActive_Price_And_Amount_Facility.
-                        If blnActive_Price_And_Amount_Facility Then
+                        ' blnActive_Bardan_Weight_Deduction_Facility.
+                        If blnActive_Bardan_Weight_Deduction_Facility Then
                             sBody = ""
                             If objDos_Print.Print_Deduction Then
                                 Dim sDeductWtText As String
@@ -554,7 +557,7 @@ Public Module ModDraft_Printing
                             Call sw.WriteLine(sBody)
                         End If
                         If objDos_Print.Print_Footer Then
-                            sw.WriteLine((sLeft_Space & objDos_Print.Print_Footer_Text), (iTotal_Space - Len(sRight_Space)))
+                            sw.WriteLine(sLeft_Space & objDos_Print.Print_Footer_Text)
                         End If
                         ' Blank lines feed the slip past the tear edge. The number comes from
                         ' Dos_Bottom_space, 10 by default.
@@ -652,6 +655,7 @@ Copy:
                     GoTo Copy
                 Next
             End If
+            Print_DosBase = True
         Catch ex As Exception
             ' Any failure in layout, file access or printing stops the whole print and is logged
             ' under this method's name.
