@@ -190,7 +190,7 @@ Module ModFrx_Printing
                     End If
 
                     ''Report Defign or Preview Mode
-                    Dim objReport As New Report()
+                    Using objReport As New Report()
 
                     objReport.Load(ReportPath & sPrint_Report_Name)
 
@@ -414,7 +414,7 @@ Module ModFrx_Printing
                         End If
                     End If
 
-                    objReport.Dispose()
+                    End Using
 
                     ' True means the report was loaded and handled, not that any page was printed.
                     Frx_Report_Designer_Preview = True
@@ -496,7 +496,7 @@ Module ModFrx_Printing
                     End If
 
                     ''Report Defign or Preview Mode
-                    Dim objReport As New Report()
+                    Using objReport As New Report()
 
                     ' Neither the .frx extension nor the file's existence is checked here. A load
                     ' failure is logged through the Catch.
@@ -553,7 +553,7 @@ Module ModFrx_Printing
                     ' Weighment_No from the first row is part of the file name, so each weighment
                     ' keeps its own PDF.
                     objReport.Export(Exp, sExport_PDF_File_Path & "\" & pTicket_No & "_" & Cn_.Tables(0).Rows(0).Item("Weighment_No").ToString & ".pdf")
-                    objReport.Dispose()
+                    End Using
                     Export_Reports_Frx_To_PDF = True
 
                     'Code Clear
