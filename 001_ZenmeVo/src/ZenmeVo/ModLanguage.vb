@@ -39,6 +39,7 @@ Module ModLanguage
         ElseIf iLanguage_Type = 3 Then
             sRes_File = Application.StartupPath & "\Resource\Resource-Gujarati.resx"
         ElseIf iLanguage_Type = 0 Then
+            sRes_File = ""
         End If
 
         ' Type 0 sets no file here, and a missing resource file leaves every caption untranslated.
