@@ -369,16 +369,21 @@ Module ModModbus
                 Return readValues
             End If
 
-            ' The array is recreated as all zeros, and read errors are swallowed. A failed read
-            ' therefore looks like registers holding zero.
+            ' The array is recreated as all zeros. A failed read sets sModBus_Instruction_MSG and
+            ' leaves rValues as Nothing.
             ReDim rValues(System.Convert.ToUInt16(sVPS_No_Of_Address) - 1)
             Dim numValues As UInt16 = System.Convert.ToUInt16(sVPS_No_Of_Address)
 
 
             Try
                 'Update Current Register Variable
-                pMb.SendFc3(System.Convert.ToByte(sVPS_Slave_ID), iVPS_Address_Start, numValues, rValues)
+                If Not pMb.SendFc3(System.Convert.ToByte(sVPS_Slave_ID), iVPS_Address_Start, numValues, rValues) Then
+                    sModBus_Instruction_MSG = "Error in read function: " & pMb.modbusStatus
+                    rValues = Nothing
+                End If
             Catch Excpt As Exception
+                sModBus_Instruction_MSG = "Error in read function: " & Excpt.Message
+                rValues = Nothing
             End Try
 
 
