@@ -78,7 +78,7 @@ Module ModUDF
                     If strSplit_S(0).Trim = "" Then Continue For
 
                     sOldValue = ""
-                    dvUDF.RowFilter = " UDF_Name = '" & strSplit_S(0) & "'"
+                    dvUDF.RowFilter = " UDF_Name = '" & strSplit_S(0).Replace("'", "''") & "'"
                     If dvUDF.Count > 0 Then sOldValue = dvUDF.Item(0)("UDF_Value").ToString
                     dvUDF.RowFilter = ""
 
@@ -140,7 +140,7 @@ Module ModUDF
                     If strSplit_S(0).Trim = "" Then Continue For
 
                     Dim sValue As String = ""
-                    dvUDF.RowFilter = " UDF_Name = '" & strSplit_S(0) & "'"
+                    dvUDF.RowFilter = " UDF_Name = '" & strSplit_S(0).Replace("'", "''") & "'"
                     ' A control whose name has no row gets an empty value, which clears a numeric
                     ' box.
                     If dvUDF.Count > 0 Then sValue = dvUDF.Item(0)("UDF_Value").ToString
@@ -200,7 +200,7 @@ Module ModUDF
                     Continue For
                 End If
                 If sFormula1.ToString.IndexOf("[" & ctrl.Tag.Trim & "]") >= 0 Then
-                    sFormula1 = sFormula1.Replace("[" & ctrl.Tag & "]", Val(ctrl.Text))
+                    sFormula1 = sFormula1.Replace("[" & ctrl.Tag.Trim & "]", Val(ctrl.Text))
                 End If
             Next
 
@@ -210,11 +210,11 @@ Module ModUDF
                 If sFormula1.ToString.IndexOf("[" & strSplit_S(0).Trim & "]") >= 0 Then
                     ' An empty field uses its Default_Value instead.
                     If cFlx.Text = "" Then
-                        DwUDF.RowFilter = " UDF_Name = '" & strSplit_S(0).Trim & "' "
+                        DwUDF.RowFilter = " UDF_Name = '" & strSplit_S(0).Trim.Replace("'", "''") & "' "
                         If DwUDF.Count > 0 Then sFormula1 = sFormula1.Replace("[" & strSplit_S(0).Trim & "]", DwUDF.Item(0)("Default_Value").ToString)
                         DwUDF.RowFilter = ""
                     Else
-                        sFormula1 = sFormula1.Replace("[" & strSplit_S(0).Trim & "]", cFlx.Text)
+                        sFormula1 = sFormula1.Replace("[" & strSplit_S(0).Trim & "]", CStr(If(TypeOf cFlx Is CheckBox, IIf(DirectCast(cFlx, CheckBox).Checked, TrueValue, FalseValue), cFlx.Text)))
                     End If
                 End If
             Next
