@@ -16,7 +16,7 @@ Module ModVariable
     ''' day-first, so text in one format cannot be read with the other.
     ''' </summary>
     Public DateFormatStore As String = "yyyy/MM/dd"
-    Public DateTimeFormat As String = "hh:mm:ss"
+    Public DateTimeFormat As String = "HH:mm:ss"
     ''' <summary>
     ''' Strings with no initializer start as Nothing, not empty, until they are loaded.
     ''' </summary>
