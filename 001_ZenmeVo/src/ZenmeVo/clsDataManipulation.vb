@@ -14,6 +14,7 @@ Public Class clsDataManipulation
                     If clsConnection.ExicuteNoneQuery(sQry, obj.FormConectionType, True) Then
                         obj.ClearControll(Frm)
                         MsgBox("Data Saved")
+                        Is_done = True
                     End If
 
                 ElseIf clsComp.pDataBase_Type = 1 Then
@@ -21,9 +22,9 @@ Public Class clsDataManipulation
                     If clsConnection.ExicuteNoneQuery_Access(sQry, obj.FormConectionType, True) Then
                         obj.ClearControll(Frm)
                         MsgBox("Data Saved")
+                        Is_done = True
                     End If
                 End If
-                Is_done = True
 
                 obj.FillNaviGator()
             End If
@@ -59,14 +60,15 @@ Public Class clsDataManipulation
 
                     If clsConnection.ExicuteNoneQuery(sQry, obj.FormConectionType, True) Then
                         MsgBox("Data Updated")
+                        Is_update = True
                     End If
 
                 ElseIf clsComp.pDataBase_Type = 1 Then
                     If clsConnection.ExicuteNoneQuery_Access(sQry, obj.FormConectionType, True) Then
                         MsgBox("Data Updated")
+                        Is_update = True
                     End If
                 End If
-                Is_update = True
 
                 obj.FillNaviGator()
             End If
