@@ -148,6 +148,7 @@ Public Class clsLED_Dislay
             ' Unread input is dropped, and sData goes out as is, with no framing.
             com1.DiscardInBuffer()
             com1.Write(sData)
+            Write_Data = True
         Catch ex As Exception
         End Try
     End Function
