@@ -22,12 +22,12 @@ Public Class clsNipo_Excel_Export
                 Next
             End If
 
-            Dim objWorkBook As NPOI.SS.UserModel.IWorkbook = New NPOI.XSSF.UserModel.XSSFWorkbook()
+            Dim objWorkBook As NPOI.SS.UserModel.IWorkbook = If(xlsx, CType(New NPOI.XSSF.UserModel.XSSFWorkbook(), NPOI.SS.UserModel.IWorkbook), New NPOI.HSSF.UserModel.HSSFWorkbook())
             Dim objSheet As NPOI.SS.UserModel.ISheet = objWorkBook.CreateSheet("Sheet1")
 
-            ' The row index is a Short, so header, title, data and total rows together must stay
-            ' within 32,767.
-            Dim r As Short = 0
+            ' The row index is an Integer, so header, title, data and total rows together are not
+            ' limited to 32,767.
+            Dim r As Integer = 0
             Dim c As Integer = 0
             ' With the header, the company name and filter take rows 0 and 1, and column titles
             ' start at row 2; without it they start at row 0.
