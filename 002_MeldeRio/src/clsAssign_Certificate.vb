@@ -79,6 +79,7 @@ Public Class clsAssign_Certificate
             If Not CryptUIWizDigitalSign(CRYPTUI_WIZ_NO_UI, IntPtr.Zero, Nothing, wizInfo, pSignContext) Then
                 Throw New Win32Exception(Marshal.GetLastWin32Error(), "CryptUIWizDigitalSign")
             End If
+            GC.KeepAlive(x)
             wizContext = Marshal.PtrToStructure(pSignContext, GetType(CRYPTUI_WIZ_DIGITAL_SIGN_CONTEXT))
             Dim bytes(wizContext.cbBlob) As Byte
             Marshal.Copy(wizContext.pbBlob, bytes, 0, wizContext.cbBlob)
