@@ -4,6 +4,8 @@ Imports System.IO
 
 Public Module ModErrorHand
 
+    Private bLogWriteFailing As Boolean = False
+
     Public Function ErrorLogWrite(ByVal sCallingProcedureName As String, Optional ByVal sFormName As String = "", Optional ByVal sCustomMsg As String = "", Optional ByVal sErrorSorce As String = "", Optional ErrorType As BtMsgType = BtMsgType.BtError, Optional RaiseError As Boolean = True) As Boolean
         Try
 
@@ -49,7 +51,14 @@ Public Module ModErrorHand
         Catch ex As Exception
             ' A failure to write the log is itself logged through ErrorLogWrite, under this
             ' method's name and the module type, and shows a critical message box.
-            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError)
+            If Not bLogWriteFailing Then
+                bLogWriteFailing = True
+                Try
+                    ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, ex.Source, BtMsgType.BtError)
+                Finally
+                    bLogWriteFailing = False
+                End Try
+            End If
         End Try
 
     End Function
@@ -57,9 +66,9 @@ Public Module ModErrorHand
     Public Function ErrorLogWrite_Web(ByVal sCallingProcedureName As String, Optional ByVal sFormName As String = "", Optional ByVal sCustomMsg As String = "", Optional ByVal sErrorSorce As String = "", Optional ErrorType As BtMsgType = BtMsgType.BtError, Optional RaiseError As Boolean = True) As Boolean
         Try
 
-            ' Year, month and day are joined with no padding or separator, giving one web report
+            ' Year, month and day are joined zero-padded with no separator, giving one web report
             ' file per day.
-            Dim LogPth As String = Application.StartupPath & "\ErrorLog\Web_Rep_Log-" & VB.Now.Year & VB.Now.Month & VB.Now.Day & ".txt"
+            Dim LogPth As String = Application.StartupPath & "\ErrorLog\Web_Rep_Log-" & Format(VB.Now, "yyyyMMdd") & ".txt"
             If Not File.Exists(LogPth) Then
 
                 If Not Directory.Exists(Application.StartupPath & "\ErrorLog") Then Directory.CreateDirectory(Application.StartupPath & "\ErrorLog")
