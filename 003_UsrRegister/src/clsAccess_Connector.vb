@@ -45,6 +45,7 @@ Friend Class clsAccess_Connector
          Access_Cmd = New OleDbCommand(sStr, Access_Con)
          Access_Adp = New OleDbDataAdapter(Access_Cmd)
 
+         If Ds Is Nothing Then Ds = New DataSet
          If TblNm = "" Then
             Access_Adp.Fill(Ds)
          Else
@@ -95,7 +96,9 @@ retryInPara:
                      ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, False)
                      GoTo retryInPara
                   Else
+                     Access_Tran.Rollback()
                      ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
+                     GoTo Bye
                   End If
                End Try
             Next
@@ -113,16 +116,19 @@ retryInPara2:
                   ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, False)
                   GoTo retryInPara2
                Else
+                  Access_Tran.Rollback()
                   ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
+                  GoTo Bye
                End If
             End Try
          End If
          Access_Tran.Commit()
          Access_Con.Close()
          ExicuteNoneQuery = True
+Bye:
       Catch ex As Exception
          ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
-         Access_Tran.Rollback()
+         If Access_Tran IsNot Nothing Then Access_Tran.Rollback()
       Finally
          Access_Cmd = Nothing
          Access_Tran = Nothing
@@ -213,11 +219,13 @@ retryInPara:
                   GoTo retryInPara
                Else
                   ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
+                  GoTo Bye
                End If
             End Try
          Next
          Access_Con.Close()
          ExicuteNoneQueryWithoutTransection = True
+Bye:
       Catch ex As Exception
          ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
       Finally
@@ -247,7 +255,7 @@ retryInPara:
          RecordExist = iRetVal
       Catch ex As Exception
          ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
-         Access_Tran.Rollback()
+         If Access_Tran IsNot Nothing Then Access_Tran.Rollback()
          RecordExist = -1
       Finally
          Access_Cmd = Nothing
@@ -267,7 +275,7 @@ retryInPara:
          Access_Cmd = New OleDbCommand(sStr, Access_Con)
          Access_Cmd.CommandType = CommandType.Text
          Access_Con.Open()
-         DR = Access_Cmd.ExecuteReader
+         DR = Access_Cmd.ExecuteReader(CommandBehavior.CloseConnection)
       Catch ex As Exception
          ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
       Finally
@@ -293,7 +301,7 @@ retryInPara:
       Catch ex As Exception
          ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
       Finally
-
+         If Access_Con.State = ConnectionState.Open Then Access_Con.Close()
       End Try
 
       Return iReturnVal
