@@ -126,7 +126,7 @@ Public Class clsApplicationSetting
 
     Public Function INIRead_DEV(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, ByVal DefaultValue As String) As String
 
-        If INIPath = "" Then INIPath = Setting_Folder_Path & "\" & Setting_File_Path_Dev
+        If INIPath = "" Then INIPath = Setting_Folder_Path_Dev & "\" & Setting_File_Path_Dev
 
         Dim Cnt As Int32 : Dim Buf As String = Space(1024)
         Cnt = GetPrivateProfileString(SectionName, KeyName, DefaultValue, Buf, Buf.Length, INIPath)
@@ -141,7 +141,7 @@ Public Class clsApplicationSetting
 
     Public Sub INIWrite_DEV(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, ByVal TheValue As String)
 
-        If INIPath = "" Then INIPath = Setting_Folder_Path & "\" & Setting_File_Path_Dev
+        If INIPath = "" Then INIPath = Setting_Folder_Path_Dev & "\" & Setting_File_Path_Dev
 
         WritePrivateProfileString(SectionName, KeyName, TheValue, INIPath)
 
