@@ -301,7 +301,7 @@ Public Class clsBarrier
             bt(4) = 4
             Send_Data_Byte(bt)
             Erase bt
-            Close_BGI_Barrier = False
+            Close_BGI_Barrier = True
 
 
         Catch ex As Exception
