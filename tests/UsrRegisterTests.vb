@@ -261,6 +261,24 @@ Public Class UsrRegisterTests
         Assert.That(clsConnection.RecordExist("Select Count(*) From tblSlip", 3, False), [Is].EqualTo(-1))
         Assert.That(clsConnection.FillDataSet("Select * From tblSlip", 3, False).Tables.Count, [Is].EqualTo(0))
     End Sub
+
+    <Test>
+    Public Sub Code_To_Name_Gives_The_Default_For_A_Null_Value()
+        ' As the slip entry reads a vehicle's tare weight, which may be empty.
+        Dim sPort As String = If(Environment.GetEnvironmentVariable("WB_SQL_PORT"), "14330")
+        Dim sDb As String = "UsrRegister_Test_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        ModVariable.pDataBase_Type = clsConnection.DataBase_Type.SQL_Server
+        clsConnection.ConStrMaster = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=master;User ID=sa;Password=x"
+        clsConnection.ConStrComp = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=" & sDb & ";User ID=sa;Password=x"
+        Assert.That(clsConnection.ExicuteNoneQuery("Create Database " & sDb, 1, False), [Is].True, "SQL Server stand-in not reachable")
+        Try
+            Assert.That(clsConnection.ExicuteNoneQuery("Create Table tblVehicle (Vehicle_No nvarchar(50), TareWeight float)", 3, False), [Is].True)
+            Assert.That(clsConnection.ExicuteNoneQuery("Insert Into tblVehicle (Vehicle_No, TareWeight) Values ('GJ01', NULL)", 3, False), [Is].True)
+            Assert.That(clsConnection.GetCode2Name("Select TareWeight From tblVehicle Where Vehicle_No = 'GJ01'", 3, "0", False), [Is].EqualTo("0"))
+        Finally
+            clsConnection.ExicuteNoneQuery("Drop Database " & sDb, 1, False)
+        End Try
+    End Sub
 #End Region
 
     ''' <summary>

@@ -235,7 +235,7 @@ Public Class clsConnection
 
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, True)
-            Icnt = -1
+            nRes = -1
         Finally
         End Try
         Return nRes
@@ -554,13 +554,13 @@ Public Class clsConnection
             If Add_None Then
                 dtr2 = Ds.Tables(0).NewRow
                 dtr2(pDisplayMem) = "None"
-                dtr2(pDisplayMem) = None_All.None
+                dtr2(pValueMem) = None_All.None
                 Ds.Tables(0).Rows.Add(dtr2)
             End If
             If Add_ALL Then
                 dtr2 = Ds.Tables(0).NewRow
                 dtr2(pDisplayMem) = "ALL"
-                dtr2(pDisplayMem) = None_All.ALL
+                dtr2(pValueMem) = None_All.ALL
                 Ds.Tables(0).Rows.Add(dtr2)
             End If
             dtr2 = Nothing
@@ -594,7 +594,7 @@ Public Class clsConnection
             With dsTmp
                 If Ds.Tables(0).Rows.Count > 0 Then
                     For i As Integer = 0 To Ds.Tables(0).Rows.Count - 1
-                        If String.IsNullOrEmpty(Ds.Tables(0).Rows(i).Item(0)) = False Then
+                        If String.IsNullOrEmpty(Ds.Tables(0).Rows(i).Item(0).ToString) = False Then
                             .Add(New StructureCombo(Ds.Tables(0).Rows(i).Item(0).ToString, Val(Ds.Tables(0).Rows(i).Item(1))))
                         End If
                     Next
@@ -706,7 +706,7 @@ Public Class clsConnection
             TmpDs = New DataSet
             TmpDs = FillDataTable(sQueryString, "tbl", TmpDs, ConType, True)
             If TmpDs.Tables(0).Rows.Count > 0 Then
-                sTemp = IIf(IsDBNull(TmpDs.Tables(0).Rows(0)(0).ToString) = True, 0, TmpDs.Tables(0).Rows(0)(0).ToString)
+                sTemp = IIf(IsDBNull(TmpDs.Tables(0).Rows(0)(0)) = True, sDefaultValue, TmpDs.Tables(0).Rows(0)(0).ToString)
             End If
             TmpDs = Nothing
         Catch ex As Exception
@@ -985,7 +985,9 @@ ExitHere:
 
             Dim m1, m2, m3 As String, i11 As Integer
             Dim ds1 As New DataSet
-            ds1.ReadXml(XmlReader.Create(sDir, New XmlReaderSettings))
+            Using xReader As XmlReader = XmlReader.Create(sDir, New XmlReaderSettings)
+                ds1.ReadXml(xReader)
+            End Using
             Dim sStr As String = ""
             For i11 = 0 To ds1.Tables(0).Rows.Count - 1
                 m1 = "" : m2 = "" : m3 = ""
@@ -996,7 +998,7 @@ ExitHere:
                 sStr = sStr & "     ;       Insert Into tblCompany_Setting ( SettingName, SettingValue, SettingType, CoCode, YearID, UserID, EntryDate) Values ('" & Replace(m1, "'", "''") & "', '" & Replace(m2, "'", "''") & "', " & m3 & ", " & CoCode & ", " & YearID & ", " & UserID & ", " & CDateSt & Format(Now.Date, sFormat_dd_MM_yyyy_New) & CDateEn & " ) "
             Next i11
             If sStr <> "" Then
-                ExicuteNoneQuery(" Delete From tblCompany_Setting ")
+                sStr = " Delete From tblCompany_Setting " & sStr
                 If pDataBase_Type = DataBase_Type.SQL_Server Then
                     If ExicuteNoneQuery(sStr) = True Then
                         blnResult = True
