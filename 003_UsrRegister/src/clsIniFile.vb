@@ -197,9 +197,10 @@ Public Class clsIniFile
             If Not Node Is Nothing Then
                 Node.InnerText = sNewValues
             Else
-                ' When the node is missing, a message is shown, but the file is still saved
-                ' unchanged and the function returns True.
+                ' When the node is missing, a message is shown, the file is not saved
+                ' and the function returns False.
                 MsgBox("Couldn't find Bob.", vbOKOnly, sMSG_Title)
+                Exit Function
             End If
             xmlDoc.Save(sPath)
             IniUpdate = True
