@@ -75,6 +75,9 @@ Class clsOracel_Connector
             End If
             Cmd = New System.Data.OracleClient.OracleCommand(sStr, Con)
             Adp = New System.Data.OracleClient.OracleDataAdapter(Cmd)
+            If Ds Is Nothing Then
+                Ds = New DataSet
+            End If
             If TblNm = "" Then
                 Adp.Fill(Ds)
             Else
@@ -308,10 +311,12 @@ Class clsOracel_Connector
             Cmd = New System.Data.OracleClient.OracleCommand(sStr, Con)
             Cmd.CommandType = CommandType.Text
             Con.Open()
-            ExecuteReader = Cmd.ExecuteReader
+            ExecuteReader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Catch ex As Exception
             ErrorLogWrite(Reflection.MethodBase.GetCurrentMethod().Name, Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
-
+            If Con IsNot Nothing AndAlso Con.State = ConnectionState.Open Then
+                Con.Close()
+            End If
         Finally
         End Try
     End Function
