@@ -272,9 +272,9 @@ Friend Class clsSQL_Connector_Web
             Cmd = New SqlCommand(sStr, Con)
             Cmd.CommandType = CommandType.Text
             Con.Open()
-            ' The connection stays open for the returned reader. No CommandBehavior is given, so
-            ' closing the reader does not close the connection. Nothing is returned on failure.
-            ExecuteReader = Cmd.ExecuteReader
+            ' The connection stays open for the returned reader. CommandBehavior.CloseConnection is
+            ' given, so closing the reader closes the connection. Nothing is returned on failure.
+            ExecuteReader = Cmd.ExecuteReader(CommandBehavior.CloseConnection)
 
         Catch ex As Exception
             ErrorLogWrite_Web(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
