@@ -281,6 +281,29 @@ Public Class UsrRegisterTests
     End Sub
 #End Region
 
+#Region "User rights"
+    <Test>
+    Public Sub A_Right_Left_Empty_Is_No_Right_On_That_Screen()
+        ' User 7 has every right on screen 201; on screen 202 only View, Add left empty.
+        Dim t As New DataTable("tbl")
+        For Each s As String In {"UsrRightUsrCode", "FormKey", "RightAdd", "RightEdit", "RightDelete", "RightView"}
+            t.Columns.Add(s, If(s.StartsWith("Right"), GetType(Boolean), GetType(Integer)))
+        Next
+        t.Rows.Add(7, 201, True, True, True, True)
+        t.Rows.Add(7, 202, DBNull.Value, False, False, True)
+        ModVariable.iUserType = 1
+        ModVariable.UserID = 7
+        Dim usr As New clsUser With {.pDsUserRight = New DataView(t)}
+        Closing_Boxes(Function()
+                          usr.GetUserRight(201)
+                          usr.GetUserRight(202)
+                          Return True
+                      End Function)
+        Assert.That({ModVariable.RightAdd, ModVariable.RightEdit, ModVariable.RightDelete, ModVariable.RightView}, [Is].EqualTo({False, False, False, True}))
+        Assert.That(iMsgBoxes, [Is].EqualTo(0))
+    End Sub
+#End Region
+
     ''' <summary>
     ''' Runs f while a timer on this thread closes (and counts) any message box or prompt it opens.
     ''' </summary>

@@ -23,6 +23,8 @@ Public Class clsUser
             pDsUserRight = Dw
 
         Catch ex As Exception
+            pDsUserRight = Nothing
+            MsgBox(ex.Message, vbOKOnly, sMSG_Title)
         End Try
     End Sub
 
@@ -39,18 +41,17 @@ Public Class clsUser
                 RightView = True
             Else
                 ' If Fill_User_Right_Data_Set has not run, this is Nothing, so the access throws
-                ' and the rights keep their previous values.
+                ' and no rights are granted.
                 With CType(pDsUserRight, DataView)
                     .RowFilter = "UsrRightUsrCode = " & UserID & " And FormKey = " & iFormKey
                     ' Only the first matching row is used. No matching row means no rights on this
                     ' screen.
                     If .Count <> 0 Then
-                        ' A DBNull here makes CBool throw, leaving the remaining rights at their
-                        ' previous values.
-                        RightAdd = CBool(.Item(0).Item("RightAdd"))
-                        RightEdit = CBool(.Item(0).Item("RightEdit"))
-                        RightDelete = CBool(.Item(0).Item("RightDelete"))
-                        RightView = CBool(.Item(0).Item("RightView"))
+                        ' A DBNull right counts as no right.
+                        RightAdd = Not IsDBNull(.Item(0).Item("RightAdd")) AndAlso CBool(.Item(0).Item("RightAdd"))
+                        RightEdit = Not IsDBNull(.Item(0).Item("RightEdit")) AndAlso CBool(.Item(0).Item("RightEdit"))
+                        RightDelete = Not IsDBNull(.Item(0).Item("RightDelete")) AndAlso CBool(.Item(0).Item("RightDelete"))
+                        RightView = Not IsDBNull(.Item(0).Item("RightView")) AndAlso CBool(.Item(0).Item("RightView"))
                     Else
                         RightAdd = False
                         RightEdit = False
@@ -60,6 +61,11 @@ Public Class clsUser
                 End With
             End If
         Catch ex As Exception
+            RightAdd = False
+            RightEdit = False
+            RightDelete = False
+            RightView = False
+            MsgBox(ex.Message, vbOKOnly, sMSG_Title)
         End Try
     End Sub
     Public Property pDsUserRight()
