@@ -30,7 +30,7 @@ Public Class clsxFacility
                 writer.WriteStartElement("System")
                 writer.WriteElementString("CCTV", CStr(iCCTV))
                 writer.WriteElementString("SMS_Email", CStr(iSMS_Email))
-                writer.WriteElementString("Slip_Entry_Multi", iSlip_Entry_Multi)
+                writer.WriteElementString("Slip_Entry_Multi", If(String.IsNullOrEmpty(iSlip_Entry_Multi), "0", iSlip_Entry_Multi))
                 writer.WriteElementString("sPara2", sPara2)
                 writer.WriteElementString("sPara3", sPara3)
                 writer.WriteElementString("sPara4", sPara4)
@@ -66,11 +66,14 @@ Public Class clsxFacility
                 root.InnerText = sNewValues
             Else
                 MsgBox("Couldn't find Bob.", MsgBoxStyle.OkOnly, sMSG_Title)
+                Return flag
             End If
             doc.Save(sPath)
             flag = True
             Return flag
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, sMSG_Title)
+            Return False
         End Try
     End Function
 
@@ -100,6 +103,8 @@ Public Class clsxFacility
                 Return flag
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, sMSG_Title)
+            Return False
         End Try
     End Function
 
