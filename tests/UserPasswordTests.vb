@@ -106,6 +106,13 @@ Public Class UserPasswordTests
             Press_Enter(frm.txtPassword)
             Assert.That(frm.blPassAuthorise, [Is].True)
         End Using
+        Using frm As New FrmAskPassword_Only With {.sPassword = "day-pass"}
+            frm.Show()
+            Application.DoEvents()
+            frm.txtPassword.Text = "day-pass"
+            Press_Enter(frm.txtPassword)
+            Assert.That(frm.blPassAuthorise, [Is].True)
+        End Using
     End Sub
 
     ''' <summary>Types the three passwords, presses OK and gives the message shown.</summary>

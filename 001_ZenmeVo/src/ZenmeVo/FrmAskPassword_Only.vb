@@ -16,7 +16,7 @@ Public Class FrmAskPassword_Only
 
 #Region "Methods"
 
-    Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassword.KeyDown
         Try
             If e.KeyCode = Keys.Enter Then
                 btnOK_Click(0, EventArgs.Empty)
