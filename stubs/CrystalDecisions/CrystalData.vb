@@ -101,11 +101,12 @@ Namespace ReportStandIn
             Return New String() {}
         End Function
 
-        ''' <summary>A formula's text is a Crystal literal such as 'ABC' or "ABC".</summary>
+        ''' <summary>A formula's text is a Crystal literal such as 'ABC' or "ABC"; inside it a doubled
+        ''' quote stands for one, as in 'Ram''s'.</summary>
         Public Function Unquote(text As String) As String
             Dim t As String = If(text, "").Trim()
             If t.Length >= 2 AndAlso (t.StartsWith("'") AndAlso t.EndsWith("'") OrElse t.StartsWith("""") AndAlso t.EndsWith("""")) Then
-                Return t.Substring(1, t.Length - 2).Trim()
+                Return t.Substring(1, t.Length - 2).Replace(t(0) & t(0), t(0)).Trim()
             End If
             Return t
         End Function
