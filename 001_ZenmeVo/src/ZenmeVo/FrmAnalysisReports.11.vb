@@ -32,11 +32,11 @@ Partial Public Class FrmAnalysisReports
             RptDoc.SetDataSource(dtReport)
 
             ' Formula values are wrapped in single quotes so the report reads them as strings.
-            RptDoc.DataDefinition.FormulaFields.Item("CoName").Text = "'" & clsComp.pCompNm & "'"
-            RptDoc.DataDefinition.FormulaFields.Item("MainHeading").Text = "'" & GetMainHrading() & "'"
-            RptDoc.DataDefinition.FormulaFields.Item("SubHeading").Text = "'" & GetSubHrading() & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("CoName").Text = "'" & Replace(clsComp.pCompNm, "'", "''") & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("MainHeading").Text = "'" & Replace(GetMainHrading(), "'", "''") & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("SubHeading").Text = "'" & Replace(GetSubHrading(), "'", "''") & "'"
             If Get_Report_Col_Name() <> "" Then
-                RptDoc.DataDefinition.FormulaFields.Item("Col_Name1").Text = "'" & Get_Report_Col_Name() & "'"
+                RptDoc.DataDefinition.FormulaFields.Item("Col_Name1").Text = "'" & Replace(Get_Report_Col_Name(), "'", "''") & "'"
             End If
 
             ' The customised register gets the fields chosen in FrmReport_Field_Setting (names,
@@ -45,7 +45,7 @@ Partial Public Class FrmAnalysisReports
                 Dim sNm() As String = {sF0_Nm, sF1_Nm, sF2_Nm, sF3_Nm, sF4_Nm, sF5_Nm, sF6_Nm, sF7_Nm}
                 Dim sVal() As String = {sF0_Val, sF1_Val, sF2_Val, sF3_Val, sF4_Val, sF5_Val, sF6_Val, sF7_Val}
                 For i As Integer = 0 To 7
-                    RptDoc.DataDefinition.FormulaFields.Item("F" & i & "_Nm").Text = "'" & sNm(i) & "'"
+                    RptDoc.DataDefinition.FormulaFields.Item("F" & i & "_Nm").Text = "'" & Replace(sNm(i), "'", "''") & "'"
                     If sVal(i) <> "" Then RptDoc.DataDefinition.FormulaFields.Item("F" & i & "_Val").Text = sVal(i)
                 Next
                 If sGross_Tot <> "" Then RptDoc.DataDefinition.FormulaFields.Item("Gross_Tot").Text = sGross_Tot
