@@ -66,6 +66,21 @@ Public Class UsrRegisterTests
     End Sub
 
     <Test>
+    Public Sub Decimal_Point_Reading_Keeps_Its_Value_Where_The_Decimal_Separator_Is_A_Comma()
+        Dim ciOld As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim ds As DataSet = Setup_Row("STX", 10, 2, 7)
+            ds.Tables("tbl").Rows(0)("Is_Decimal_Point") = "True"
+            ds.Tables("tbl").Rows(0)("Decimal_Point_In_String") = "2"
+            ds.Tables("tbl").Rows(0)("sChar_Format") = "0.00"
+            Assert.That(Serial_Weight(ds, Chr(2) & "+012345k" & vbCr), [Is].EqualTo("123,45"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciOld
+        End Try
+    End Sub
+
+    <Test>
     Public Sub Essay_Frames_Are_Read_Line_By_Line()
         ModVariable.blnActive_Essay_Indicator = True
         Dim ds As DataSet = Setup_Row("S", 10, 2, 7)

@@ -294,7 +294,7 @@ Public Class clsComPort
 
                             If InStr(iCharFormat, ".") Then
                                 'Declare a double D And initialize it with a value
-                                D = Double.Parse(iTmp2)
+                                D = Double.Parse(iTmp2, Globalization.CultureInfo.InvariantCulture)
 
                                 iNewWeigh = mSign & D.ToString(iCharFormat)
 
@@ -526,7 +526,7 @@ Public Class clsComPort
                                     ' half to even, so "12.5" gives 12.
                                     If InStr(iCharFormat, ".") Then
                                         'Declare a double D And initialize it with a value
-                                        D = Double.Parse(iTmp2)
+                                        D = Double.Parse(iTmp2, Globalization.CultureInfo.InvariantCulture)
 
                                         ' The sign is prefixed as text after formatting. Each full
                                         ' frame overwrites iNewWeigh, so the last good frame in a
@@ -671,7 +671,7 @@ Public Class clsComPort
                                         End If
                                     End If
                                     If InStr(iCharFormat, ".") Then
-                                        D = Double.Parse(iTmp2)
+                                        D = Double.Parse(iTmp2, Globalization.CultureInfo.InvariantCulture)
                                         iNewWeigh = mSign & D.ToString(iCharFormat)
                                     Else
                                         iNewWeigh = mSign & CLng(iTmp2)
@@ -794,7 +794,7 @@ Public Class clsComPort
 
                         If InStr(iCharFormat, ".") Then
                             'Declare a double D And initialize it with a value
-                            D = Double.Parse(iTmp2)
+                            D = Double.Parse(iTmp2, Globalization.CultureInfo.InvariantCulture)
 
                             iNewWeigh = mSign & D.ToString(iCharFormat)
 
