@@ -1072,7 +1072,7 @@ Friend Class clsMain
                         ElseIf TypeOf (ObjData) Is ListBox Then
                             Dim ctrl As ListBox
                             ctrl = DirectCast(ObjData, ListBox)
-                            ctrl.SelectedIndex = 0
+                            If ctrl.Items.Count > 0 Then ctrl.SelectedIndex = 0
                             ctrl = Nothing
                         End If
                     End If
@@ -1089,7 +1089,7 @@ Friend Class clsMain
                 If Me.Item(i).pFormFieldType = 1 Then
                     ObjData = Me.Item(i).pControlNm
                     If ObjData Is Nothing Then
-                        Exit For
+                        Continue For
                     Else
                         If ObjData.tabindex = 1 Then
                             ObjData.Select()
@@ -1150,6 +1150,7 @@ Friend Class clsMain
             Dim strTemp As String = ""
             If InStr(1, Me.SearchQry, "Where", CompareMethod.Text) <> 0 Then
                 strTemp = Mid(Me.SearchQry, InStr(1, Me.SearchQry, "Where", CompareMethod.Text), Len(Me.SearchQry) - (InStr(1, Me.SearchQry, "Where", CompareMethod.Text)) + 1)
+                If InStr(1, strTemp, "Order By", CompareMethod.Text) <> 0 Then strTemp = Mid(strTemp, 1, InStr(1, strTemp, "Order By", CompareMethod.Text) - 1)
             End If
             sQry = ""
             If strTemp <> "" Then
@@ -1262,6 +1263,7 @@ EndVal:
                             AuditFldVal = Me.DwNaviMain(0).Item(StrFldName).ToString.Trim
                             AuditFldVal = IIf(AuditFldVal = "True", 1, AuditFldVal)
                             AuditFldVal = IIf(AuditFldVal = "False", 0, AuditFldVal)
+                            If Me.Item(i).pDataType = SqlDbType.DateTime AndAlso IsDate(AuditFldVal) Then AuditFldVal = Format(CDate(AuditFldVal), ModVariable.DateFormatStore)
 
                             If AuditFldVal <> Trim(StrFldVal) Then
                                 If AuditCode = 0 Then
@@ -1415,7 +1417,7 @@ EndVal:
                 Exit Function
             End If
 
-            If Me.SubTblNm = "" Then Exit Function
+            If Me.SubTblNm = "" Then Return StrUpdStr
             MakeUpdateString = StrUpdStr + "  ;   " + Me.MakeInsertStringForGrid()
         Catch ex As Exception
             UsrRegister.ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name(), System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source, CType(0, UsrRegister.BtMsgType), True)
@@ -1522,7 +1524,7 @@ EndVal:
                 Exit Function
             End If
 
-            If Me.SubTblNm = "" Then Exit Function
+            If Me.SubTblNm = "" Then Return StrInsQry
             MakeInsertString = StrInsQry + "  ;  " + Me.MakeInsertStringForGrid()
 
         Catch ex As Exception
