@@ -60,7 +60,7 @@ Public Class clsMenu
                     Next
                End If
 
-               If Ds.Tables(0).Rows.Count < 0 Then Exit Sub
+               If Ds.Tables(0).Rows.Count = 0 Then Exit Sub
 
                ReDim Level1(0)
                ReDim Level2(0)
