@@ -242,12 +242,16 @@ Partial Public Class FrmSlipEntry
     ''' </summary>
     Private Function fnGetProcessHandle(ByVal sAppTitle As String) As Long
         Dim myProcess As System.Diagnostics.Process
-        For Each myProcess In System.Diagnostics.Process.GetProcesses()
+        Dim procs() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcesses()
+        For Each myProcess In procs
             ' ProcessName carries no ".exe" extension, so the name is compared without one.
             If myProcess.ProcessName.ToString() = sAppTitle Then
                 fnGetProcessHandle = CType(myProcess.MainWindowHandle, Long)
                 Exit For
             End If
+        Next
+        For Each myProcess In procs
+            myProcess.Dispose()
         Next
     End Function
 
