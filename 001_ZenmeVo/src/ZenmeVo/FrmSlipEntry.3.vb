@@ -189,7 +189,7 @@ Partial Public Class FrmSlipEntry
             FillMasterDs()
 
         Catch ex As Exception
-
+            ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, Me.Name, ex.Message, ex.Source, BtMsgType.Err, True)
         End Try
 
     End Sub
