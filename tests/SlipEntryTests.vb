@@ -162,4 +162,24 @@ Public Class SlipEntryTests
         End Try
     End Sub
 
+    <Test>
+    Public Sub Closed_Manual_Tare_Prompt_Keeps_The_Tare()
+        ZenmeVo.ModVariable.bln_Enable_Manual_Tare_Entry = True
+        Try
+            Ctl("txtTareWt").Text = "8000"
+            Using tmr As New Timer With {.Interval = 300}
+                AddHandler tmr.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.OfType(Of ZenmeVo.FrmManual_Wt)().ToList()
+                                             f.Close()
+                                         Next
+                                     End Sub
+                tmr.Start()
+                CallPrivate("FrmSlipEntry_KeyDown", frm, New KeyEventArgs(Keys.F8))
+            End Using
+            Assert.That(Ctl("txtTareWt").Text, [Is].EqualTo("8000"))
+        Finally
+            ZenmeVo.ModVariable.bln_Enable_Manual_Tare_Entry = False
+        End Try
+    End Sub
+
 End Class

@@ -115,11 +115,12 @@ Partial Public Class FrmSlipEntry
                     Dim ol As New FrmManual_Wt
                     ol.Text = "Enter Manual Tare Weight."
                     ol.sWeight_Format = sFormat
-                    ol.ShowDialog()
-                    ' Whatever the dialog leaves in iManual_Weight is written in the slip's weight
-                    ' format. The flag records that the tare came from manual entry.
-                    txtTareWt.Text = Format(ol.iManual_Weight, sFormat)
-                    bln_Manual_Tare = True
+                    If ol.ShowDialog() = DialogResult.OK Then
+                        ' The weight entered is written in the slip's weight format. The flag
+                        ' records that the tare came from manual entry. Cancel keeps the tare.
+                        txtTareWt.Text = Format(ol.iManual_Weight, sFormat)
+                        bln_Manual_Tare = True
+                    End If
                     ol.Dispose()
                 End If
             ElseIf e.KeyCode = Keys.F9 Then
@@ -127,11 +128,12 @@ Partial Public Class FrmSlipEntry
                     Dim ol As New FrmManual_Wt
                     ol.Text = "Enter Manual Gross Weight."
                     ol.sWeight_Format = sFormat
-                    ol.ShowDialog()
-                    ' This is the same as the tare entry, but for the gross weight and its own
-                    ' flag.
-                    txtGrossWt.Text = Format(ol.iManual_Weight, sFormat)
-                    bln_Manual_Gross = True
+                    If ol.ShowDialog() = DialogResult.OK Then
+                        ' This is the same as the tare entry, but for the gross weight and its
+                        ' own flag.
+                        txtGrossWt.Text = Format(ol.iManual_Weight, sFormat)
+                        bln_Manual_Gross = True
+                    End If
                     ol.Dispose()
                 End If
             End If

@@ -45,7 +45,7 @@ Public Class FrmManual_Wt
             Exit Sub
         End If
         iManual_Weight = CDbl(txtManual_Weight.Text)
-        Me.Close()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
