@@ -289,6 +289,7 @@ Partial Public Class FrmSlipEntry
                 If blnActive_Generate_Ticket_Referance_No = True Then
                     txtDaily_Ref_Ticket_No.Text = Ds.Tables("tbl").Rows(0)("Daily_Ref_Ticket_No").ToString()
                 End If
+                FillText = True
             End If
             If blnActive_UDF_Field = True Then
                 ' CInt throws for ticket numbers above the Int32 range, so the UDF fields are then
