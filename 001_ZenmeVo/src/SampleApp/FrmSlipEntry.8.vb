@@ -203,39 +203,39 @@ Partial Public Class FrmSlipEntry
 
         Try
 
-            Rpt.FormulaFields.GetItemByName("sItem_Name").Text = "'" & sItem_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sItem_Name").Text = "'" & Replace(sItem_Text, "'", "''") & "'"
             ' Visibility goes to the report as the string '1' or '0', not a Boolean, so the report
             ' formulas must compare against these strings.
             Rpt.FormulaFields.GetItemByName("Is_Item_Name_Visible").Text = "'" & IIf(bln_Item_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sParty_Text").Text = "'" & sParty_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sParty_Text").Text = "'" & Replace(sParty_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Party_Name_Visible").Text = "'" & IIf(bln_Party_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sField01_Text").Text = "'" & sField01_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sField01_Text").Text = "'" & Replace(sField01_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Field01_Name_Visible").Text = "'" & IIf(bln_Field01_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sField02_Text").Text = "'" & sField02_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sField02_Text").Text = "'" & Replace(sField02_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Field02_Name_Visible").Text = "'" & IIf(bln_Field02_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sField03_Text").Text = "'" & sField03_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sField03_Text").Text = "'" & Replace(sField03_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Field03_Name_Visible").Text = "'" & IIf(bln_Field03_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sVehicle_Text").Text = "'" & sVehicle_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sVehicle_Text").Text = "'" & Replace(sVehicle_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Vehicle_Name_Visible").Text = "'" & IIf(bln_Vehicle_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sPcs_Text").Text = "'" & sPcsText & "'"
+            Rpt.FormulaFields.GetItemByName("sPcs_Text").Text = "'" & Replace(sPcsText, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Pcs_Visible").Text = "'" & IIf(bln_Pcs_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sField04_Text").Text = "'" & sField04_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sField04_Text").Text = "'" & Replace(sField04_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Field04_Visible").Text = "'" & IIf(bln_Field04_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sField05_Text").Text = "'" & sField05_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sField05_Text").Text = "'" & Replace(sField05_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Field05_Visible").Text = "'" & IIf(bln_Field05_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sField06_Text").Text = "'" & sField06_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sField06_Text").Text = "'" & Replace(sField06_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Field06_Visible").Text = "'" & IIf(bln_Field06_IsVisible = True, "1", "0") & "'"
 
-            Rpt.FormulaFields.GetItemByName("sCharges_Text").Text = "'" & sCharges_Text & "'"
+            Rpt.FormulaFields.GetItemByName("sCharges_Text").Text = "'" & Replace(sCharges_Text, "'", "''") & "'"
             Rpt.FormulaFields.GetItemByName("Is_Charges_Visible").Text = "'" & IIf(bln_Charges_IsVisible = True, "1", "0") & "'"
 
             Rpt.FormulaFields.GetItemByName("IsDateVisible").Text = "'" & IIf(blnDateIsVisible = True, "1", "0") & "'"
