@@ -215,9 +215,9 @@ Partial Public Class FrmSlipEntry
         Try
             Dim RptDoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument()
             RptDoc.Load(ModVariable.ReportPath & ModVariable.sPrint_Report_Name)
-            RptDoc.DataDefinition.FormulaFields.Item("CoName").Text = "'" & clsComp.pCompNm & "'"
-            RptDoc.DataDefinition.FormulaFields.Item("MainHeading").Text = "'" & clsComp.pCompAdd & "'"
-            RptDoc.DataDefinition.FormulaFields.Item("SubHeading").Text = "'" & clsComp.pCompAdd2 & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("CoName").Text = "'" & Replace(clsComp.pCompNm, "'", "''") & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("MainHeading").Text = "'" & Replace(clsComp.pCompAdd, "'", "''") & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("SubHeading").Text = "'" & Replace(clsComp.pCompAdd2, "'", "''") & "'"
             RptDoc.DataSourceConnections.Item(0).SetConnection(ModVariable.sDSN_Name, clsComp.pSqlCompDbNm, False)
             RptDoc.DataSourceConnections.Item(0).SetLogon(clsComp.pSqlUserNm, clsComp.pSqlPass)
             RptDoc.RecordSelectionFormula = "{View_Slip_ALL.Ticket_No}=" & Val(txtTicket_No.Text) & " "
