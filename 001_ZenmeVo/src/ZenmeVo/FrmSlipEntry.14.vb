@@ -26,9 +26,9 @@ Partial Public Class FrmSlipEntry
             RptDoc.Load(ModVariable.ReportPath & ModVariable.sExport_Report_Name)
             ' Each value is wrapped in single quotes so Crystal Reports reads it as a string
             ' literal.
-            RptDoc.DataDefinition.FormulaFields.Item("CoName").Text = "'" & clsComp.pCompNm & "'"
-            RptDoc.DataDefinition.FormulaFields.Item("MainHeading").Text = "'" & clsComp.pCompAdd & "'"
-            RptDoc.DataDefinition.FormulaFields.Item("SubHeading").Text = "'" & clsComp.pCompAdd2 & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("CoName").Text = "'" & Replace(clsComp.pCompNm, "'", "''") & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("MainHeading").Text = "'" & Replace(clsComp.pCompAdd, "'", "''") & "'"
+            RptDoc.DataDefinition.FormulaFields.Item("SubHeading").Text = "'" & Replace(clsComp.pCompAdd2, "'", "''") & "'"
             ' The connection and logon are set at run time so the report reads the current company
             ' database.
             RptDoc.DataSourceConnections.Item(0).SetConnection(ModVariable.sDSN_Name, clsComp.pSqlCompDbNm, False)
