@@ -2,10 +2,8 @@
  * Holds ShowWindow, which FrmSlipEntry calls to bring the CCTV_Utility window forward. Mono gives
  * no native window handles (Process.MainWindowHandle is 0), so no window is known by its handle:
  * nothing is shown and 0 ("was not visible") is returned, as Windows does for a hidden window. */
-#include <stdint.h>
-
-/* 64-bit return: the callers declare it As Long. */
-int64_t ShowWindow(void *hwnd, int nCmdShow)
+/* Returns a 32-bit BOOL, as Windows does. */
+int ShowWindow(void *hwnd, int nCmdShow)
 {
     (void)hwnd; (void)nCmdShow;
     return 0;

@@ -57,7 +57,7 @@ Partial Public Class FrmSlipEntry
     ''' Win32 call that shows or restores a window by handle. nCmdShow takes one of the SW_ codes
     ''' declared below, and Auto selects the Unicode or ANSI entry point for the platform.
     ''' </summary>
-    Public Declare Auto Function ShowWindow Lib "user32.dll" (ByVal hwnd As System.IntPtr, ByVal nCmdShow As Integer) As Long
+    Public Declare Auto Function ShowWindow Lib "user32.dll" (ByVal hwnd As System.IntPtr, ByVal nCmdShow As Integer) As Integer
 
 
     Dim sQry As String
