@@ -455,7 +455,10 @@ L:
                     Dim intManualWeight As New FrmManual_Wt
                     intManualWeight.Text = sMsg
                     intManualWeight.sWeight_Format = sFormat
-                    intManualWeight.ShowDialog()
+                    If intManualWeight.ShowDialog() <> DialogResult.OK Then
+                        intManualWeight.Dispose()
+                        Exit Try
+                    End If
                     iNewWeigh = intManualWeight.iManual_Weight
                     intManualWeight.Dispose()
                 End If
