@@ -276,7 +276,7 @@ Jump:
                     GoTo Jump
                 End If
 
-                If CurrYearEDate.Date < DtpToDate.Value Then
+                If CurrYearEDate.Date < DtpToDate.Value.Date Then
                     MsgBox("TO Date Not Allow Less Then Current End Year Date Is '" & CurrYearEDate.ToString("dd/MM/yyyy") & "'...")
                     GoTo Jump
                 End If
