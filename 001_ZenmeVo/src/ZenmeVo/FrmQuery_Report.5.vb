@@ -239,7 +239,7 @@ Partial Public Class FrmQuery_Report
         Next
             c = 1
             r = r + 1
-            For i As Int16 = 0 To dtTable.Rows.Count - 1
+            For i As Integer = 0 To dtTable.Rows.Count - 1
                 c = 1
                 For j = 0 To dtTable.Columns.Count - 1
                     objCells(r, c) = dtTable.Rows(i)(j).ToString()
