@@ -623,7 +623,7 @@ Module ModFrx_Printing
                 If Cn_.Tables(0).Rows.Count > 0 Then
 
                     ''Report Defign or Preview Mode
-                    Dim objReport As New Report()
+                    Using objReport As New Report()
 
                     ' The template's existence is not checked first, so a missing file throws and
                     ' is logged, and the function returns False.
@@ -677,7 +677,7 @@ Module ModFrx_Printing
                         End If
                     End If
 
-                    objReport.Dispose()
+                    End Using
 
                     Frx_GST_Invoice_Report_Designer_Preview = True
 
