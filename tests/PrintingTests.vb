@@ -149,6 +149,22 @@ Public Class PrintingTests
             Print_Without_Asking()
         End Try
     End Sub
+
+    ''' <summary>A layout whose rows have no entry-date flag (stored before that column) is read for
+    ''' the print.</summary>
+    <Test>
+    Public Sub Print_Reads_A_Layout_Without_Entry_Date_Flag()
+        Move_Fields_And_Save(New Point(402, 301), New Point(203, 352))
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set Is_Print_Entry_Date = Null ", 3, True)
+        Dim fWidth As FieldInfo = GetType(ZenmeVo.ModNet_Printing).GetField("iWidth", BindingFlags.Static Or BindingFlags.NonPublic)
+        Try
+            fWidth.SetValue(Nothing, 0)
+            ZenmeVo.ModNet_Printing.Fill_Net_Print_Data()
+            Assert.That(CInt(fWidth.GetValue(Nothing)), [Is].GreaterThan(0))
+        Finally
+            UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set Is_Print_Entry_Date = 1 Where Is_Print_Entry_Date Is Null ", 3, True)
+        End Try
+    End Sub
 #End Region
 
 #Region "J11 net print"

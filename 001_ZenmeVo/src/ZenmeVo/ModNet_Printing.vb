@@ -391,15 +391,12 @@ Module ModNet_Printing
             Slip_Left = Val(Pds.Tables("prt").Rows(0).Item("Slip_Left").ToString)
             bln_Draw_Box = IIf(Pds.Tables("prt").Rows(0).Item("Draw_Box") = 0, FalseValue, TrueValue)
             bln_Is_Preprinted = IIf(Pds.Tables("prt").Rows(0).Item("Is_Preprinted") = 0, FalseValue, TrueValue)
-            blnIs_Print_Entry_Date = IIf(Pds.Tables("prt").Rows(0).Item("Is_Print_Entry_Date") = 0, FalseValue, TrueValue)
-
             blnIsTwo_Copy_In_One_Page = IIf(Pds.Tables("prt").Rows(0).Item("IsTwo_Copy_In_One_Page") = 0, FalseValue, TrueValue)
 
             iNo_Of_Copy = Val(Pds.Tables("prt").Rows(0).Item("No_Of_Copy").ToString)
             blnIs_Ticket_Cutting_Line = IIf(Pds.Tables("prt").Rows(0).Item("Is_Ticket_Cutting_Line") = 0, FalseValue, TrueValue)
 
-            ' This overrides the value set above: a blank Is_Print_Entry_Date means print today's
-            ' date.
+            ' A blank Is_Print_Entry_Date means print today's date.
             If Pds.Tables("prt").Rows(0).Item("Is_Print_Entry_Date").ToString = "" Then
                 blnIs_Print_Entry_Date = True
             Else
