@@ -371,12 +371,12 @@ iReStartTrv:
                 Dim sHeadingStr As String = GetMainHrading()
 
                 Dim clsNipoExcel As New clsNipo_Excel_Export
-                ' Types 3 and 4 differ only in the third argument, which is True for .xls and
-                ' False for .xlsx. Both pass the report heading.
+                ' Types 3 and 4 differ only in the third argument, which is False for .xls and
+                ' True for .xlsx. Both pass the report heading.
                 If iData_Export_Format_Type = 3 Then
-                    If clsNipoExcel.Nipo_Excel_Export(sSelectQuery, FileName, True, True, True, sHeadingStr) Then bDone = True
-                Else
                     If clsNipoExcel.Nipo_Excel_Export(sSelectQuery, FileName, False, True, True, sHeadingStr) Then bDone = True
+                Else
+                    If clsNipoExcel.Nipo_Excel_Export(sSelectQuery, FileName, True, True, True, sHeadingStr) Then bDone = True
 
                 End If
                 clsNipoExcel = Nothing
