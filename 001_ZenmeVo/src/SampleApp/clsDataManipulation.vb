@@ -21,17 +21,15 @@ Class clsDataManipulation
                     ' visible.
                     obj.ClearControll(Frm)
                     MsgBox("Data Saved")
+                    InsertDataSave = True
                 End If
             ElseIf clsComp.pDataBase_Type = 1 Then
                 If ModConnection.ExicuteNoneQuery_Access(sQry, obj.FormConectionType) = True Then
                     obj.ClearControll(Frm)
                     MsgBox("Data Saved")
+                    InsertDataSave = True
                 End If
             End If
-            ' True only means no exception was raised after a non-empty query. It is still
-            ' returned when the execute call reports failure or the database type is neither 0 nor
-            ' 1.
-            InsertDataSave = True
             obj.FillNaviGator()
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
@@ -72,15 +70,16 @@ Class clsDataManipulation
                 If ModConnection.ExicuteNoneQuery(sQry, obj.FormConectionType) = True Then
 
                     MsgBox("Data Updated")
+                    UpdateData = True
                 End If
             ElseIf clsComp.pDataBase_Type = 1 Then
                 If ModConnection.ExicuteNoneQuery_Access(sQry, obj.FormConectionType) = True Then
 
                     MsgBox("Data Updated")
+                    UpdateData = True
                 End If
             End If
 
-            UpdateData = True
             obj.FillNaviGator()
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString(), ex.Message, ex.Source, BtMsgType.BtError, True)
