@@ -45,9 +45,9 @@ Module ModVariable
     ''' </summary>
     Public DateFormatStore As String = "yyyy/MM/dd"
     ''' <summary>
-    ''' hh is a 12-hour hour with no AM/PM marker.
+    ''' HH is a 24-hour hour, so afternoon times stay apart from morning ones.
     ''' </summary>
-    Public DateTimeFormat As String = "hh:mm:ss"
+    Public DateTimeFormat As String = "HH:mm:ss"
     Public DFStart As String = String.Empty
     Public DFEnd As String = String.Empty
     Public iDefaultFormKey As Integer
