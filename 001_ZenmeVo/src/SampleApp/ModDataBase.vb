@@ -840,9 +840,7 @@ Module ModDataBase
                 System.IO.Directory.CreateDirectory(sTempPath)
             End If
             If System.IO.File.Exists(pAccess_Main_DataBase_Path) = False Then
-                ' The copy is always named MainWeDb.mdb in that folder, whatever file name the
-                ' path ends with.
-                System.IO.File.Copy(System.Windows.Forms.Application.StartupPath & "\Script\Bank MainWeDb.mdb", sTempPath & "\MainWeDb.mdb")
+                System.IO.File.Copy(System.Windows.Forms.Application.StartupPath & "\Script\Bank MainWeDb.mdb", pAccess_Main_DataBase_Path)
             End If
 
             'Check Create Db folder 
@@ -851,9 +849,7 @@ Module ModDataBase
                 System.IO.Directory.CreateDirectory(sTempPath)
             End If
             If System.IO.File.Exists(pAccess_DataBase_Path) = False Then
-                ' The copy is always named WehingDB.mdb in that folder, whatever file name the
-                ' path ends with.
-                System.IO.File.Copy(System.Windows.Forms.Application.StartupPath & "\Script\Bank WehingDB.mdb", sTempPath & "\WehingDB.mdb")
+                System.IO.File.Copy(System.Windows.Forms.Application.StartupPath & "\Script\Bank WehingDB.mdb", pAccess_DataBase_Path)
                 clsApp_Setting = New UsrRegister.clsApplicationSetting
                 ' Both flags are written before End, because End stops the process at once and
                 ' nothing after it runs.
