@@ -1201,7 +1201,11 @@ PrepareSqlProcedureErr:
         Try
             FileNumber = FreeFile()
             FileOpen(FileNumber, sPath, OpenMode.Input)
-            strLines = InputString(FileNumber, CInt(LOF(FileNumber)))
+            ' The script is read line by line until the end of the file.
+            strLines = ""
+            Do While Not EOF(FileNumber)
+                strLines = strLines & LineInput(FileNumber) & vbCrLf
+            Loop
             FileClose(FileNumber)
             ' Split is case-sensitive and cuts at "GO" anywhere in the text, not only on a line of
             ' its own. A script must not hold the upper-case letters GO inside names, strings or
