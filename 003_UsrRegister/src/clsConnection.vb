@@ -1114,7 +1114,7 @@ ExitHere:
                 End If
                 ds = Nothing
             ElseIf pDataBase_Type = DataBase_Type.Oracle Then
-                sTmpStr = " SELECT  count(*) FROM ALL_TAB_COLUMNS  WHERE   TABLE_NAME = '" & Replace(UCase(TableName.Trim), "'", "''") & "'  AND COLUMN_NAME = '" & Replace(UCase(FldName.Trim), "'", "''") & "' "
+                sTmpStr = " SELECT  count(*) FROM USER_TAB_COLUMNS  WHERE   TABLE_NAME = '" & Replace(UCase(TableName.Trim), "'", "''") & "'  AND COLUMN_NAME = '" & Replace(UCase(FldName.Trim), "'", "''") & "' "
                 If RecordExist(sTmpStr, ConType) = 0 Then
                     sTmpStr = "Alter Table " & UCase(TableName.Trim) & " Add " & UCase(FldName.Trim) & " " & FieldType
                     ExicuteNoneQuery(sTmpStr, ConType)
