@@ -180,7 +180,7 @@ retryInPara:
 Bye:
       Catch ex As Exception
          ErrorLogWrite(MethodBase.GetCurrentMethod.Name, MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, pRise_Error)
-         Access_Tran.Rollback()
+         If Access_Tran IsNot Nothing Then Access_Tran.Rollback()
       Finally
          Access_Cmd = Nothing
          Access_Tran = Nothing
