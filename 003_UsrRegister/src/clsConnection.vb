@@ -262,7 +262,7 @@ Public Class clsConnection
 
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod().Name, System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, sStr, BtMsgType.BtError, True)
-            Icnt = -1
+            nRes = -1
         Finally
         End Try
         Return nRes
