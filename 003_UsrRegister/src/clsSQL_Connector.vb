@@ -45,6 +45,7 @@ Friend Class clsSQL_Connector
             Con = New SqlConnection(sConStr)
             Cmd = New SqlCommand(sStr, Con)
             Adp = New SqlDataAdapter(Cmd)
+            If Ds Is Nothing Then Ds = New DataSet
             If TblNm = "" Then
                 Adp.Fill(Ds)
             Else
