@@ -6,7 +6,7 @@ Public Class clsUser
 
     ''' <summary>
     ''' Loads the current UserID's rows from tblUserRight and exposes them as a DataView through
-    ''' pDsUserRight. On failure the previous value stays.
+    ''' pDsUserRight. On failure it is Nothing and the error is shown.
     ''' </summary>
     Public Sub Fill_User_Right_Data_Set()
         Try
@@ -17,6 +17,8 @@ Public Class clsUser
             Dw = New DataView(Ds.Tables("tbl"))
             pDsUserRight = Dw
         Catch ex As Exception
+            pDsUserRight = Nothing
+            MsgBox(ex.Message)
         End Try
     End Sub
 
