@@ -2,7 +2,7 @@
 ''' Wraps a VB Collection, so positions are 1-based and keys go to Collection.Add unchanged.
 ''' </summary>
 Public Class CollectionClass
-    Implements Interface1
+    Implements ICollectionEx
 
     Private mCol As Collection
 
@@ -20,7 +20,7 @@ Public Class CollectionClass
     End Sub
     Public Sub Add(ByRef newObj As Object, _
                       Optional ByRef Key As Object = Nothing, _
-                        Optional ByRef Before As Object = Nothing, Optional ByRef After As Object = Nothing) Implements Interface1.Add
+                        Optional ByRef Before As Object = Nothing, Optional ByRef After As Object = Nothing) Implements ICollectionEx.Add
         Dim fAfterObjSpecified As Boolean = Not IsNothing(After)
         Dim fBeforeObjSpecified As Boolean = Not IsNothing(Before)
 
@@ -47,12 +47,12 @@ Public Class CollectionClass
     ''' Errors are not raised to the caller. A missing index or key shows a message box and the
     ''' method returns.
     ''' </summary>
-    Public Sub Remove(ByRef Index As Object) Implements Interface1.Remove
+    Public Sub Remove(ByRef Index As Object) Implements ICollectionEx.Remove
         On Error Resume Next
         mCol.Remove(Index)
         If Err.Number Then DisplayError()
     End Sub
-    Public Sub Clear() Implements Interface1.Clear
+    Public Sub Clear() Implements ICollectionEx.Clear
         If mCol Is Nothing Then Exit Sub
         Dim i As Short
         ' Removing from the last item down keeps the lower positions fixed while the loop runs.
@@ -77,7 +77,7 @@ Public Class CollectionClass
     End Property
 
 
-    Public ReadOnly Property FormItem(ByVal Index As Object) As Object Implements Interface1.FormItem
+    Public ReadOnly Property FormItem(ByVal Index As Object) As Object Implements ICollectionEx.FormItem
         Get
 
             Try
@@ -87,7 +87,7 @@ Public Class CollectionClass
             End Try
         End Get
     End Property
-    Public ReadOnly Property Count() As Integer Implements Interface1.Count
+    Public ReadOnly Property Count() As Integer Implements ICollectionEx.Count
         Get
             ' mCol is set in the constructor. This check only matters if that assignment is ever
             ' removed.

@@ -51,7 +51,7 @@ Public Enum BtMsgType
     Tag
 End Enum 'BtMsgType
 
-Public Interface Interface1
+Public Interface ICollectionEx
     Sub Add(ByRef newObj As Object, Optional ByRef Key As Object = Nothing, Optional ByRef Before As Object = Nothing, Optional ByRef After As Object = Nothing)
     Sub Remove(ByRef Index As Object)
     Sub Clear()

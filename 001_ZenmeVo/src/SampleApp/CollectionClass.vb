@@ -1,6 +1,6 @@
 Namespace SampleApp
 Friend Class CollectionClass
-    Implements Interface1
+    Implements ICollectionEx
     Private mCol As New Collection
     Const isDebug = True
     '// provide simple error-handling
@@ -19,7 +19,7 @@ Friend Class CollectionClass
      Optional ByRef Key As Object = Nothing, _
      Optional ByRef Before As Object = Nothing, _
      Optional ByRef After As Object = Nothing _
-     ) Implements Interface1.Add
+     ) Implements ICollectionEx.Add
         '// add object to the collection
         Dim hasAfter, hasBefore As Boolean
         hasAfter = Not IsNothing(After)
@@ -43,7 +43,7 @@ Friend Class CollectionClass
         End If
     End Sub
 
-    Public Sub Remove(ByRef Index As Object) Implements Interface1.Remove
+    Public Sub Remove(ByRef Index As Object) Implements ICollectionEx.Remove
         On Error Resume Next
         '// remove object from collection
         mCol.Remove(Index)
@@ -57,7 +57,7 @@ Friend Class CollectionClass
         End If
     End Sub
 
-    Public Sub Clear() Implements Interface1.Clear
+    Public Sub Clear() Implements ICollectionEx.Clear
         '// remove all objects from collection
         If mCol Is Nothing Then Exit Sub
         ' Removes from the end so the 1-based indices still to be removed stay valid. Int16 caps

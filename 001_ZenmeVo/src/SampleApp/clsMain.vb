@@ -5,7 +5,7 @@ Imports System.Data.SqlClient
 Imports System.Windows.Forms
 Namespace SampleApp
 Friend Class clsMain
-    Implements Interface1
+    Implements ICollectionEx
 
     Private sQry As String
     Public Event Begin_Add()
@@ -428,7 +428,7 @@ Friend Class clsMain
         End Try
     End Sub
 
-    Public Sub Remove(ByRef Index As Object) Implements Interface1.Remove
+    Public Sub Remove(ByRef Index As Object) Implements ICollectionEx.Remove
         Try
             ObjMain.Remove(Index)
         Catch ex As Exception
@@ -439,11 +439,11 @@ Friend Class clsMain
     End Sub
 
 
-    Private Sub Add(ByRef newObj As Object, Optional ByRef Key As Object = Nothing, Optional ByRef Before As Object = Nothing, Optional ByRef After As Object = Nothing) Implements Interface1.Add
+    Private Sub Add(ByRef newObj As Object, Optional ByRef Key As Object = Nothing, Optional ByRef Before As Object = Nothing, Optional ByRef After As Object = Nothing) Implements ICollectionEx.Add
 
     End Sub
 
-    Public Sub Interface_Clear() Implements Interface1.Clear
+    Public Sub Interface_Clear() Implements ICollectionEx.Clear
         Try
             ObjMain.Clear()
         Catch ex As Exception
@@ -465,12 +465,12 @@ Friend Class clsMain
         End Get
     End Property
 
-    Private ReadOnly Property Interface1_Item(ByVal Index As Object) As Object
+    Private ReadOnly Property ICollectionEx_Item(ByVal Index As Object) As Object
         Get
             Try
-                Interface1_Item = ObjMain.Item(Index)
+                ICollectionEx_Item = ObjMain.Item(Index)
             Catch ex As Exception
-                Interface1_Item = Nothing
+                ICollectionEx_Item = Nothing
                 ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, _
                   System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, _
                   ex.Message, ex.Source, BtMsgType.BtError, True)
@@ -478,12 +478,12 @@ Friend Class clsMain
         End Get
     End Property
 
-    Private ReadOnly Property Interface1_FormItem(ByVal Index As Object) As Object
+    Private ReadOnly Property ICollectionEx_FormItem(ByVal Index As Object) As Object
         Get
             Try
-                Interface1_FormItem = Me.ObjMain.FormItem(Index)
+                ICollectionEx_FormItem = Me.ObjMain.FormItem(Index)
             Catch ex As Exception
-                Interface1_FormItem = Nothing
+                ICollectionEx_FormItem = Nothing
                 ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name, _
                   System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.ToString, _
                   ex.Message, ex.Source, BtMsgType.BtError, True)

@@ -1,7 +1,7 @@
 Imports UsrRegister
 Namespace ZenmeVo
 Friend Class clsMain
-    Implements Interface1
+    Implements ICollectionEx
 
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     ''''''''''''''''''''''''''''  Collection Class for Fild Set Up  '''''''''''''''''''''''
@@ -431,7 +431,7 @@ Friend Class clsMain
         End Try
     End Sub
 
-    Public Sub Remove(ByRef Index As Object) Implements Interface1.Remove
+    Public Sub Remove(ByRef Index As Object) Implements ICollectionEx.Remove
         Try
             ObjMain.Remove(Index)
 
@@ -440,10 +440,10 @@ Friend Class clsMain
         End Try
     End Sub
 
-    Private Sub Add(ByRef newObj As Object, Optional ByRef Key As Object = Nothing, Optional ByRef Before As Object = Nothing, Optional ByRef After As Object = Nothing) Implements Interface1.Add
+    Private Sub Add(ByRef newObj As Object, Optional ByRef Key As Object = Nothing, Optional ByRef Before As Object = Nothing, Optional ByRef After As Object = Nothing) Implements ICollectionEx.Add
     End Sub
 
-    Public Sub Interface_Clear() Implements Interface1.Clear
+    Public Sub Interface_Clear() Implements ICollectionEx.Clear
         Try
             ObjMain.Clear()
 
@@ -452,7 +452,7 @@ Friend Class clsMain
         End Try
     End Sub
 
-    Public ReadOnly Property Count() As Integer Implements Interface1.Count
+    Public ReadOnly Property Count() As Integer Implements ICollectionEx.Count
         Get
             Try
                 Count = Me.ObjMain.Count
@@ -462,23 +462,23 @@ Friend Class clsMain
         End Get
     End Property
 
-    Private ReadOnly Property Interface1_Item(ByVal Index As Object) As Object
+    Private ReadOnly Property ICollectionEx_Item(ByVal Index As Object) As Object
         Get
             Try
-                Interface1_Item = ObjMain.Item(Index)
+                ICollectionEx_Item = ObjMain.Item(Index)
             Catch ex As Exception
-                Interface1_Item = Nothing
+                ICollectionEx_Item = Nothing
                 UsrRegister.ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name(), System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source, CType(0, UsrRegister.BtMsgType), True)
             End Try
         End Get
     End Property
 
-    Private ReadOnly Property Interface1_FormItem(ByVal Index As Object) As Object Implements Interface1.FormItem
+    Private ReadOnly Property ICollectionEx_FormItem(ByVal Index As Object) As Object Implements ICollectionEx.FormItem
         Get
             Try
-                Interface1_FormItem = ObjMain.FormItem(Index)
+                ICollectionEx_FormItem = ObjMain.FormItem(Index)
             Catch ex As Exception
-                Interface1_FormItem = Nothing
+                ICollectionEx_FormItem = Nothing
                 UsrRegister.ModErrorHand.ErrorLogWrite(System.Reflection.MethodBase.GetCurrentMethod.Name(), System.Reflection.MethodBase.GetCurrentMethod.DeclaringType.ToString, ex.Message, ex.Source, CType(0, UsrRegister.BtMsgType), True)
             End Try
         End Get
