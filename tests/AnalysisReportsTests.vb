@@ -154,7 +154,7 @@ Public Class AnalysisReportsTests
     <Test>
     Public Sub Ims_Xls_Export_Writes_An_Xls_Workbook()
         Dim sFile As String = Path.Combine(sDir, "ims.xls")
-        Assert.That(New clsNipo_Excel_Export().Nipo_Excel_Export("Select A.Ticket_No From View_Slip_ALL A Order By A.Ticket_No", sFile, False, False, False), [Is].True)
+        Assert.That(New clsNPOI_Excel_Export().NPOI_Excel_Export("Select A.Ticket_No From View_Slip_ALL A Order By A.Ticket_No", sFile, False, False, False), [Is].True)
         Using fs As New FileStream(sFile, FileMode.Open)
             Dim oSheet As NPOI.SS.UserModel.ISheet = New NPOI.HSSF.UserModel.HSSFWorkbook(fs).GetSheetAt(0)
             Assert.That(oSheet.GetRow(0).GetCell(0).ToString(), [Is].EqualTo("Ticket_No"))

@@ -370,16 +370,16 @@ iReStartTrv:
 
                 Dim sHeadingStr As String = GetMainHrading()
 
-                Dim clsNipoExcel As New clsNipo_Excel_Export
+                Dim clsNPOIExcel As New clsNPOI_Excel_Export
                 ' Types 3 and 4 differ only in the third argument, which is False for .xls and
                 ' True for .xlsx. Both pass the report heading.
                 If iData_Export_Format_Type = 3 Then
-                    If clsNipoExcel.Nipo_Excel_Export(sSelectQuery, FileName, False, True, True, sHeadingStr) Then bDone = True
+                    If clsNPOIExcel.NPOI_Excel_Export(sSelectQuery, FileName, False, True, True, sHeadingStr) Then bDone = True
                 Else
-                    If clsNipoExcel.Nipo_Excel_Export(sSelectQuery, FileName, True, True, True, sHeadingStr) Then bDone = True
+                    If clsNPOIExcel.NPOI_Excel_Export(sSelectQuery, FileName, True, True, True, sHeadingStr) Then bDone = True
 
                 End If
-                clsNipoExcel = Nothing
+                clsNPOIExcel = Nothing
             End If
             ' The done message appears only when the chosen writer returned True. A False result
             ' ends the export silently.

@@ -135,11 +135,11 @@ Partial Public Class FrmQuery_Report
             ElseIf iData_Export_Format_Type = 2 Then
                 If Exports_In_CSV(sQry, sFile_Path) = True Then bResult = True
             ElseIf iData_Export_Format_Type = 3 Or iData_Export_Format_Type = 4 Then
-                Dim Nipo_Excel_Class As New clsNipo_Excel_Export
-                If Nipo_Excel_Class.Nipo_Excel_Export(sQry, sFile_Path, IIf(iData_Export_Format_Type = 4, True, False), chkIsExport_Header.Checked, True, Me.sFilter) = True Then
+                Dim NPOI_Excel_Class As New clsNPOI_Excel_Export
+                If NPOI_Excel_Class.NPOI_Excel_Export(sQry, sFile_Path, IIf(iData_Export_Format_Type = 4, True, False), chkIsExport_Header.Checked, True, Me.sFilter) = True Then
                     bResult = True
                 End If
-                Nipo_Excel_Class = Nothing
+                NPOI_Excel_Class = Nothing
             End If
             If bResult = True Then
                 MsgBox("Data Export..")

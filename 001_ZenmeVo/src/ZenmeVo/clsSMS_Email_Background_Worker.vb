@@ -334,8 +334,8 @@ Public Class clsSMS_Email_Background_Worker
                 Dim sFolder As String = IO.Path.Combine(Application.StartupPath, "Summary_Mail")
                 IO.Directory.CreateDirectory(sFolder)
                 sAttachment = IO.Path.Combine(sFolder, "Daily_Summary_" & pDate.ToString("ddMMyyyy") & ".xlsx")
-                Dim oExcel As New clsNipo_Excel_Export
-                If oExcel.Nipo_Excel_Export(sQuery, sAttachment, True, True, True, "Date :- " & Format(pDate, DateFormatShow)) = False Then sAttachment = ""
+                Dim oExcel As New clsNPOI_Excel_Export
+                If oExcel.NPOI_Excel_Export(sQuery, sAttachment, True, True, True, "Date :- " & Format(pDate, DateFormatShow)) = False Then sAttachment = ""
             End If
 
             Dim sBody As String = "<html><body><b>" & Net.WebUtility.HtmlEncode(clsComp.pCompNm) & "</b><br>Daily Summary : " & Format(pDate, DateFormatShow) &

@@ -1,10 +1,10 @@
 Namespace ZenmeVo
-Public Class clsNipo_Excel_Export
-    Public Function Nipo_Excel_Export(Optional ByVal sQry As String = "", Optional ByVal sFile_Path As String = "", Optional ByVal xlsx As Boolean = True, Optional ByVal IsExport_Header As Boolean = True, Optional ByVal IsTotal_Require As Boolean = True, Optional ByVal sReport_Filter As String = "") As Boolean
+Public Class clsNPOI_Excel_Export
+    Public Function NPOI_Excel_Export(Optional ByVal sQry As String = "", Optional ByVal sFile_Path As String = "", Optional ByVal xlsx As Boolean = True, Optional ByVal IsExport_Header As Boolean = True, Optional ByVal IsTotal_Require As Boolean = True, Optional ByVal sReport_Filter As String = "") As Boolean
         Try
             ' The result stays False on an empty result or any exception, and errors are shown in
             ' a message box instead of being raised, so callers must check the return value.
-            Nipo_Excel_Export = False
+            NPOI_Excel_Export = False
             Dim ds As New DataSet
             ds = UsrRegister.clsConnection.FillDataTable(sQry, "tbl", ds, 3, True)
             ' With no rows, no file is created or overwritten.
@@ -115,7 +115,7 @@ Public Class clsNipo_Excel_Export
             objWorkBook.Write(fs)
             fs.Close()
             ds = Nothing
-            Nipo_Excel_Export = True
+            NPOI_Excel_Export = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
