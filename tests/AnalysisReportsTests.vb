@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J12 analysis reports (FrmAnalysisReports) and J15 SAP export (FrmExportSAPData). The report
+''' Analysis reports (FrmAnalysisReports) and SAP export (FrmExportSAPData). The report
 ''' form is run from the point after its licence check: Load is not called, the routines it runs
 ''' after Check_License_On_Today_Date are. The fixture's own database on the SQL Server stand-in
 ''' (server from IniAsset.xml) gets the program's schema (ModDataBase) and five tickets, one a day

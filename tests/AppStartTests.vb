@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J1/J2/J3: the program's start. Each fixture works on a database of its own on the SQL Server
+''' The program's start. Each fixture works on a database of its own on the SQL Server
 ''' stand-in (127.0.0.1:14330, as IniAsset.xml ships), so the first-run schema code runs each time.
 ''' The login tests run FrmSplashScreen in this process; the menu test starts the program itself
 ''' and drives it with the keyboard (xdotool) under the tests' X display.

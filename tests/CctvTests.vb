@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J9: cameras. The CCTV setting's IP cameras as ModCCTV / clsCCTV take their pictures (camera
+''' Cameras. The CCTV setting's IP cameras as ModCCTV / clsCCTV take their pictures (camera
 ''' stand-in on WB_CAMERA_PORT and the next port, 8000 / 8001), the snapshots' way into the ticket's
 ''' folder, and the CCTV licence, which keeps the cameras off with no key. The snapshot tests begin
 ''' behind the licence: they set the connection type that Get_CCTV_Loading_Setting sets after it.

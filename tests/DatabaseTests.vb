@@ -2,7 +2,7 @@ Imports System.IO
 Imports UsrRegister
 
 ''' <summary>
-''' J1 database: UsrRegister.clsConnection on the company database that the program's own start
+''' Database: UsrRegister.clsConnection on the company database that the program's own start
 ''' (ProgramDb, ModLoad.Load_Starter) makes on the SQL Server stand-in (stubs/SqlServer), and the
 ''' INI settings through clsApplicationSetting (kernel32 profile stand-in).
 ''' </summary>

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J22: Delete Slip Data (FrmDelete_Slip_Data, key 607) deletes the tickets of a ticket range and
+''' Delete Slip Data (FrmDelete_Slip_Data, key 607) deletes the tickets of a ticket range and
 ''' no others: marked deleted, or removed when Active_Delete_Weighment_Entry_Permanently is set.
 ''' Database: the program's own start on a copy (ProgramDb); message boxes are answered Yes by a timer.
 ''' </summary>

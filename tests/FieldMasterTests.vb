@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J21: the Field2 master (the Field1 screen on tblField02) through the toolbar after logging in:
+''' The Field2 master (the Field1 screen on tblField02) through the toolbar after logging in:
 ''' opened as FormShow opens it (an MDI child with FormKey set), typed into, and saved twice with
 ''' the same name by ModMain.ToolClickHandel through clsMain on the program's own database
 ''' (ProgramDb). Message boxes are recorded and closed by a timer.
@@ -51,7 +51,7 @@ Public Class FieldMasterTests
     End Sub
 
     ''' <summary>
-    ''' J3 Field Setting (FrmFiledSetting, 208): a save rewrites every tblField_Setting row, and the label
+    ''' Field Setting (FrmFiledSetting, 208): a save rewrites every tblField_Setting row, and the label
     ''' loader of the next start (ModField_Label.Get_Lable_Text) reads them all, a row's master check
     ''' kept. Save_Data ends the process once it has written, so it is stopped before it writes (no
     ''' clsComp) and the statement it built is run as it runs it.

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J16: FrmInsert_Query, the ERP statements kept in the INI (section sSection_Name of the program
+''' FrmInsert_Query, the ERP statements kept in the INI (section sSection_Name of the program
 ''' copy's Application_Info.ini) and tested over ODBC. The ERP stand-in is unixODBC with the SQLite
 ''' ODBC driver behind the DSN "ODBC" that .ci/standins writes (ODBCINI). The form is opened as the
 ''' System Setting's API Interface button opens it (behind its today-password), with the

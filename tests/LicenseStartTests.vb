@@ -3,7 +3,7 @@ Imports UsrRegister
 Imports ZenmeVo
 
 ''' <summary>
-''' J1: the start's licence step (FrmLicense_Type.Check_Start_License, which the main window's Load
+''' The start's licence step (FrmLicense_Type.Check_Start_License, which the main window's Load
 ''' runs after the login) on a clean Application_Info.ini: the user takes a serial key licence and
 ''' leaves the key box, which shows this PC's serial no., empty. The licence is refused and nothing
 ''' is stored. The forms are answered by a timer.

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J3: the master forms through the toolbar machinery, as the user drives them after logging in:
+''' The master forms through the toolbar machinery, as the user drives them after logging in:
 ''' the form is opened as FormShow opens it (an MDI child with FormKey set), fields are typed and
 ''' ModMain.ToolClickHandel runs the toolbar command (TLSave, TLSearch, TLFirst, TLNext, TLDelete,
 ''' TLExit) through clsMain on the company database the program's own start makes (ProgramDb) on
@@ -219,7 +219,7 @@ Public Class MasterDataTests
 
     <Test>
     Public Sub Company_Details_Are_Saved_And_Written_To_The_Detail_File()
-        ' The form's Load ends the program at the licence check (no key here): the job begins
+        ' The form's Load ends the program at the licence check (no key here): the test begins
         ' behind it, with the routines Load runs after the check.
         Using frm As New FrmCompanyMaster
             CallPrivate(frm, "FillDs")

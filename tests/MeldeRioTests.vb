@@ -1,5 +1,5 @@
 ''' <summary>
-''' J17: MeldeRio signs "Weighing Management.exe" with ZenmeVo.pfx, both beside the running program
+''' MeldeRio signs "Weighing Management.exe" with ZenmeVo.pfx, both beside the running program
 ''' (Application.StartupPath), through Cryptui's CryptUIWizDigitalSign (stand-in in stubs/native).
 ''' The test certificate is made at run time with openssl and removed afterwards.
 ''' </summary>

@@ -5,7 +5,7 @@ Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J10 net print layout (ZenmeVo.FrmNetPrintSetting) and J11 ticket printing (ModNet_Printing,
+''' Net print layout (ZenmeVo.FrmNetPrintSetting) and ticket printing (ModNet_Printing,
 ''' ModDraft_Printing, ModFrx_Printing) through the program's own routines. Needs the
 ''' SQL Server stand-in
 ''' (stubs/SqlServer) on 127.0.0.1 with the program's own start (ProgramDb); CUPS running with
@@ -99,7 +99,7 @@ Public Class PrintingTests
         Print_Without_Asking()
     End Sub
 
-#Region "J10 layout"
+#Region "Layout"
     <Test>
     Public Sub Moved_Fields_Are_Saved_And_Shown_Again()
         Move_Fields_And_Save(New Point(402, 301), New Point(203, 352))
@@ -167,7 +167,7 @@ Public Class PrintingTests
     End Sub
 #End Region
 
-#Region "J11 net print"
+#Region "Net print"
     ''' <summary>pdftotext -bbox: the box (in points) of the first word that ends in sWord.</summary>
     Private Shared Function Word_Box(ByVal sPdf As String, ByVal sWord As String) As RectangleF
         Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & sPdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
@@ -208,7 +208,7 @@ Public Class PrintingTests
     End Sub
 #End Region
 
-#Region "J11 draft print"
+#Region "Draft print"
     Private Function Spool_Files() As List(Of String)
         If Not Directory.Exists(sSpool_Dir) Then Return New List(Of String)
         Return Directory.GetFiles(sSpool_Dir, "*.prn").ToList()
@@ -310,7 +310,7 @@ Public Class PrintingTests
     End Sub
 #End Region
 
-#Region "J11 Crystal print"
+#Region "Crystal print"
     ''' <summary>The ticket printed through the Crystal report (Printing Type 2): its record is read by
     ''' the report's selection formula from the data source the start names (sDSN_Name).</summary>
     <Test>
@@ -328,7 +328,7 @@ Public Class PrintingTests
     End Sub
 #End Region
 
-#Region "J11 PDF export"
+#Region "PDF export"
     <Test>
     Public Sub Ticket_Pdf_Export_Writes_The_File()
         Dim sDir As String = Path.Combine(Path.GetTempPath(), "pdf_" & Guid.NewGuid().ToString("N"))

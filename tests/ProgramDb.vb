@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Fixture code shared by the test classes whose jobs read and write the company database: the
+''' Fixture code shared by the test classes whose tests read and write the company database: the
 ''' program's own start (ModLoad.Load_Starter) on a copy of the program files with a database of
 ''' its own on the SQL Server stand-in, which gives the connection strings, schema and default data.
 ''' Set up as My.Application's Startup does (company 1, year 1) with the paths on the program copy.

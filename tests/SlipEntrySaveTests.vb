@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J4 save path of the weighment entry (ZenmeVo.FrmSlipEntry) through the form's own routines, run from the point
+''' The save path of the weighment entry (ZenmeVo.FrmSlipEntry) through the form's own routines, run from the point
 ''' after the licence checks (Load / btnSave_Click are not called; SaveData and the calculation
 ''' handlers are), on the company database the program's own start makes (ProgramDb) on the SQL
 ''' Server stand-in (stubs/SqlServer) on 127.0.0.1.

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J4: weighment entry (ZenmeVo.FrmSlipEntry) through the form's own routines, run from the point
+''' Weighment entry (ZenmeVo.FrmSlipEntry) through the form's own routines, run from the point
 ''' after the licence checks (Load / btnSave_Click are not called; SaveData and the calculation
 ''' handlers are).
 ''' Message boxes are counted and closed by a timer, as in MeldeRioTests.

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' J8: SMS / e-mail. Message building through FrmSMS_Email_Setting's own sample routine, and the
+''' SMS / e-mail. Message building through FrmSMS_Email_Setting's own sample routine, and the
 ''' sending path of the queue rows the weighment entry writes (tblSlip_SMS) to the SMTP and web SMS
 ''' stand-ins. The tries begin behind the SMS licence: the module settings Get_SMS_Email_Setting
 ''' loads after the licence check are set here. Needs the SQL Server stand-in with the company

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' J7 system settings (ZenmeVo.FrmSystemSetting) and J9 CCTV settings (ZenmeVo.FrmCCTV_Setting,
+''' System settings (ZenmeVo.FrmSystemSetting) and CCTV settings (ZenmeVo.FrmCCTV_Setting,
 ''' ModCCTV, clsCCTV) through the forms' own routines: a control the user changed is marked by its
 ''' handler, Save_Setting / Setting_Save write it, and a new form shows it again through
 ''' Refresh_Setting / Setting_Refresh. Needs the company database the program's own start makes
@@ -68,7 +68,7 @@ Public Class SystemSettingTests
         Return frm2
     End Function
 
-#Region "System setting (J7)"
+#Region "System setting"
     <Test>
     Public Sub Setting_Is_Saved_And_Shown_Again()
         Dim frm As New ZenmeVo.FrmSystemSetting
@@ -265,7 +265,7 @@ Public Class SystemSettingTests
     End Sub
 #End Region
 
-#Region "CCTV setting (J9)"
+#Region "CCTV setting"
     Private Shared Function Cctv_Saved_And_Reopened(ByVal frm As ZenmeVo.FrmCCTV_Setting) As ZenmeVo.FrmCCTV_Setting
         Assert.That(CallPrivate(frm, "Setting_Save"), [Is].True)
         frm.Dispose()

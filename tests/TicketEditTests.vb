@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J14: FrmTicket_Edit_Sub, the form the weighment entry's EDIT action opens for a saved ticket
+''' FrmTicket_Edit_Sub, the form the weighment entry's EDIT action opens for a saved ticket
 ''' (iTicket_Edit_Ticket_No). The weighment entry itself ends at its licence check, so the test
 ''' begins behind it: the ticket row is inserted, the edit form is opened for it, the vehicle and the
 ''' deduction are changed and Save is pressed; the row, the audit rows and the slip register

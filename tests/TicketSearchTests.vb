@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J24: Ticket Search (FrmTicket_Serach, key 610) finds a ticket by vehicle (a part of it) and gross
+''' Ticket Search (FrmTicket_Serach, key 610) finds a ticket by vehicle (a part of it) and gross
 ''' date and lists it as the one to print. Database: the program's own start on a copy (ProgramDb).
 ''' </summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J20: a user made in the user master (FrmUserMaster, key 104) through the toolbar, with a password,
+''' A user made in the user master (FrmUserMaster, key 104) through the toolbar, with a password,
 ''' a ticket flag, rights on one form and one analysis report, logs in (FrmSplashScreen, after Log
 ''' Out) with that password; what the program then reads for it through clsUser is only what was
 ''' ticked: the menu (clsMenu.Menu_Enable) and the toolbar rights (GetUserRight).

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports ZenmeVo
 
 ''' <summary>
-''' J16: the password rule of FrmChange_User_Password (key 608) and the login that follows
+''' The password rule of FrmChange_User_Password (key 608) and the login that follows
 ''' (FrmSplashScreen): the old password must be the one logged in with, the new one typed twice
 ''' alike (spaces around it do not count); then the new one logs in and the old one is refused.
 ''' Like AppStartTests, the fixture works on a copy of the program with a database of its own on the

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports UsrRegister
 
 ''' <summary>
-''' J5/J18: UsrRegister's own code. Weight frames reach clsComPort the way the program sends them:
+''' UsrRegister's own code. Weight frames reach clsComPort the way the program sends them:
 ''' OpenComPort with a tblComPort_Setup row, the indicator writing to a serial port (a socat PTY
 ''' pair) or to a TCP socket on 127.0.0.1, and the class's timer reading them into iNewWeigh.
 ''' Licence checks run on a clean Application_Info.ini (kernel32 stand-in) and must refuse.
