@@ -63,7 +63,7 @@ Public Class clsConnection
                 DsTmp = Access_Con.FillDataSet(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 DsTmp = oracle_Con.FillDataSet(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -88,7 +88,7 @@ Public Class clsConnection
                 DsTmp = Access_Con.FillDataTable(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), TblNm, Ds, pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 DsTmp = oracle_Con.FillDataTable(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), TblNm, Ds, pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -115,7 +115,7 @@ Public Class clsConnection
                 blnResult = Access_Con.ExicuteNoneQuery(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 blnResult = oracle_Con.ExicuteNoneQuery(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -175,7 +175,7 @@ Public Class clsConnection
                 blnResult = Access_Con.ExicuteNoneQuery(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 blnResult = oracle_Con.ExicuteNoneQuery(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -202,7 +202,7 @@ Public Class clsConnection
                 blnResult = Access_Con.ExicuteNoneQueryWithoutTransection(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 blnResult = oracle_Con.ExicuteNoneQueryWithoutTransection(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -228,7 +228,7 @@ Public Class clsConnection
                 nRes = Access_Con.RecordExist(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 nRes = oracle_Con.RecordExist(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -255,7 +255,7 @@ Public Class clsConnection
                 nRes = Access_Con.RecordExist(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 nRes = oracle_Con.RecordExist(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -302,7 +302,7 @@ Public Class clsConnection
                 Access_ConTest.Close()
                 blnResult = True
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 blnResult = oracle_Con.Ora_Check_Connection(sConStr, True)
                 oracle_Con = Nothing
             End If
@@ -337,7 +337,7 @@ Public Class clsConnection
         Try
 
             If pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 blnResult = oracle_Con.Execute_Oracle_Batch_Statment(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -632,7 +632,7 @@ Public Class clsConnection
                 nKey = Access_Con.GetKey("iKey", "tblKey", "", IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 nKey = oracle_Con.GetKey(SP_Name, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -799,7 +799,7 @@ Public Class clsConnection
                 iTmp = Access_Con.ExecuteScalar(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 iTmp = oracle_Con.ExecuteScalar(sStr, IIf(ConType = 1, ConStrMaster, IIf(ConType = 2, ConStrSys, ConStrComp)), pRise_Error)
                 oracle_Con = Nothing
             End If
@@ -870,7 +870,7 @@ Public Class clsConnection
                 sTmpStr = Access_Con.Get_Max_Slip_Ticket_No(ConStrComp, pRise_Error)
                 Access_Con = Nothing
             ElseIf pDataBase_Type = 2 Then
-                Dim oracle_Con As New clsOracel_Connector
+                Dim oracle_Con As New clsOracle_Connector
                 sTmpStr = oracle_Con.Get_Max_Slip_Ticket_No(ConStrComp, pRise_Error)
                 oracle_Con = Nothing
             End If

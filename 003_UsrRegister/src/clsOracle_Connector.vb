@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 ''' Every method builds a new connection and stores the connection, command, adapter and transaction
 ''' in these shared fields. One instance must therefore never run two calls at the same time.
 ''' </summary>
-Class clsOracel_Connector
+Class clsOracle_Connector
 
     Private Con As System.Data.OracleClient.OracleConnection
     Private bTran As System.Data.OracleClient.OracleTransaction
