@@ -387,7 +387,7 @@ Partial Public Class FrmSlipEntry
         End Try
     End Function
     Private Sub Compress_Image_File_Anti(ByVal bmp1 As Bitmap, ByVal sSave_As_FileName As String)
-        Dim jgpEncoder As ImageCodecInfo = GetEncoder(ImageFormat.Jpeg)
+        Dim jpgEncoder As ImageCodecInfo = GetEncoder(ImageFormat.Jpeg)
         Dim myEncoder As Encoder = Encoder.Quality
         Dim myEncoderParameters = New EncoderParameters(1)
         ' The JPEG Quality parameter takes a Long on a 0–100 scale, hence 50&. A plain Integer
@@ -396,7 +396,7 @@ Partial Public Class FrmSlipEntry
         myEncoderParameters.Param(0) = myEncoderParameter
         ' The folder path is joined to the file name with no separator, so
         ' sCCTV_Folder_Path_Temp_anti_theft must end with one.
-        bmp1.Save(sCCTV_Folder_Path_Temp_anti_theft & sSave_As_FileName, jgpEncoder, myEncoderParameters)
+        bmp1.Save(sCCTV_Folder_Path_Temp_anti_theft & sSave_As_FileName, jpgEncoder, myEncoderParameters)
     End Sub
 End Class
 End Namespace
