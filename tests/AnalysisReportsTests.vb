@@ -44,7 +44,7 @@ Public Class AnalysisReportsTests
         oIni.iniFileRead(Path.Combine(TestContext.CurrentContext.TestDirectory, "IniAsset.xml"))
         ModVariable.DFStart = "'" : ModVariable.DFEnd = "'" : ModVariable.DFTStart = "'" : ModVariable.DFTEnd = "'"
         UsrRegister.ModVariable.TrueValue = "1" : UsrRegister.ModVariable.FalseValue = "0"
-        UsrRegister.ModVariable.pDataBase_Type = 0
+        UsrRegister.ModVariable.pDataBase_Type = UsrRegister.clsConnection.DataBase_Type.SQL_Server
         With ModMain.clsComp
             .pDataBase_Type = "0" : .pSqlServerNm = oIni.Server_Name : .pSqlUserNm = oIni.User_Name : .pSqlPass = oIni.Password
             .pMode = CInt(oIni.Mode) : .pSqlMainDbNm = sDataBase : .pSqlCompDbNm = sDataBase : .pCompNm = "Test Company"

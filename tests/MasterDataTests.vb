@@ -210,7 +210,7 @@ Public Class MasterDataTests
             Assert.That(lMsg.Last(), [Is].EqualTo("You Have No Right to Add "))
             Assert.That(Count("tblParty_Master", "Party_Code_No = 'PA09'"), [Is].EqualTo(0))
         Finally
-            UsrRegister.ModVariable.iUserType = 0
+            UsrRegister.ModVariable.iUserType = UserType.Administrator
             UsrRegister.ModVariable.UserID = 1
             UsrRegister.clsConnection.ExicuteNoneQuery(" Delete From tblCompany_Setting Where SettingName = 'ChkApplyUserRightAddEditDelete' ", 3, True)
             ModFunction.FillDsGlobalMaster()

@@ -89,7 +89,7 @@ Partial Public Class FrmComport_Setup
             blnLoad = False
 
             ToolClickHandel("TLAdd", iFormKey)
-            If iLanguage_Type <> 0 Then get_Literals(Me, False, "0")
+            If iLanguage_Type <> Language_Type.English Then get_Literals(Me, False, "0")
         Catch ex As Exception
             blnLoad = False
             ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source, BtMsgType.BtError, True)

@@ -33,7 +33,7 @@ Partial Public Class FrmTicket_Edit_Sub
             txtGrossWt.iFormat = sFormat : txtTareWt.iFormat = sFormat : txtNetWt.iFormat = sFormat
             iniText()
             Fill_Data(iTicket_Edit_Ticket_No)
-            If ModLanguage.iLanguage_Type <> 0 Then ModLanguage.get_Literals(Me, True, "0")
+            If ModLanguage.iLanguage_Type <> ModLanguage.Language_Type.English Then ModLanguage.get_Literals(Me, True, "0")
         Catch ex As Exception
             ModErrorHand.ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Name, ex.Message, ex.Source, BtMsgType.BtError, True)
         End Try
