@@ -281,8 +281,8 @@ Partial Public Class FrmSlipEntry
                     If arr(i, 2) = False Then Continue For
                     sw.WriteLine(CStr(arr(i, 0) & "").PadRight(20) & " : " & Row(arr(i, 1)).ToString)
                 Next
-                If Row("GrossDate").ToString <> "" Then sw.WriteLine(CStr(sGross_Label & " Date").PadRight(20) & " : " & Format(Row("GrossDate"), DateFormatShow) & " " & Row("GrossTime").ToString)
-                If Row("TareDate").ToString <> "" Then sw.WriteLine(CStr(sTare_Label & " Date").PadRight(20) & " : " & Format(Row("TareDate"), DateFormatShow) & " " & Row("TareTime").ToString)
+                If Row("GrossDate").ToString <> "" Then sw.WriteLine((sGross_Label & " Date").PadRight(20) & " : " & Format(Row("GrossDate"), DateFormatShow) & " " & Row("GrossTime").ToString)
+                If Row("TareDate").ToString <> "" Then sw.WriteLine((sTare_Label & " Date").PadRight(20) & " : " & Format(Row("TareDate"), DateFormatShow) & " " & Row("TareTime").ToString)
             End Using
         Catch ex As Exception
             ErrorLogWrite(System.Reflection.MethodInfo.GetCurrentMethod.Name, Me.Name, ex.Message, ex.Source)
