@@ -92,12 +92,7 @@ Public Class UsrRegisterTests
     Public Sub Variable_Length_Frames_End_At_The_End_Char()
         ' The end character comes from tblComPort_Setup_Flexy, read through clsConnection from the
         ' SQL Server stand-in (stubs/SqlServer, port WB_SQL_PORT or 14330).
-        Dim sPort As String = If(Environment.GetEnvironmentVariable("WB_SQL_PORT"), "14330")
-        Dim sDb As String = "UsrRegister_Test_" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        ModVariable.pDataBase_Type = clsConnection.DataBase_Type.SQL_Server
-        clsConnection.ConStrMaster = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=master;User ID=sa;Password=x"
-        clsConnection.ConStrComp = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=" & sDb & ";User ID=sa;Password=x"
-        Assert.That(clsConnection.ExicuteNoneQuery("Create Database " & sDb, 1, False), [Is].True, "SQL Server stand-in not reachable")
+        Dim sDb As String = New_Test_Database()
         Try
             Assert.That(clsConnection.ExicuteNoneQuery("Create Table tblComPort_Setup_Flexy (Comp_Description nvarchar(50), End_Char nvarchar(20), Indicator_Type int)", 3, False), [Is].True)
             Dim cmd As New SqlClient.SqlCommand("Insert Into tblComPort_Setup_Flexy (Comp_Description, End_Char, Indicator_Type) Values (@Name, @End, @Type)")
@@ -280,12 +275,7 @@ Public Class UsrRegisterTests
     <Test>
     Public Sub Code_To_Name_Gives_The_Default_For_A_Null_Value()
         ' As the slip entry reads a vehicle's tare weight, which may be empty.
-        Dim sPort As String = If(Environment.GetEnvironmentVariable("WB_SQL_PORT"), "14330")
-        Dim sDb As String = "UsrRegister_Test_" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        ModVariable.pDataBase_Type = clsConnection.DataBase_Type.SQL_Server
-        clsConnection.ConStrMaster = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=master;User ID=sa;Password=x"
-        clsConnection.ConStrComp = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=" & sDb & ";User ID=sa;Password=x"
-        Assert.That(clsConnection.ExicuteNoneQuery("Create Database " & sDb, 1, False), [Is].True, "SQL Server stand-in not reachable")
+        Dim sDb As String = New_Test_Database()
         Try
             Assert.That(clsConnection.ExicuteNoneQuery("Create Table tblVehicle (Vehicle_No nvarchar(50), TareWeight float)", 3, False), [Is].True)
             Assert.That(clsConnection.ExicuteNoneQuery("Insert Into tblVehicle (Vehicle_No, TareWeight) Values ('GJ01', NULL)", 3, False), [Is].True)
@@ -294,6 +284,18 @@ Public Class UsrRegisterTests
             clsConnection.ExicuteNoneQuery("Drop Database " & sDb, 1, False)
         End Try
     End Sub
+
+    ' A new empty database on the SQL Server stand-in (port WB_SQL_PORT or 14330), made the
+    ' library's company database; the caller drops it.
+    Private Function New_Test_Database() As String
+        Dim sPort As String = If(Environment.GetEnvironmentVariable("WB_SQL_PORT"), "14330")
+        Dim sDb As String = "UsrRegister_Test_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        ModVariable.pDataBase_Type = clsConnection.DataBase_Type.SQL_Server
+        clsConnection.ConStrMaster = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=master;User ID=sa;Password=x"
+        clsConnection.ConStrComp = "Data Source=127.0.0.1," & sPort & ";Initial Catalog=" & sDb & ";User ID=sa;Password=x"
+        Assert.That(clsConnection.ExicuteNoneQuery("Create Database " & sDb, 1, False), [Is].True, "SQL Server stand-in not reachable")
+        Return sDb
+    End Function
 #End Region
 
 #Region "User rights"
