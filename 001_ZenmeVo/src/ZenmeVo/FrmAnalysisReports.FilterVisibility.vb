@@ -256,10 +256,6 @@ Partial Public Class FrmAnalysisReports
                 txtToSlipNo.Visible = True
                 lblFronSlipNo.Visible = True
                 txtFromSlipNo.Visible = True
-
-                ' The reset at the top restores this label text for every report, and the Multi
-                ' Weighing Slip block below renames this label. Setting it here again is harmless.
-                lblFronSlipNo.Text = "From Slip No :"
             End If
 
             ' Only the single "from" slip box is shown here, relabelled as a group number. The

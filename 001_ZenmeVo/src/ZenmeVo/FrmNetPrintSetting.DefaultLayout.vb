@@ -448,7 +448,6 @@ Partial Public Class FrmNetPrintSetting
 				Charges.Width = Supplier_Name.Width - Gross_Time.Width
 				PaymentMode.Width = Gross_Time.Width
 
-				Print_Date.Top = Ticket_No.Top
 				Print_Time.Top = Ticket_No.Top
 
 				Print_Date.Left = 350

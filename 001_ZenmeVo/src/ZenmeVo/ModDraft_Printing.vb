@@ -195,8 +195,6 @@ Public Module ModDraft_Printing
                             For i As Integer = 0 To Ds_Print.Tables("tblFld").Rows.Count - 1
                                 sHeader = ""
                                 sHeader = Ds_Print.Tables("tblFld").Rows(i).Item("Field_Name")
-                                ' The whole field name is compared, whatever the column widths.
-                                sHeader = Ds_Print.Tables("tblFld").Rows(i).Item("Field_Name").ToString()
 
                                 If sHeader = "Party_Name" Then
                                     If bln_Party_IsVisible Then
