@@ -321,6 +321,17 @@ Public Class UsrRegisterTests
     End Sub
 #End Region
 
+#Region "Raw printer"
+    ' The default printer, as the DOS print uses it; the winspool stand-in spools to $WB_SPOOL_DIR.
+    Private ReadOnly sPrinter As String = New LPrinter().PrinterName
+
+    <Test>
+    Public Sub Send_Reports_Whether_The_Printer_Took_The_Job()
+        Assert.That(LPrinter.SendStringToPrinter(sPrinter, "Ticket 1" & vbCrLf), [Is].True)
+        Assert.That(LPrinter.SendStringToPrinter("", "Ticket 1" & vbCrLf), [Is].False)
+    End Sub
+#End Region
+
     ''' <summary>
     ''' Runs f while a timer on this thread closes (and counts) any message box or prompt it opens.
     ''' </summary>

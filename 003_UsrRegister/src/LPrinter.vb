@@ -203,14 +203,14 @@ Public Class LPrinter
     Public Shared Function SendStringToPrinter(ByVal szPrinterName As String, szString As String) As Boolean
         Dim nLength As Integer
         Dim pBytes As IntPtr
+        Dim bSuccess As Boolean = False
 
         ' StringToCoTaskMemAnsi adds a terminating null. Passing the character count leaves that
         ' null out of the data sent.
         nLength = szString.Length
         pBytes = Marshal.StringToCoTaskMemAnsi(szString)
-        SendBytesToPrinter(szPrinterName, pBytes, nLength)
+        bSuccess = SendBytesToPrinter(szPrinterName, pBytes, nLength)
         Marshal.FreeCoTaskMem(pBytes)
-        ' Returns True whatever SendBytesToPrinter reports.
-        Return True
+        Return bSuccess
     End Function
 End Class
