@@ -330,6 +330,22 @@ Public Class UsrRegisterTests
         Assert.That(LPrinter.SendStringToPrinter(sPrinter, "Ticket 1" & vbCrLf), [Is].True)
         Assert.That(LPrinter.SendStringToPrinter("", "Ticket 1" & vbCrLf), [Is].False)
     End Sub
+
+    <Test>
+    Public Sub Printer_Opens_Again_After_A_Job_That_Could_Not_Start()
+        ' The stand-in cannot start a job while its spool folder is a file.
+        Dim sSpool As String = Environment.GetEnvironmentVariable("WB_SPOOL_DIR")
+        Dim pr As New LPrinter
+        File.WriteAllText(Path.Combine(sRoot, "spool"), "")
+        Environment.SetEnvironmentVariable("WB_SPOOL_DIR", Path.Combine(sRoot, "spool"))
+        Try
+            Assert.That(pr.Open("Ticket 1"), [Is].False)
+        Finally
+            Environment.SetEnvironmentVariable("WB_SPOOL_DIR", sSpool)
+        End Try
+        Assert.That(pr.Open("Ticket 1"), [Is].True)
+        Assert.That(pr.Close(), [Is].True)
+    End Sub
 #End Region
 
     ''' <summary>

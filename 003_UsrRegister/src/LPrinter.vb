@@ -98,6 +98,8 @@ Public Class LPrinter
             DocInf.pDataType = "RAW"
             bResult = StartDocPrinter(HandlePrinter, 1, DocInf)
             If bResult = False Then
+                ClosePrinter(HandlePrinter)
+                HandlePrinter = IntPtr.Zero
                 Return False
             Else
                 StartPagePrinter(HandlePrinter)
