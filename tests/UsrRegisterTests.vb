@@ -327,8 +327,14 @@ Public Class UsrRegisterTests
 
     <Test>
     Public Sub Send_Reports_Whether_The_Printer_Took_The_Job()
+        Dim sFile As String = Path.Combine(sRoot, "Print_Ticket.txt")
+        File.WriteAllText(sFile, "Ticket 1" & vbCrLf)
         Assert.That(LPrinter.SendStringToPrinter(sPrinter, "Ticket 1" & vbCrLf), [Is].True)
         Assert.That(LPrinter.SendStringToPrinter("", "Ticket 1" & vbCrLf), [Is].False)
+        ' A file another program holds open for reading is still sent.
+        Using fs As New FileStream(sFile, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Assert.That(LPrinter.SendFileToPrinter(sPrinter, sFile), [Is].True)
+        End Using
     End Sub
 
     <Test>

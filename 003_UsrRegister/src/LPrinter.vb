@@ -183,7 +183,7 @@ Public Class LPrinter
     ''' Convert.ToInt32 throws for files over Int32.MaxValue bytes.
     ''' </summary>
     Public Shared Function SendFileToPrinter(ByVal szPrinterName As String, szFileName As String) As Boolean
-        Dim fs As New FileStream(szFileName, FileMode.Open)
+        Dim fs As New FileStream(szFileName, FileMode.Open, FileAccess.Read)
         Dim br As New BinaryReader(fs)
         Dim bytes As Byte() = New Byte(fs.Length - 1) {}
         Dim bSuccess As Boolean = False
