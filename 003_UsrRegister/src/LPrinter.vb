@@ -60,7 +60,7 @@ Public Class LPrinter
     <DllImport("winspool.drv", EntryPoint:="WritePrinter", ExactSpelling:=True, SetLastError:=False, CharSet:=CharSet.Ansi, CallingConvention:=CallingConvention.StdCall)> Public Shared Function WritePrinter(ByVal hPrinter As IntPtr, _
                ByVal data As String, _
                ByVal buf As Int32, _
-               ByRef pcWritten As Int32) As Long
+               ByRef pcWritten As Int32) As Boolean
     End Function
     ''' <summary>
     ''' This overload takes unmanaged bytes and is used only by SendBytesToPrinter. The caller keeps

@@ -54,8 +54,7 @@ int StartPagePrinter(printer_t *h)
     return 1;
 }
 
-/* 64-bit return: LPrinter declares one overload As Long, the other As Boolean. */
-int64_t WritePrinter(printer_t *h, const void *buf, uint32_t count, uint32_t *written)
+int WritePrinter(printer_t *h, const void *buf, uint32_t count, uint32_t *written)
 {
     size_t n;
     if (written) *written = 0;
