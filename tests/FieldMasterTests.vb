@@ -81,6 +81,22 @@ Public Class FieldMasterTests
         Assert.That(ModField_Label.bln_Party_IsCheck_From_Master, [Is].False)
     End Sub
 
+    ''' <summary>
+    ''' A user defined field named with a space or a reserved word becomes a column of View_UDF,
+    ''' and the slip views built on it follow (ModDataBase.Create_UDF_View).
+    ''' </summary>
+    <Test>
+    Public Sub Udf_View_Is_Built_For_A_Name_With_A_Space_Or_A_Reserved_Word()
+        lMsg.Clear()
+        ProgramDb.Execute(" Insert Into tblUDF_Master (UDF_Code, UDF_ID, UDF_Name, Seq_No) Values (1, 1, 'Gate Pass', 1), (2, 2, 'Order', 2) ")
+        ProgramDb.Execute(" Insert Into tblSlip_UDF (UDF_Ticket_No, UDF_ID, UDF_Name, UDF_Value) Values (901, 1, 'Gate Pass', 'GP7'), (901, 2, 'Order', 'PO3') ")
+        ModDataBase.Create_UDF_View()
+        Assert.That(lMsg, [Is].Empty)
+        Assert.That(ProgramDb.Scalar(" Select [Gate Pass] From View_UDF Where UDF_Ticket_No = 901 "), [Is].EqualTo("GP7"))
+        Assert.That(ProgramDb.Scalar(" Select [Order] From View_UDF Where UDF_Ticket_No = 901 "), [Is].EqualTo("PO3"))
+        Assert.That(UsrRegister.clsConnection.RecordExist(" Select Count(*) From View_Slip_ALL_UDF_SMS ", 3, False), [Is].EqualTo(0))
+    End Sub
+
     <OneTimeTearDown>
     Public Sub Stop_Timer()
         tmr.Dispose()

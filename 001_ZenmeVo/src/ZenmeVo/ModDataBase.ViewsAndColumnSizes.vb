@@ -20,7 +20,7 @@ Partial Module ModDataBase
                 End Try
                 sQry = ""
                 sQry = _
-                    " Select UDF_Name = STUFF ((SELECT TOP 10 ', ' + CAST(g.UDF_Name AS VARCHAR(MAX))  FROM tblUDF_Master g   FOR XMl PATH('')),1,1,'') "
+                    " Select UDF_Name = STUFF ((SELECT TOP 10 ', [' + REPLACE(CAST(g.UDF_Name AS VARCHAR(MAX)), ']', ']]') + ']'  FROM tblUDF_Master g   FOR XMl PATH('')),1,1,'') "
                 Dim sUDF_Name As String = clsConnection.GetCode2Name(sQry, 3, "", True)
 
                 sQry = ""
@@ -32,9 +32,8 @@ Partial Module ModDataBase
                             " Create View View_UDF As Select UDF_Ticket_No From tblSlip_UDF "
                     clsConnection.ExicuteNoneQuery(sQry, 3, True)
                 Else
-                    ' Each name goes unbracketed into both the select list and the PIVOT IN list.
-                    ' A name that is not a valid column identifier makes the Create View fail, and
-                    ' the outer Catch then skips every view after it.
+                    ' Each name goes bracketed into both the select list and the PIVOT IN list, so
+                    ' a name with a space or a reserved word is still a valid column identifier.
                     sQry = _
                     " Create View View_UDF As( select UDF_Ticket_No " _
                     & IIf(sUDF_Name = "", "", " , ") & sUDF_Name & " " _
