@@ -110,7 +110,7 @@ Partial Module ModDataBase
                 sQry = _
                   " Create Procedure View_UDF " _
                   & " AS " _
-                  & " TRANSFORM Max([k.UDF_Value]) " _
+                  & " TRANSFORM Max(k.UDF_Value) " _
                   & " SELECT k.UDF_Ticket_No " _
                   & " FROM tblSlip_UDF As k " _
                   & " GROUP BY k.UDF_Ticket_No " _
