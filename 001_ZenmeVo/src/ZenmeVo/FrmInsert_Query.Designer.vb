@@ -72,7 +72,7 @@ Partial Class FrmInsert_Query
         Me.txtInsert_Query.Size = New System.Drawing.Size(431, 70)
         Me.txtInsert_Query.TabIndex = 27
         Me.ToolTip1.SetToolTip(Me.txtInsert_Query, "== Replace Parameter In SQL Query ==" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?NOW_DATE#]   = '"" & Format(Now, D" & _
-                "ateFormatStore & "" hh:mm:ss"") & ""'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?WT#]" & Global.Microsoft.VisualBasic.ChrW(9) & " = Live Weig" & _
+                "ateFormatStore & "" HH:mm:ss"") & ""'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?WT#]" & Global.Microsoft.VisualBasic.ChrW(9) & " = Live Weig" & _
                 "ht ")
         '
         'Label7
@@ -108,7 +108,7 @@ Partial Class FrmInsert_Query
         Me.txtUpdate_Query.Size = New System.Drawing.Size(431, 70)
         Me.txtUpdate_Query.TabIndex = 29
         Me.ToolTip1.SetToolTip(Me.txtUpdate_Query, "== Replace Parameter In SQL Query ==" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?NOW_DATE#]   = '"" & Format(Now, D" & _
-                "ateFormatStore & "" hh:mm:ss"") & ""'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?WT#]" & Global.Microsoft.VisualBasic.ChrW(9) & " = Live Weig" & _
+                "ateFormatStore & "" HH:mm:ss"") & ""'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?WT#]" & Global.Microsoft.VisualBasic.ChrW(9) & " = Live Weig" & _
                 "ht ")
         '
         'Label1
@@ -144,7 +144,7 @@ Partial Class FrmInsert_Query
         Me.txtDelete_Query.Size = New System.Drawing.Size(431, 70)
         Me.txtDelete_Query.TabIndex = 31
         Me.ToolTip1.SetToolTip(Me.txtDelete_Query, "== Replace Parameter In SQL Query ==" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?NOW_DATE#]   = '"" & Format(Now, D" & _
-                "ateFormatStore & "" hh:mm:ss"") & ""'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?WT#]" & Global.Microsoft.VisualBasic.ChrW(9) & " = Live Weig" & _
+                "ateFormatStore & "" HH:mm:ss"") & ""'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?WT#]" & Global.Microsoft.VisualBasic.ChrW(9) & " = Live Weig" & _
                 "ht ")
         '
         'Label2
@@ -400,7 +400,7 @@ Partial Class FrmInsert_Query
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "SQL Query"
         Me.ToolTip1.SetToolTip(Me, "== Replace Parameter In SQL Query ==" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?NOW_DATE#]   = '"" & Format(Now, D" & _
-                "ateFormatStore & "" hh:mm:ss"") & ""'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?WT#]" & Global.Microsoft.VisualBasic.ChrW(9) & " = Live Weig" & _
+                "ateFormatStore & "" HH:mm:ss"") & ""'" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "[#?WT#]" & Global.Microsoft.VisualBasic.ChrW(9) & " = Live Weig" & _
                 "ht ")
         Me.Panel6.ResumeLayout(False)
         Me.Panel3.ResumeLayout(False)
