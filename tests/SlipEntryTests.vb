@@ -114,13 +114,20 @@ Public Class SlipEntryTests
     End Sub
 
     <Test>
-    Public Sub Deduction_Percent_Rounds_To_Step_Ten()
+    Public Sub Deduction_Percent_Rounds_Up_To_The_Step()
         ZenmeVo.ModVariable.blnActive_Round_Deduction = True
         ZenmeVo.ModVariable.iRound_Deduction_Weight = 10
         Ctl("txtNetWt").Text = "12345"
         Ctl("txtDeduction_Per").Text = "2.5"
         CallPrivate("txtDeduction_Per_KeyDown", Ctl("txtDeduction_Per"), New KeyEventArgs(Keys.Enter))
         Assert.That(Val(Ctl("txtDeduction_Wt").Text), [Is].EqualTo(310))
+        ' Step 5: 308.62 and 303.xx go up to the next multiple of 5.
+        ZenmeVo.ModVariable.iRound_Deduction_Weight = 5
+        CallPrivate("txtDeduction_Per_KeyDown", Ctl("txtDeduction_Per"), New KeyEventArgs(Keys.Enter))
+        Assert.That(Val(Ctl("txtDeduction_Wt").Text), [Is].EqualTo(310))
+        Ctl("txtDeduction_Per").Text = "2.46"
+        CallPrivate("txtDeduction_Per_KeyDown", Ctl("txtDeduction_Per"), New KeyEventArgs(Keys.Enter))
+        Assert.That(Val(Ctl("txtDeduction_Wt").Text), [Is].EqualTo(305))
     End Sub
 
     <Test>

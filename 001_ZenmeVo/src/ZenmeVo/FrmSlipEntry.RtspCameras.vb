@@ -34,14 +34,14 @@ Partial Public Class FrmSlipEntry
                             txtDeduction_Wt.Text = Math.Round(CDbl(txtDeduction_Wt.Text), iRound_Deduction_Weight)
                         ElseIf iRound_Deduction_Weight = 5 Or iRound_Deduction_Weight = 10 Then
                             Dim iWeight As Integer = CInt(Int(txtDeduction_Wt.Text))
-                            Dim iRemainder As Integer = iWeight Mod 10
+                            Dim iRemainder As Integer = iWeight Mod iRound_Deduction_Weight
                             If iRemainder = 0 Then
                                 txtDeduction_Wt.Text = iWeight
                             Else
-                                ' Step 5 or 10 works on the whole part only. It keeps the tens and
-                                ' adds the step unless the value is already a multiple of 10.
-                                ' Example: 308.62 becomes 308, which gives 305 with step 5 and 310
-                                ' with step 10. 300 stays 300.
+                                ' Step 5 or 10 works on the whole part only. It rounds up to the
+                                ' next multiple of the step unless the value is already one.
+                                ' Example: 308.62 becomes 308, which gives 310 with step 5 or 10,
+                                ' and 303 gives 305 with step 5. 300 stays 300.
                                 txtDeduction_Wt.Text = iWeight - iRemainder + iRound_Deduction_Weight
                             End If
                         End If
