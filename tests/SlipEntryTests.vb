@@ -154,6 +154,37 @@ Public Class SlipEntryTests
     End Sub
 
     <Test>
+    Public Sub Only_A_Blank_Mandatory_Flexi_Field_Stops_The_Save()
+        Dim dtUDF As New DataTable("tblUDF")
+        dtUDF.Columns.Add("UDF_Name")
+        dtUDF.Columns.Add("IsMendetory", GetType(Boolean))
+        dtUDF.Rows.Add("Token", True)
+        dtUDF.Rows.Add("Remark", False)
+        ZenmeVo.ModVariable.DwUDF.Table = dtUDF
+        Dim txtToken As New TextBox With {.Tag = "Token~1", .Text = "T1"}
+        Ctl("pnlFlexi_Field").Controls.Add(txtToken)
+        Ctl("pnlFlexi_Field").Controls.Add(New TextBox With {.Tag = "Remark~2"})
+        Dim iBoxes As Integer = 0
+        Try
+            Using tmr As New Timer With {.Interval = 300}
+                AddHandler tmr.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                             iBoxes += 1 : f.Close()
+                                         Next
+                                     End Sub
+                tmr.Start()
+                Assert.That(CallPrivate("Check_Mendetory_Flexi_Field"), [Is].True)
+                txtToken.Text = ""
+                Assert.That(CallPrivate("Check_Mendetory_Flexi_Field"), [Is].False)
+            End Using
+        Finally
+            ZenmeVo.ModVariable.DwUDF.RowFilter = ""
+            ZenmeVo.ModVariable.DwUDF.Table = Nothing
+        End Try
+        Assert.That(iBoxes, [Is].EqualTo(1))
+    End Sub
+
+    <Test>
     Public Sub Capture_After_Manual_Back_To_Auto_Takes_The_Indicator_Reading()
         ZenmeVo.ModVariable.bln_Disable_Password_Protection = True
         Try

@@ -119,16 +119,17 @@ Partial Public Class FrmSlipEntry
     End Function
 
     ''' <summary>
-    ''' Scans the controls on the flexi panel. The first blank one shows a message and returns
-    ''' False, and the rest are not checked.
+    ''' Scans the controls on the flexi panel. The first blank one whose field is mandatory shows a
+    ''' message and returns False, and the rest are not checked.
     ''' </summary>
     Private Function Check_Mendetory_Flexi_Field() As Boolean
         Try
             Check_Mendetory_Flexi_Field = True
             For Each ctrl As Control In pnlFlexi_Field.Controls
                 ' Concatenating True gives the text "True", so the filter reads " IsMendetory =
-                ' True ".
-                DwUDF.RowFilter = " IsMendetory = " & True & " "
+                ' True And UDF_Name = '<name>' ", the name being the part of the "name~ID" tag
+                ' before "~".
+                DwUDF.RowFilter = " IsMendetory = " & True & " And UDF_Name = '" & Split(ctrl.Tag, "~")(0).Replace("'", "''") & "' "
                 If DwUDF.Count > 0 Then
                     If ctrl.Text = "" Then
                         ' The control's Tag is used as the field label in the message. Unlike the
