@@ -97,6 +97,35 @@ Public Class TicketEditTests
         Assert.That(CDbl(Scalar("Select GrossWt From tblSlip Where Ticket_No = " & iTicket)), [Is].EqualTo(15000))
     End Sub
 
+    ''' <summary>
+    ''' User defined fields on: a changed Token is audited even though the ticket has no stored
+    ''' row for its Due_Date field (empty old value).
+    ''' </summary>
+    <Test>
+    Public Sub Changed_User_Field_Is_Audited_When_A_Date_Field_Has_No_Stored_Row()
+        Execute("Insert Into tblUDF_Master (UDF_Code, UDF_Name, UDF_DataType, IsVisible, UDF_ID, UDF_ID_With_Prefix) Values " &
+                "(1, 'Token', 'Text', 1, 1, 'U1'), (2, 'Due_Date', 'DateTime', 1, 2, 'U2')")
+        Execute("Insert Into tblSlip_UDF (UDF_Ticket_No, UDF_ID, UDF_Name, UDF_Value) Values (" & iTicket & ", 1, 'Token', 'T1')")
+        Dim dtUDF As DataTable = Table("Select * From tblUDF_Master")
+        dtUDF.TableName = "tblUDF_Master"
+        ModVariable.DwUDF.Table = dtUDF
+        ModVariable.blnActive_UDF_Field = True
+        Try
+            Using frm As FrmTicket_Edit_Sub = Open_Edit()
+                frm.Controls.Find("txtFToken", True)(0).Text = "T2"
+                frm.btnSave.PerformClick()
+            End Using
+        Finally
+            ModVariable.blnActive_UDF_Field = False
+            ModVariable.DwUDF.Table = Nothing
+        End Try
+        Dim dtAudit As DataTable = Table("Select Field_Name, Old_Value, New_Value From tblAudit_Detail Where Field_Name In ('Token', 'Due_Date') Order By Sr_No")
+        Assert.That(dtAudit.Rows.Count, [Is].EqualTo(2))
+        Assert.That(dtAudit.Rows(0)("Old_Value") & ">" & dtAudit.Rows(0)("New_Value"), [Is].EqualTo("T1>T2"))
+        Assert.That(dtAudit.Rows(1)("Field_Name") & ":" & dtAudit.Rows(1)("Old_Value"), [Is].EqualTo("Due_Date:"))
+        Assert.That(Scalar("Select UDF_Value From tblSlip_UDF Where UDF_Ticket_No = " & iTicket & " And UDF_Name = 'Token'"), [Is].EqualTo("T2"))
+    End Sub
+
     ''' <summary>The edit form as Direct_Edit opens it, shown (Load runs) without blocking.</summary>
     Private Function Open_Edit() As FrmTicket_Edit_Sub
         Dim frm As New FrmTicket_Edit_Sub

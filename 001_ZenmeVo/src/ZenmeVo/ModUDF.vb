@@ -90,11 +90,11 @@ Module ModUDF
                     ElseIf TypeOf ctrl Is ComboBoxX Then
                         If sOldValue <> ctrl.Text Then sNewValue = ctrl.Text
                     ElseIf TypeOf ctrl Is DateTimePicker Then
-                        ' An empty or non-date stored value throws here and skips the audit for
-                        ' every field.
-                        If CDate(sOldValue) <> CType(ctrl, DateTimePicker).Value Then sNewValue = CType(ctrl, DateTimePicker).Value
+                        ' A field with no stored row (empty old value) counts as changed. A
+                        ' non-date stored value throws here and skips the audit for every field.
+                        If sOldValue = "" OrElse CDate(sOldValue) <> CType(ctrl, DateTimePicker).Value Then sNewValue = CType(ctrl, DateTimePicker).Value
                     ElseIf TypeOf ctrl Is CheckBox Then
-                        If CBool(sOldValue) <> CType(ctrl, CheckBox).Checked Then sNewValue = IIf(CType(ctrl, CheckBox).Checked, TrueValue, FalseValue)
+                        If sOldValue = "" OrElse CBool(sOldValue) <> CType(ctrl, CheckBox).Checked Then sNewValue = IIf(CType(ctrl, CheckBox).Checked, TrueValue, FalseValue)
                     End If
                     ' A value cleared to empty leaves sNewValue empty, so clearing a field is
                     ' never logged.
