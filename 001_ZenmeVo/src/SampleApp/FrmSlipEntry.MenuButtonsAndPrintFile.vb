@@ -219,8 +219,9 @@ Partial Public Class FrmSlipEntry
         Dim pPDFile As Object = "C:/Test.PDF"
         Dim pPrinter As Object = "BroadGun pdfMachine"
 
-        ' The command line is "/t", the file path and the printer name, separated by spaces.
-        objadobeactivex = New ProcessStartInfo(pexeName, CStr(pcmdLine + pPDFile + " " + pPrinter + ""))
+        ' The command line is "/t", the file path and the printer name, separated by spaces. The
+        ' printer name is quoted, as it holds a space.
+        objadobeactivex = New ProcessStartInfo(pexeName, CStr(pcmdLine + pPDFile + " """ + pPrinter + """"))
         Dim pro As New Process()
         pro.StartInfo = objadobeactivex
         pro.Start()

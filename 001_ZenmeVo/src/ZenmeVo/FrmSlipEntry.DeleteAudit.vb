@@ -263,8 +263,8 @@ Partial Public Class FrmSlipEntry
         Dim arguments As String
 
         ' The arguments are the print switch, the source file and the printer name, separated by
-        ' spaces.
-        arguments = "/t" & " " & sourceFile & " " & printerName & ""
+        ' spaces. The printer name is quoted, as it holds a space.
+        arguments = "/t" & " " & sourceFile & " """ & printerName & """"
 
         Dim proc1 As New ProcessStartInfo(program, arguments)
 
