@@ -61,6 +61,31 @@ Public Class UserMasterTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The query report rights of a user (FrmQuery_Reports_Rights, from the user master's button):
+    ''' the saved rights show ticked; unticking them all and saving leaves the user none.
+    ''' </summary>
+    <Test>
+    Public Sub Query_Report_Rights_All_Unticked_And_Saved_Are_Taken_Away()
+        ProgramDb.Execute("Insert Into tblQuery_Report (Report_Name, Rep_SrNo) Values ('Net By Date', 1)")
+        ProgramDb.Execute("Insert Into tblUser_Query_Report_Right (User_Query_Report_Right_Code, User_Code, Reports_Name, Parent_Reports, CoCode, YearID, UserID) Values (901, 5, 'Reports List', 'Reports List', 1, 1, 1)")
+        ProgramDb.Execute("Insert Into tblUser_Query_Report_Right (User_Query_Report_Right_Code, User_Code, Reports_Name, Parent_Reports, CoCode, YearID, UserID) Values (902, 5, 'Net By Date', 'Reports List', 1, 1, 1)")
+        ModVariable.bln_Is_Reports_Require = True
+        Try
+            Using frm As New FrmQuery_Reports_Rights With {.iRep_User_Code = 5}
+                frm.Show()
+                Application.DoEvents()
+                Assert.That(frm.TrvRight.Nodes(0).Checked And frm.TrvRight.Nodes(0).Nodes(0).Checked, [Is].True)
+                frm.TrvRight.Nodes(0).Nodes(0).Checked = False
+                frm.TrvRight.Nodes(0).Checked = False
+                frm.btnSave.PerformClick()
+            End Using
+        Finally
+            ModVariable.bln_Is_Reports_Require = False
+        End Try
+        Assert.That(ProgramDb.Scalar("Select Count(*) From tblUser_Query_Report_Right Where User_Code = 5"), [Is].EqualTo(0))
+    End Sub
+
     ''' <summary>Logs in through the login form (the main window it shows is hidden at the end of the test).</summary>
     Private Function Login(ByVal sUser As String, ByVal sPassword As String) As Boolean
         Dim frm As New FrmSplashScreen

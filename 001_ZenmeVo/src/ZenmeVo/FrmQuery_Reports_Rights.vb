@@ -177,11 +177,11 @@ exitInner:
                     Next
                 End If
             Next
+            ' The delete runs even when nothing is checked, so unchecking every report and saving
+            ' takes all of the user's rights away.
+            clsConnection.ExicuteNoneQuery(" Delete From tblUser_Query_Report_Right Where CoCode = " & CoCode & " And USer_Code = " & iRep_User_Code & " ", 3, True)
             If SSQL <> "" Then
 
-                ' The delete runs only when at least one row was built. If nothing is checked,
-                ' SSQL stays empty and the user's existing rights stay in place.
-                clsConnection.ExicuteNoneQuery(" Delete From tblUser_Query_Report_Right Where CoCode = " & CoCode & " And USer_Code = " & iRep_User_Code & " ", 3, True)
                 If clsComp.pDataBase_Type = 1 Then
                     ' When pDataBase_Type is 1, the batch goes through the Access call instead of
                     ' the general one.
