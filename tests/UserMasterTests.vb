@@ -62,6 +62,41 @@ Public Class UserMasterTests
     End Sub
 
     ''' <summary>
+    ''' With Hindi captions (the shipped Resource-Hindi.resx, as get_Literals loads it), the menu's
+    ''' Exit asks to close the program, and it stays usable after Log Out.
+    ''' </summary>
+    <Test>
+    Public Sub Translated_Exit_Asks_To_Close_And_Stays_Usable_After_Log_Out()
+        Using tmr As New Timer With {.Interval = 200}
+            AddHandler tmr.Tick, AddressOf Close_Message_Boxes
+            tmr.Start()
+            Assert.That(Login("Admin", ""), [Is].True)
+            Dim frmMDI As MDI = CType(Application.OpenForms("MDI"), MDI)
+            Dim fRes As Reflection.FieldInfo = GetType(MDI).Assembly.GetType("ZenmeVo.ModLanguage").GetField("gRm_Screen", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+            fRes.SetValue(Nothing, New Resources.ResXResourceSet(Path.Combine(TestContext.CurrentContext.TestDirectory, "Resource", "Resource-Hindi.resx")))
+            ModLanguage.iLanguage_Type = ModLanguage.Language_Type.Hindi
+            Try
+                ModMain.clsMn.CreateMn(frmMDI.MN)
+                ModMain.clsMn.Menu_Enable()
+                Dim itmExit As ToolStripMenuItem = frmMDI.MN.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(m) CInt(m.Tag) = 108)
+                Assert.That(itmExit.Text, [Is].Not.EqualTo("&Exit"))
+                lMsg.Clear()
+                itmExit.PerformClick()
+                Assert.That(lMsg, [Is].EqualTo({"Are You Sure To close Application"}))
+                ModFunction.LogInOut()
+                Assert.That(itmExit.Enabled, [Is].True)
+                ModFunction.LogInOut()
+            Finally
+                ModLanguage.iLanguage_Type = ModLanguage.Language_Type.English
+                fRes.SetValue(Nothing, Nothing)
+                ModMain.clsMn.CreateMn(frmMDI.MN)
+                ModMain.clsMn.Menu_Enable()
+            End Try
+            frmMDI.Hide()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' The query report rights of a user (FrmQuery_Reports_Rights, from the user master's button):
     ''' the saved rights show ticked; unticking them all and saving leaves the user none.
     ''' </summary>

@@ -173,17 +173,18 @@ Public Class clsMenu
      Sub WindowMenuItemClicked_Click(ByVal sender As Object, ByVal e As System.EventArgs)
           Try
                Dim rawr = CType(sender, ToolStripMenuItem)
-               ' Routing goes by the caption, ampersand included. A caption other than these four
-               ' falls through to FormShow with the item's Tag.
-               If rawr.ToString = "&Exit" Then
+               ' Routing goes by the caption, ampersand included, or by the item's key (Tag), which a
+               ' translated caption keeps: 108 Exit, and 8 and 107, the Log Out / Log In items, by the
+               ' login state. Any other item falls through to FormShow with the item's Tag.
+               If rawr.ToString = "&Exit" Or Val(rawr.Tag) = 108 Then
                     If MsgBox("Are You Sure To close Application", vbYesNo) = vbYes Then Application.Exit()
                     ' Exit Sub follows the prompt so that answering No leaves the application
                     ' running with nothing else done.
                     Exit Sub
-               ElseIf rawr.ToString = "&Log Out" Then
+               ElseIf rawr.ToString = "&Log Out" Or ((Val(rawr.Tag) = 8 Or Val(rawr.Tag) = 107) And LoginStatus = LoginStatusType.LogIn) Then
                     LogInOut()
                     If blnActive_Event_Log_Facility_For_This_PC = True Then Event_Log_Write("Logout User : " & UserName & ".")
-               ElseIf rawr.ToString = "&Log In" Then
+               ElseIf rawr.ToString = "&Log In" Or Val(rawr.Tag) = 8 Or Val(rawr.Tag) = 107 Then
                     ' The splash screen is shown modally, so the re-login log entry is written
                     ' only after it closes.
                     Dim fShow As New FrmSplashScreen
@@ -334,7 +335,7 @@ Public Class clsMenu
      ''' </summary>
      Private Sub Enable_False(ByVal Itm As ToolStripDropDownItem)
           Try
-               If Itm.Text = "&Exit" Or Itm.Text = "&Log In" Or Itm.Text = "&Log Out" Or Itm.Text = "&About" Then
+               If Itm.Text = "&Exit" Or Itm.Text = "&Log In" Or Itm.Text = "&Log Out" Or Itm.Text = "&About" Or Val(Itm.Tag) = 107 Or Val(Itm.Tag) = 108 Then
                     If Itm.Text = "&Log Out" Then Itm.Text = "&Log In"
                Else
                     Itm.Enabled = False
@@ -349,7 +350,7 @@ Public Class clsMenu
 
                ' The same four items are never hidden by rights. Only the Log In caption is
                ' switched back to Log Out.
-               If Itm.Text = "&Exit" Or Itm.Text = "&Log In" Or Itm.Text = "&Log Out" Or Itm.Text = "&About" Then
+               If Itm.Text = "&Exit" Or Itm.Text = "&Log In" Or Itm.Text = "&Log Out" Or Itm.Text = "&About" Or Val(Itm.Tag) = 107 Or Val(Itm.Tag) = 108 Then
                     If Itm.Text = "&Log In" Then Itm.Text = "&Log Out"
                Else
                     If iRightView = True Then
