@@ -203,4 +203,30 @@ Public Class SlipEntrySaveTests
         Assert.That(CInt(ProgramDb.Scalar("Select Count(*) From tblSlip Where Vehicle_No = 'GJ01AD0001'")), [Is].EqualTo(0))
         Assert.That(CInt(ProgramDb.Scalar("Select Count(*) From tblSlip Where Vehicle_No = 'GJ01AD0002'")), [Is].EqualTo(1))
     End Sub
+
+    ''' <summary>
+    ''' The weight file of a saved ticket (Weight_File_Generate_Type 1, written by SaveData) as an Excel
+    ''' file holds the weight, as the CSV file does.
+    ''' </summary>
+    <Test>
+    Public Sub Weight_File_In_Excel_On_Save_Holds_The_Weight()
+        Dim sDir As String = ProgramDb.Start_Program_Database()
+        Dim sSettings() As String = {"Active_Weight_File_Generate", "1", "Weight_File_Generate_Type", "1", "Weight_Transfer_In", "1", "Exp_File_Extension", "2", "Weight_File_Path_with_File_Name", sDir}
+        ZenmeVo.ModFunction.FillDsGlobalMaster()
+        For i As Integer = 0 To sSettings.Length - 1 Step 2
+            ZenmeVo.ModFunction.SaveSettingValues(sSettings(i), sSettings(i + 1), 1)
+        Next
+        ZenmeVo.ModFunction.FillDsGlobalMaster()
+        ZenmeVo.ModExp_File.Load_Exp_File_Setting()
+        Try
+            ZenmeVo.ModExp_File.Export_Weight_File_Save_or_Capture("14250", 1)
+        Finally
+            ProgramDb.Execute("Delete From tblCompany_Setting Where SettingName In ('Active_Weight_File_Generate', 'Weight_File_Generate_Type', 'Weight_Transfer_In', 'Exp_File_Extension', 'Weight_File_Path_with_File_Name')")
+            ZenmeVo.ModFunction.FillDsGlobalMaster()
+            ZenmeVo.ModExp_File.Load_Exp_File_Setting()
+        End Try
+        Using fs As New IO.FileStream(IO.Path.Combine(sDir, "Wt.xls"), IO.FileMode.Open)
+            Assert.That(New NPOI.HSSF.UserModel.HSSFWorkbook(fs).GetSheetAt(0).GetRow(0).GetCell(0).ToString, [Is].EqualTo("14250"))
+        End Using
+    End Sub
 End Class

@@ -436,7 +436,7 @@ Module ModExp_File
             Dim iY As Integer = 1
             Dim iX As Integer = 1
 
-            If iWeight_File_Generate_Type = Weight_File_Generate_Type.Weight_Only Then
+            If iWeight_File_Generate_Type = Weight_File_Generate_Type.Weight_Only Or iWeight_File_Generate_Type = Weight_File_Generate_Type.Full_Slip_Weight Then
                 If blnActive_Export_With_Header = True Then
                     ' With a header, "WT" goes to A1 and the weight to A2. Without one, the weight
                     ' goes to A1.
