@@ -76,6 +76,8 @@ Public Class UserPasswordTests
     <Test>
     Public Sub New_Password_Logs_In_And_The_Old_One_Is_Refused()
         Assert.That(Change("old-pass", " new-pass ", "new-pass"), [Is].EqualTo("Password Change"))
+        ' A second change in the same session takes the new password as the old one.
+        Assert.That(Change("new-pass", "new-pass", "new-pass"), [Is].EqualTo("Password Change"))
         Assert.That(Login("old-pass"), [Is].False)
         Assert.That(lMsg.Last(), [Is].EqualTo("Try Again..."))
         Assert.That(Login("new-pass"), [Is].True)

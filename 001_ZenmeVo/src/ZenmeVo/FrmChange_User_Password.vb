@@ -40,6 +40,8 @@ Public Class FrmChange_User_Password
                     ' the SQL string literal. Val turns UserID into a number before it is joined
                     ' into the query.
                     clsConnection.ExicuteNoneQuery(" Update tblUser_Master Set UsrPassword = '" & Replace(txtPassword.Text.Trim, "'", "''") & "' Where UsrCode =" & Val(UserID) & " ", 3, True)
+                    ' The session's password follows, so a second change takes the new one as old.
+                    clsComp.pPass = txtPassword.Text.Trim
                     MsgBox("Password Change")
                     Me.Close()
                 Else
