@@ -133,36 +133,42 @@ Public Class PrintingTests
         Assert.That(CInt(fWidth.GetValue(Nothing)), [Is].GreaterThan(0))
     End Sub
 
-    ''' <summary>A layout whose rows have no entry-date flag (stored before that column) is shown
-    ''' with its fields where they were saved.</summary>
-    <Test>
-    Public Sub Layout_Without_Entry_Date_Flag_Is_Shown_As_Saved()
+    ''' <summary>A layout whose rows have no value in the flag sFlag (a column added to a table
+    ''' stored before it) is shown with its fields where they were saved; iValue is put back.</summary>
+    <TestCase("Is_Print_Entry_Date", 1)>
+    <TestCase("Is_PrePrinted", 0)>
+    <TestCase("IsTwo_Copy_In_One_Page", 0)>
+    <TestCase("Is_Logo_Active", 0)>
+    Public Sub Layout_Without_Flag_Is_Shown_As_Saved(ByVal sFlag As String, ByVal iValue As Integer)
         Move_Fields_And_Save(New Point(402, 301), New Point(203, 352))
-        UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set Is_Print_Entry_Date = Null ", 3, True)
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set " & sFlag & " = Null ", 3, True)
         Try
             Using frm As New ZenmeVo.FrmNetPrintSetting
                 frm.Show()
                 Assert.That(Ctl(frm, "Vehicle_No").Location, [Is].EqualTo(New Point(402, 301)))
             End Using
         Finally
-            UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set Is_Print_Entry_Date = 1 Where Is_Print_Entry_Date Is Null ", 3, True)
+            UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set " & sFlag & " = " & iValue & " Where " & sFlag & " Is Null ", 3, True)
             Print_Without_Asking()
         End Try
     End Sub
 
-    ''' <summary>A layout whose rows have no entry-date flag (stored before that column) is read for
-    ''' the print.</summary>
-    <Test>
-    Public Sub Print_Reads_A_Layout_Without_Entry_Date_Flag()
+    ''' <summary>A layout whose rows have no value in the flag sFlag (a column added to a table
+    ''' stored before it) is read for the print, up to its last setting, the font; iValue is put
+    ''' back.</summary>
+    <TestCase("Is_Print_Entry_Date", 1)>
+    <TestCase("Is_PrePrinted", 0)>
+    <TestCase("IsTwo_Copy_In_One_Page", 0)>
+    <TestCase("Is_Logo_Active", 0)>
+    Public Sub Print_Reads_A_Layout_Without_Flag(ByVal sFlag As String, ByVal iValue As Integer)
         Move_Fields_And_Save(New Point(402, 301), New Point(203, 352))
-        UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set Is_Print_Entry_Date = Null ", 3, True)
-        Dim fWidth As FieldInfo = GetType(ZenmeVo.ModNet_Printing).GetField("iWidth", BindingFlags.Static Or BindingFlags.NonPublic)
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set " & sFlag & " = Null ", 3, True)
         Try
-            fWidth.SetValue(Nothing, 0)
+            ZenmeVo.ModNet_Printing.sFont_Name = ""
             ZenmeVo.ModNet_Printing.Fill_Net_Print_Data()
-            Assert.That(CInt(fWidth.GetValue(Nothing)), [Is].GreaterThan(0))
+            Assert.That(ZenmeVo.ModNet_Printing.sFont_Name, [Is].EqualTo("Courier New"))
         Finally
-            UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set Is_Print_Entry_Date = 1 Where Is_Print_Entry_Date Is Null ", 3, True)
+            UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set " & sFlag & " = " & iValue & " Where " & sFlag & " Is Null ", 3, True)
         End Try
     End Sub
 #End Region

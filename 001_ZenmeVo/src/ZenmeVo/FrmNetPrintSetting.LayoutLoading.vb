@@ -39,11 +39,12 @@ Partial Public Class FrmNetPrintSetting
             txtSlip_Left.Text = Val(DsTmp.Tables("Visi_Field").Rows(0).Item("Slip_Left").ToString)
 
             chkDraw_Box.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Draw_Box") = 0, FalseValue, TrueValue)
-            chkIs_Preprinted.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Is_Preprinted") = 0, FalseValue, TrueValue)
-            chkIsTwo_Copy_In_One_Page.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("IsTwo_Copy_In_One_Page") = 0, FalseValue, TrueValue)
+            ' A blank flag (a column added to an older table without a value) reads as off.
+            chkIs_Preprinted.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Is_Preprinted").ToString = "" OrElse DsTmp.Tables("Visi_Field").Rows(0).Item("Is_Preprinted") = 0, FalseValue, TrueValue)
+            chkIsTwo_Copy_In_One_Page.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("IsTwo_Copy_In_One_Page").ToString = "" OrElse DsTmp.Tables("Visi_Field").Rows(0).Item("IsTwo_Copy_In_One_Page") = 0, FalseValue, TrueValue)
 
             ' For Printing Calculation
-            blnIsTwo_Copy_In_One_Page = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("IsTwo_Copy_In_One_Page") = 0, FalseValue, TrueValue)
+            blnIsTwo_Copy_In_One_Page = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("IsTwo_Copy_In_One_Page").ToString = "" OrElse DsTmp.Tables("Visi_Field").Rows(0).Item("IsTwo_Copy_In_One_Page") = 0, FalseValue, TrueValue)
 
             txtNo_Of_Copy.Text = Val(DsTmp.Tables("Visi_Field").Rows(0).Item("No_Of_Copy").ToString)
 
@@ -78,7 +79,7 @@ Partial Public Class FrmNetPrintSetting
 
             ' Check Logo Path
 
-            chkIs_Active_Logo.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Is_Logo_Active") = 0, FalseValue, TrueValue)
+            chkIs_Active_Logo.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Is_Logo_Active").ToString = "" OrElse DsTmp.Tables("Visi_Field").Rows(0).Item("Is_Logo_Active") = 0, FalseValue, TrueValue)
 
             DirectCast(txtLogo_Path, TextBox).Text = DsTmp.Tables("Visi_Field").Rows(0).Item("Logo_Path").ToString
 

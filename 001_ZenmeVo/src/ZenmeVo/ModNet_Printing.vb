@@ -390,8 +390,9 @@ Module ModNet_Printing
             Slip_Top = Val(Pds.Tables("prt").Rows(0).Item("Slip_Top").ToString)
             Slip_Left = Val(Pds.Tables("prt").Rows(0).Item("Slip_Left").ToString)
             bln_Draw_Box = IIf(Pds.Tables("prt").Rows(0).Item("Draw_Box") = 0, FalseValue, TrueValue)
-            bln_Is_Preprinted = IIf(Pds.Tables("prt").Rows(0).Item("Is_Preprinted") = 0, FalseValue, TrueValue)
-            blnIsTwo_Copy_In_One_Page = IIf(Pds.Tables("prt").Rows(0).Item("IsTwo_Copy_In_One_Page") = 0, FalseValue, TrueValue)
+            ' A blank flag (a column added to an older table without a value) reads as off.
+            bln_Is_Preprinted = IIf(Pds.Tables("prt").Rows(0).Item("Is_Preprinted").ToString = "" OrElse Pds.Tables("prt").Rows(0).Item("Is_Preprinted") = 0, FalseValue, TrueValue)
+            blnIsTwo_Copy_In_One_Page = IIf(Pds.Tables("prt").Rows(0).Item("IsTwo_Copy_In_One_Page").ToString = "" OrElse Pds.Tables("prt").Rows(0).Item("IsTwo_Copy_In_One_Page") = 0, FalseValue, TrueValue)
 
             iNo_Of_Copy = Val(Pds.Tables("prt").Rows(0).Item("No_Of_Copy").ToString)
             blnIs_Ticket_Cutting_Line = IIf(Pds.Tables("prt").Rows(0).Item("Is_Ticket_Cutting_Line") = 0, FalseValue, TrueValue)
@@ -407,7 +408,7 @@ Module ModNet_Printing
 
             iWidth = Val(Pds.Tables("prt").Rows(0).Item("Ticket_Width").ToString)
 
-            blnIs_Logo_Active = IIf(Pds.Tables("prt").Rows(0).Item("Is_Logo_Active") = 0, FalseValue, TrueValue)
+            blnIs_Logo_Active = IIf(Pds.Tables("prt").Rows(0).Item("Is_Logo_Active").ToString = "" OrElse Pds.Tables("prt").Rows(0).Item("Is_Logo_Active") = 0, FalseValue, TrueValue)
             sLogo_Path = Pds.Tables("prt").Rows(0).Item("Logo_Path").ToString
 
             iLogo_Top = Val(Pds.Tables("prt").Rows(0).Item("Logo_Top").ToString)
