@@ -111,25 +111,60 @@ Public Class PrintingTests
         End Using
     End Sub
 
-    ''' <summary>With no layout stored, the print setting opens (the user presses OK and closes it)
-    ''' and the default layout it writes is the one read.</summary>
-    <Test>
-    Public Sub First_Print_Without_A_Layout_Reads_The_Default_One()
+    ''' <summary>A started timer that, once the print setting opened by the print is shown, does
+    ''' actUser on it and closes it.</summary>
+    Private Shared Function On_Setting_Form(ByVal actUser As Action(Of Form)) As Timer
+        Dim tmrUser As New Timer With {.Interval = 300}
+        Dim blnDone As Boolean = False
+        ' A close while the form is still loading does not end the dialog, so it is made again on
+        ' each tick until the form is gone.
+        AddHandler tmrUser.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.OfType(Of ZenmeVo.FrmNetPrintSetting)().ToList()
+                                         If Not blnDone Then actUser(f) : blnDone = True
+                                         f.Close()
+                                     Next
+                                 End Sub
+        tmrUser.Start()
+        Return tmrUser
+    End Function
+
+    ''' <summary>With no layout stored, the print setting opens (the user picks the ticket type
+    ''' iTicket_Type, presses OK and closes it) and the default layout it writes is the one read.</summary>
+    <TestCase(0)>
+    <TestCase(1)>
+    Public Sub First_Print_Without_A_Layout_Reads_The_Default_One(ByVal iTicket_Type As Integer)
         UsrRegister.clsConnection.ExicuteNoneQuery(" Delete From tblTicket_Net_Print_Setting ", 3, True)
         Dim fWidth As FieldInfo = GetType(ZenmeVo.ModNet_Printing).GetField("iWidth", BindingFlags.Static Or BindingFlags.NonPublic)
         fWidth.SetValue(Nothing, 0)
-        Dim tmrOk As New Timer With {.Interval = 300}
-        AddHandler tmrOk.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.OfType(Of ZenmeVo.FrmNetPrintSetting)().ToList()
-                                       tmrOk.Stop()
-                                       Click(f, "btnOK_Click")
-                                       f.Close()
-                                   Next
-                               End Sub
-        tmrOk.Start()
+        Dim tmrOk As Timer = On_Setting_Form(Sub(f)
+                                                 CType(Ctl(f, "cmbTicket_Type"), ComboBox).SelectedIndex = iTicket_Type
+                                                 Click(f, "btnOK_Click")
+                                             End Sub)
         ZenmeVo.ModNet_Printing.Fill_Net_Print_Data()
         tmrOk.Dispose()
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblCompany_Setting Set SettingValue = '0' Where SettingName = 'Net_Print_Ticket_Type' ", 3, True)
+        ZenmeVo.ModFunction.FillDsGlobalMaster()
         Print_Without_Asking()
+        Assert.That(CInt(fWidth.GetValue(Nothing)), [Is].GreaterThan(0))
+    End Sub
+
+    ''' <summary>With no layout stored, the print setting that opened is closed without one; the
+    ''' next print reads the layout written since (the setting's OK).</summary>
+    <Test>
+    Public Sub Print_After_The_Setting_Closed_Without_A_Layout_Reads_The_One_Written_Since()
+        UsrRegister.clsConnection.ExicuteNoneQuery(" Delete From tblTicket_Net_Print_Setting ", 3, True)
+        Dim tmrClose As Timer = On_Setting_Form(Sub(f)
+                                                End Sub)
+        ZenmeVo.ModNet_Printing.Fill_Net_Print_Data()
+        tmrClose.Dispose()
+        Using frm As New ZenmeVo.FrmNetPrintSetting
+            frm.Show()
+            Click(frm, "btnOK_Click")
+        End Using
+        Print_Without_Asking()
+        Dim fWidth As FieldInfo = GetType(ZenmeVo.ModNet_Printing).GetField("iWidth", BindingFlags.Static Or BindingFlags.NonPublic)
+        fWidth.SetValue(Nothing, 0)
+        ZenmeVo.ModNet_Printing.Net_Printing(iTicket, "None", 0)
         Assert.That(CInt(fWidth.GetValue(Nothing)), [Is].GreaterThan(0))
     End Sub
 

@@ -379,7 +379,8 @@ Module ModNet_Printing
             If Pds.Tables(0).Rows.Count = 0 Then
                 ' The settings form opens when no visible row exists for this ticket type.
                 FrmNetPrintSetting.ShowDialog()
-                ' The layout the form has written is read again.
+                ' The layout the form has written is read again, for the ticket type it has saved.
+                itmp = Val(GetSettingValues("Net_Print_Ticket_Type", Net_Print_Type.Ticket_2_Column))
                 Pds.Tables.Clear()
                 Pds = clsConnection.FillDataTable(" Select * From tblTicket_Net_Print_Setting Where IsVisible = " & TrueValue & " And Ticket_Type =" & Val(itmp) & " " & _
                                                   "Order By Sr_No ", "Prt", Pds, 3, True)
@@ -468,8 +469,8 @@ Module ModNet_Printing
             End If
 
             ' The layout is loaded once and then kept in Pds. Later layout changes are picked up
-            ' only after Pds is emptied.
-            If Pds.Tables.Count = 0 Then
+            ' only after Pds is emptied; a load that found no layout is tried again.
+            If Pds.Tables.Count = 0 OrElse Pds.Tables(0).Rows.Count = 0 Then
                 Fill_Net_Print_Data()
             End If
 
