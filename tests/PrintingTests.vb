@@ -206,6 +206,79 @@ Public Class PrintingTests
             UsrRegister.clsConnection.ExicuteNoneQuery(" Update tblTicket_Net_Print_Setting Set " & sFlag & " = " & iValue & " Where " & sFlag & " Is Null ", 3, True)
         End Try
     End Sub
+
+    ''' <summary>The stored layout as the net print setting's export reads it.</summary>
+    Private Shared Function Stored_Layout() As DataSet
+        Return UsrRegister.clsConnection.FillDataTable(" Select * From tblTicket_Net_Print_Setting Order By Ticket_Type, Sr_No ", "Net_Print_Setting", New DataSet, 3, True)
+    End Function
+
+    ''' <summary>Writes dsFile as a layout file (Nothing: a file with no table, as the export writes
+    ''' for an empty layout) and imports it in the net print setting, the day password typed and the
+    ''' question answered Yes. Gives the messages shown.</summary>
+    Private Function Import_Layout(ByVal dsFile As DataSet) As List(Of String)
+        Dim sFile As String = Path.Combine(Application.StartupPath, "Net_Printing_Format_XML", "Test_Layout.Xml")
+        Directory.CreateDirectory(Path.GetDirectoryName(sFile))
+        If dsFile Is Nothing Then dsFile = New DataSet
+        dsFile.WriteXml(sFile)
+        Dim lMsg As New List(Of String)
+        Dim tmrUser As New Timer With {.Interval = 100}
+        AddHandler tmrUser.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         Dim fi As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                         If TypeOf f Is ZenmeVo.FrmAskPassword_Only Then
+                                             Dim frmPass As ZenmeVo.FrmAskPassword_Only = CType(f, ZenmeVo.FrmAskPassword_Only)
+                                             frmPass.txtPassword.Text = frmPass.sPassword
+                                             frmPass.btnOK.PerformClick()
+                                         ElseIf fi IsNot Nothing Then
+                                             lMsg.Add(CStr(fi.GetValue(f)))
+                                             Dim btnYes As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                             If btnYes IsNot Nothing Then btnYes.PerformClick() Else f.Close()
+                                         End If
+                                     Next
+                                 End Sub
+        tmrMsg.Stop()
+        tmrUser.Start()
+        Using frm As New ZenmeVo.FrmNetPrintSetting
+            frm.Show()
+            CType(Ctl(frm, "LstFile_List"), ListBox).SelectedItem = "Test_Layout"
+            Click(frm, "btnData_Import_From_XML_Click")
+        End Using
+        tmrUser.Dispose()
+        tmrMsg.Start()
+        File.Delete(sFile)
+        Print_Without_Asking()
+        Return lMsg
+    End Function
+
+    <Test>
+    Public Sub Imported_Layout_File_Replaces_The_Stored_Layout()
+        Move_Fields_And_Save(New Point(402, 301), New Point(203, 352))
+        Dim dsFile As DataSet = Stored_Layout()
+        Move_Fields_And_Save(New Point(302, 401), New Point(203, 352))
+        Assert.That(Import_Layout(dsFile), Has.Member("Net Priting Setting Imported Succussfully."))
+        Using frm As New ZenmeVo.FrmNetPrintSetting
+            frm.Show()
+            Click(frm, "btnOK_Click")
+            Assert.That(Ctl(frm, "Vehicle_No").Location, [Is].EqualTo(New Point(402, 301)))
+        End Using
+        Print_Without_Asking()
+    End Sub
+
+    ''' <summary>A layout file that cannot be imported whole (no table, as the export writes for an
+    ''' empty layout; or its last row without a Sr_No) leaves the stored layout as it was.</summary>
+    <TestCase(False)>
+    <TestCase(True)>
+    Public Sub Layout_File_Not_Imported_Whole_Leaves_The_Stored_Layout(ByVal blnRows As Boolean)
+        Move_Fields_And_Save(New Point(402, 301), New Point(203, 352))
+        Dim sStored As String = Stored_Layout().GetXml()
+        Dim dsFile As DataSet = Nothing
+        If blnRows Then
+            dsFile = Stored_Layout()
+            dsFile.Tables(0).Rows(dsFile.Tables(0).Rows.Count - 1).Item("Sr_No") = DBNull.Value
+        End If
+        Assert.That(Import_Layout(dsFile), Has.No.Member("Net Priting Setting Imported Succussfully."))
+        Assert.That(Stored_Layout().GetXml(), [Is].EqualTo(sStored))
+    End Sub
 #End Region
 
 #Region "Net print"

@@ -6,7 +6,7 @@ Partial Public Class FrmNetPrintSetting
 
     ''' <summary>
     ''' Replaces the whole ticket layout with the rows of the chosen XML file. The table is emptied
-    ''' first, then one row is inserted per XML row.
+    ''' first, then one row is inserted per XML row, all in one transaction.
     ''' </summary>
     Private Sub btnData_Import_From_XML_Click(sender As System.Object, e As System.EventArgs) Handles btnImport_From_XML.Click
         Try
@@ -41,11 +41,10 @@ Partial Public Class FrmNetPrintSetting
 
             Dim sQry As String = ""
             Pr.Visible = True
-            ' The delete runs before any insert. A zero-row file leaves the table empty. An
-            ' exception from an insert goes to the outer Catch, so only the rows inserted before
-            ' it remain.
-            sQry = " Delete From tblTicket_Net_Print_Setting "
-            clsConnection.ExicuteNoneQuery(sQry, , True)
+            ' The delete and the inserts are sent together after the last row is read, and run in
+            ' one transaction. A file without a table, an exception while reading a row or a
+            ' failed insert leaves the stored layout as it was.
+            Dim sBatch As String = " Delete From tblTicket_Net_Print_Setting "
 
             Dim sLogo_Path As String
             Dim iLogo_Top As Integer
@@ -186,11 +185,12 @@ Partial Public Class FrmNetPrintSetting
                        & " " & sPrefix_Word & "'" & IIf(UCase(sDuplicate_report) = UCase("true"), TrueValue, FalseValue) & "', " _
                        & " " & _Visible_On & ")"
 
-                clsConnection.ExicuteNoneQuery(sQry, , True)
+                sBatch = sBatch & "  ;  " & sQry
                 Pr.Refresh()
                 Wait(100)
 
             Next
+            If clsConnection.ExicuteNoneQuery(sBatch, , True) = False Then Exit Sub
             _DsXsdPrint_Format = Nothing
             ' Reloads the list so it shows the state after the import.
             btnRefresh_Click(sender, EventArgs.Empty)
