@@ -255,7 +255,7 @@ Public Class PrintingTests
         Move_Fields_And_Save(New Point(402, 301), New Point(203, 352))
         Dim dsFile As DataSet = Stored_Layout()
         Move_Fields_And_Save(New Point(302, 401), New Point(203, 352))
-        Assert.That(Import_Layout(dsFile), Has.Member("Net Priting Setting Imported Succussfully."))
+        Assert.That(Import_Layout(dsFile), Has.Member("Net Priting Setting Imported Succussfully.").And.None.Contains("Msg :-"))
         Using frm As New ZenmeVo.FrmNetPrintSetting
             frm.Show()
             Click(frm, "btnOK_Click")

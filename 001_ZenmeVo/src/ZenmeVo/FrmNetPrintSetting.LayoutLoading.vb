@@ -72,8 +72,9 @@ Partial Public Class FrmNetPrintSetting
                 blnIs_Print_Entry_Date = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Is_Print_Entry_Date") = 0, FalseValue, TrueValue)
             End If
 
-            chkActive_Paper_Reverse_Feed.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Active_Paper_Reverse_Feed") = 0, FalseValue, TrueValue)
-            chkActive_Paper_Line_Feed.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Active_Paper_Line_Feed") = 0, FalseValue, TrueValue)
+            ' The XML import writes no value to these two flags, so a blank one reads as off as well.
+            chkActive_Paper_Reverse_Feed.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Active_Paper_Reverse_Feed").ToString = "" OrElse DsTmp.Tables("Visi_Field").Rows(0).Item("Active_Paper_Reverse_Feed") = 0, FalseValue, TrueValue)
+            chkActive_Paper_Line_Feed.Checked = IIf(DsTmp.Tables("Visi_Field").Rows(0).Item("Active_Paper_Line_Feed").ToString = "" OrElse DsTmp.Tables("Visi_Field").Rows(0).Item("Active_Paper_Line_Feed") = 0, FalseValue, TrueValue)
             txtPaper_Reverse_Feed.Text = Val(DsTmp.Tables("Visi_Field").Rows(0).Item("Paper_Reverse_Feed").ToString)
             txtPaper_Line_Feed.Text = Val(DsTmp.Tables("Visi_Field").Rows(0).Item("Paper_Line_Feed").ToString)
 
