@@ -39,6 +39,16 @@ Public Class SlipEntryTests
         frm.Dispose()
     End Sub
 
+    ''' <summary>The message boxes closed by Close_Boxes.</summary>
+    Private iBoxes As Integer
+
+    ''' <summary>A test timer's tick: closes the open message boxes and counts them in iBoxes.</summary>
+    Private Sub Close_Boxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            iBoxes += 1 : f.Close()
+        Next
+    End Sub
+
     Private Function Ctl(ByVal sName As String) As Control
         Return frm.Controls.Find(sName, True)(0)
     End Function
@@ -133,14 +143,10 @@ Public Class SlipEntryTests
     <Test>
     Public Sub Save_Without_Vehicle_Is_Refused_When_Vehicle_Is_Mandatory()
         ZenmeVo.ModField_Label.bln_Vehicle_Is_Mandetory = True
-        Dim iBoxes As Integer = 0
+        iBoxes = 0
         Try
             Using tmr As New Timer With {.Interval = 300}
-                AddHandler tmr.Tick, Sub()
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                             iBoxes += 1 : f.Close()
-                                         Next
-                                     End Sub
+                AddHandler tmr.Tick, AddressOf Close_Boxes
                 tmr.Start()
                 Ctl("cmbVehicle").Text = ""
                 Assert.That(CallPrivate("Check_Mendetory_Field"), [Is].False)
@@ -164,14 +170,10 @@ Public Class SlipEntryTests
         Dim txtToken As New TextBox With {.Tag = "Token~1", .Text = "T1"}
         Ctl("pnlFlexi_Field").Controls.Add(txtToken)
         Ctl("pnlFlexi_Field").Controls.Add(New TextBox With {.Tag = "Remark~2"})
-        Dim iBoxes As Integer = 0
+        iBoxes = 0
         Try
             Using tmr As New Timer With {.Interval = 300}
-                AddHandler tmr.Tick, Sub()
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                             iBoxes += 1 : f.Close()
-                                         Next
-                                     End Sub
+                AddHandler tmr.Tick, AddressOf Close_Boxes
                 tmr.Start()
                 Assert.That(CallPrivate("Check_Mendetory_Flexi_Field"), [Is].True)
                 txtToken.Text = ""
