@@ -317,6 +317,12 @@ Public Class AnalysisReportsTests
                 Next
                 Assert.That(oSheet.GetRow(6).GetCell(0).ToString(), [Does].StartWith("Total"))
             End Using
+            ' A result of more than 32767 rows (the tickets joined with themselves: 4 x 5^6) is written whole.
+            Dim sRows As String = "Select A.Vehicle_No From tblSlip A, tblSlip B, tblSlip C, tblSlip D, tblSlip E, tblSlip F, tblSlip G Where A.Ticket_No <> " & iFirst_Ticket
+            Assert.That(Run_Private(q, "Export_In_Excel", sRows, sFile), [Is].True)
+            Using fs As New FileStream(sFile, FileMode.Open)
+                Assert.That(New NPOI.HSSF.UserModel.HSSFWorkbook(fs).GetSheetAt(0).LastRowNum, [Is].EqualTo(62500))
+            End Using
         Finally
             q.Dispose()
         End Try
